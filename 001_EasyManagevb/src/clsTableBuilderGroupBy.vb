@@ -1,0 +1,9 @@
+Public Class clsTableBuilderGroupBy
+    Private CommaDelimited As New clsCommaDelimited
+    Public Sub AddField(ByRef DbField As String)
+        CommaDelimited.AddField(DbField)
+    End Sub
+    Public Overrides Function ToString() As String
+        ToString = " Group by " & CommaDelimited.ToString
+    End Function
+End Class

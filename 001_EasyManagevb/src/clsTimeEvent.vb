@@ -1,0 +1,12 @@
+Public Class clsTimeEvent
+
+    Private mNow As DateTime
+
+    Public Sub tStart()
+        mNow = Now()
+    End Sub
+
+    Public Function tStop() As Integer
+        Return DateTime.Now.Subtract(mNow).Ticks
+    End Function
+End Class

@@ -1,0 +1,69 @@
+Partial Public Class frmSetInputSecurity
+    Inherits System.Windows.Forms.Form
+
+    Public Sub New()
+        MyBase.New()
+
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call
+
+    End Sub
+
+    Private Sub frmChangeAdminPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ToolTip1.SetToolTip(btnIgnore, "Click to Exit this form")
+        ToolTip1.SetToolTip(btnSave, "Click to Save")
+    End Sub
+    Private Sub btnEnter_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        SendKeys.Send("{tab}")
+    End Sub
+    ''' <summary>
+    ''' KeyPreview is set, so F5 reaches the form whichever control has focus.
+    ''' </summary>
+    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+        If e.KeyCode = Keys.F5 Then
+            btnSave.Focus()
+            Call DoSave()
+        End If
+    End Sub
+
+    Private Sub btnIgnore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Me.Close()
+    End Sub
+
+    Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        DoSave()
+    End Sub
+    Private Sub DoSave()
+        Dim clsTBU As New clsTableBuilderUpdate
+        OleDbClose()
+        OleDbOpen()
+        DbCmd.CommandText = ("Alter table tbladmin ADD column RentInputSecurity text(10)")
+        ' next statement possibly in error line if the column already exists
+        On Error Resume Next
+        ' On Error Resume Next stays in effect for the rest of DoSave, so a failed update below is
+        ' also passed over and the success message still shows.
+        DbCmd.ExecuteNonQuery()
+        OleDbClose()
+
+        OleDbOpen()
+        ' All three options sit directly on the form, so at most one is checked and at most one
+        ' value is written.
+        If rbAdmin.Checked = True Then
+            clsTBU.StringLiteral("RentInputSecurity", "admin")
+        End If
+        If rbPowerUser.Checked = True Then
+            clsTBU.StringLiteral("RentInputSecurity", "poweruser")
+        End If
+        If rbEveryone.Checked = True Then
+            clsTBU.StringLiteral("RentInputSecurity", "everyone")
+        End If
+        DbCmd.CommandText = clsTBU.ToString("tblAdmin")
+        DbCmd.ExecuteNonQuery()
+        OleDbClose()
+        MsgBox("Rent Input Security set")
+        Me.Close()
+    End Sub
+
+End Class

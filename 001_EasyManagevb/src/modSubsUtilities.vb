@@ -1,0 +1,284 @@
+Imports System.IO
+
+Module modSubsUtilities
+
+    Public Sub utMaintainCategories()
+        Dim MaintainCategories As New frmMaintainCategories
+
+        If LoggedInAdmin() Then
+
+            MaintainCategories.ShowDialog()
+
+        End If
+
+    End Sub
+
+    Public Sub utMaintainPropertiesUnits()
+        Dim MaintainProperties As New frmMaintainPropertiesUnits
+
+        If LoggedInAdmin() Then
+
+            MaintainProperties.ShowDialog()
+
+        End If
+
+    End Sub
+
+    Public Sub utDeleteRecords()
+
+        Dim DeleteRecords As New frmDeleteRecords
+
+        If LoggedInAdmin() Then
+
+            DeleteRecords.ShowDialog()
+
+        End If
+
+
+    End Sub
+
+    Public Sub utSystemSettings()
+
+        Dim Form As New frmSystemSettings
+
+        Form.ShowDialog()
+
+    End Sub
+
+    Public Sub utCompanySettings()
+
+        Dim Form As New frmCompanySettings
+
+        Form.ShowDialog()
+
+    End Sub
+
+    Public Sub utExport()
+
+        Dim Form As New frmExport
+
+        Form.ShowDialog()
+
+    End Sub
+
+    Public Sub utSaveDatabase()
+
+        Dim FileLocation As New FolderBrowserDialog
+        Dim Filename As String
+
+
+        FileLocation.SelectedPath = SettingGet("SaveFilename")
+        FileLocation.ShowNewFolderButton = True
+
+        FileLocation.Description = "Select the base folder that the database will be saved to"
+
+        If FileLocation.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+
+            Exit Sub
+
+        End If
+
+        Filename = FileLocation.SelectedPath
+
+        If Not Filename.EndsWith("\") Then
+
+            Filename = Filename & "\"
+
+        End If
+
+        If Filename = SettingGet("LocateFilename") Then
+
+            MsgBox("Error: can't SAVE the database on top of itself. Select any other folder to save to.", MsgBoxStyle.Critical)
+
+            Exit Sub
+
+        End If
+
+        CopyDatabaseAndNotices(SettingGet("LocateFilename"), Filename)
+
+        SettingPut("SaveFilename", Filename)
+        SettingPut("DatabaseSaveDate", Now.ToString)
+
+        MsgBox("The database has been saved in " & Filename)
+
+    End Sub
+
+    Public Sub utRestoreDatabase()
+
+        Dim OldFolder As String = SettingGet("SaveFilename")
+
+        If OldFolder.Length = 0 Then
+
+            MsgBox("Error: this database cannot be restored because it was never saved. Nothing can be done.", MsgBoxStyle.Critical)
+
+            Exit Sub
+
+        End If
+
+        Dim Response As MsgBoxResult = MsgBox("Are you sure you want to restore the database from the last saved location?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Restore Database?")
+
+        If Response = MsgBoxResult.No Then Exit Sub
+
+        CopyDatabaseAndNotices(SettingGet("SaveFilename"), SettingGet("LocateFilename"))
+
+        MsgBox("The database has been Restored from the last Save", MsgBoxStyle.Information)
+
+    End Sub
+
+
+    Public Sub utMoveDatabase()
+
+
+        CompactDatabase()
+
+        MsgBox("Compression Complete")
+
+    End Sub
+
+    Public Sub utAttachToDatabase()
+
+        MoveOrAttach(False)
+
+    End Sub
+
+    Public Sub utMultipleCompanies()
+
+        Dim MultipleCompanies As New frmMultipleCompanies
+
+        MultipleCompanies.CurrentCompany = SettingGet("CurrentCompany")
+
+        MultipleCompanies.ShowDialog()
+
+    End Sub
+
+
+    Private Sub MoveOrAttach(ByVal flgMove As Boolean)
+
+        Dim FileLocation As New FolderBrowserDialog
+        Dim Filename, temp As String
+
+        If Not LoggedInAdmin() Then Exit Sub
+
+        FileLocation.ShowNewFolderButton = flgMove
+
+        If flgMove Then
+
+            temp = "will be moved to"
+
+        Else
+
+            temp = "already resides in"
+
+        End If
+
+        FileLocation.Description = "Select the base folder that the data structure " & temp
+
+        If FileLocation.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+
+            Exit Sub
+
+        End If
+
+        Filename = FileLocation.SelectedPath
+
+        If Not Filename.EndsWith("\") Then
+
+            Filename = Filename & "\"
+
+        End If
+
+
+        If flgMove Then
+
+            If MsgBox("Do you want to delete all data records (tenants, rents, etc.) from the moved database?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.Yes Then
+
+                DeleteAllDataRecords()
+
+            End If
+
+            CopyDatabaseAndNotices(SettingGet("LocateFilename"), Filename)
+
+        Else
+
+            If File.Exists(Filename & "Database\" & DbName) = False Then
+
+                Dim di As New IO.DirectoryInfo(Filename & "Database\")
+
+                If di.GetFiles("*.mdb").Length = 0 Then
+
+                    MsgBox("Error: can't find database in this folder. Nothing was done.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Filename)
+
+                    Exit Sub
+
+                End If
+
+                '... we have multiple companies
+                Dim CheckCompany As New frmMultipleCompanies
+
+                DbPath = Filename & "Database\"
+
+                CheckCompany.ShowDialog()
+
+                If Not CheckCompany.flgNewCompany Then
+
+                    MsgBox("Error: no database selected. Nothing was done.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
+
+                    Exit Sub
+
+                End If
+
+            End If
+
+        End If
+
+        MsgBox("Using the database located at" & vbLf & vbLf & Filename)
+
+        SettingPut("LocateFilename", Filename)
+
+        DbPath = Filename & "Database\"
+
+        GetDbVersion()
+
+
+    End Sub
+
+
+    Private Sub CopyDatabaseAndNotices(ByVal strFrom As String, ByVal strTo As String)
+
+        RemoveMakeFolder(strTo & "Database\")
+        RemoveMakeFolder(strTo & "Notices\")
+
+        CopyFilesInFolder(strFrom & "Database\", strTo & "Database\")
+        CopyFilesInFolder(strFrom & "Notices\", strTo & "Notices\")
+
+    End Sub
+
+    Private Sub RemoveMakeFolder(ByVal Folder As String)
+
+        If Directory.Exists(Folder) Then
+
+            Directory.Delete(Folder, True)
+
+        End If
+
+        Directory.CreateDirectory(Folder)
+
+    End Sub
+
+    Private Sub CopyFilesInFolder(ByVal FromFolder As String, ByVal ToFolder As String)
+
+        Dim strFullFrom As String
+        Dim temp() As String
+
+        For Each strFullFrom In Directory.GetFiles(FromFolder)
+
+            temp = Split(strFullFrom, "\")
+
+            File.Copy(strFullFrom, ToFolder & temp(UBound(temp)))
+
+        Next
+
+
+    End Sub
+
+End Module
