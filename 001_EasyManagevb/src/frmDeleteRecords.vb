@@ -12,7 +12,7 @@ Public Class frmDeleteRecords
                             "these records, you can (in Utilities) SAVE DATABASE first, DELETE RECORDS and then RESTORE " & _
                             "DATABASE at a later date (when you discover you removed too many records)." & vbCrLf & vbCrLf & _
                             "Are you sure you want to continue with deleting these records?", _
-                             MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Delete Records")
+                             MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "Delete Records")
         If Response = MsgBoxResult.No Then
             Me.Close()
             Exit Sub
@@ -55,7 +55,7 @@ Public Class frmDeleteRecords
             MsgBox("Warning: zero records will be deleted using the date you entered.", MsgBoxStyle.Information)
             Exit Sub
         End If
-        If MsgBox("Warning: " & records & " record(s) will be deleted. Continue with Delete?", MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+        If MsgBox("Warning: " & records & " record(s) will be deleted. Continue with Delete?", MsgBoxStyle.Question Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
         ' Without the filter this counts the whole table, giving the before and after totals.
         DbCmd.CommandText = sql
