@@ -439,8 +439,8 @@ ORDER BY tblCategories.Description;');
 
 -- After TransferOldData: collections (PaidFor beginning with 99) count for the date they were paid.
 INSERT INTO MSysQueries (Name, SQL) VALUES ('upd99',
-'UPDATE tblRents SET tblRents.PaidForDate = tblRents.PaidDate
-WHERE Left(tblRents.PaidFor, 2) = ''99'';');
+'UPDATE tblRents SET PaidForDate = PaidDate
+WHERE Left(PaidFor, 2) = ''99'';');
 
 -- F1 help, one row per main-menu button (MenuName 0) and per menu item (MenuName 1 to 5, MenuItem the item's place in the menu).
 INSERT INTO tblMenuHelp (MenuName, MenuItem, MenuText) VALUES
