@@ -320,8 +320,40 @@ Namespace Global.JetStandIn
             Toks = Crosstab(Toks)
             DropDeleteFields(Toks)
             Process(Toks)
+            NameExpressions(Toks)
             Return Emit(Toks).Trim.TrimEnd(";"c)
         End Function
+
+        ''' <summary>
+        ''' An unnamed computed column of the SELECT is named as Jet names it, Expr1000 plus its
+        ''' position (count(*) first is Expr1000).
+        ''' </summary>
+        Private Shared Sub NameExpressions(ByVal Toks As List(Of Tok))
+            Dim SelAt As Integer = Toks.FindIndex(Function(T) IsWord(T, "SELECT"))
+            If SelAt < 0 Then Exit Sub
+            Dim FromAt As Integer = Toks.FindIndex(SelAt, Function(T) IsWord(T, "FROM"))
+            If FromAt < 0 Then FromAt = Toks.Count
+            Dim Items As List(Of List(Of Tok)) = SplitCommas(Toks.GetRange(SelAt + 1, FromAt - SelAt - 1))
+            Dim Rebuilt As New List(Of Tok)
+            For Index As Integer = 0 To Items.Count - 1
+                Dim Item As List(Of Tok) = Items(Index)
+                If Index > 0 Then Rebuilt.Add(New Tok(K.Op, ",", ","))
+                Rebuilt.AddRange(Item)
+                Dim Sig As List(Of Tok) = Item.FindAll(Function(T) T.Kind <> K.Space AndAlso Not IsWord(T, "DISTINCT") AndAlso Not IsWord(T, "ALL"))
+                If Sig.Count = 0 OrElse Sig.Exists(Function(T) IsWord(T, "AS")) Then Continue For
+                Dim Simple As Boolean = True
+                For J As Integer = 0 To Sig.Count - 1
+                    If J Mod 2 = 0 Then
+                        Simple = Simple AndAlso (Sig(J).Kind = K.Word OrElse Sig(J).Kind = K.Ident OrElse (Sig(J).Kind = K.Op AndAlso Sig(J).Text = "*"))
+                    Else
+                        Simple = Simple AndAlso Sig(J).Kind = K.Op AndAlso Sig(J).Text = "."
+                    End If
+                Next
+                If Not Simple Then Rebuilt.Add(New Tok(K.Raw, " AS ""Expr" & (1000 + Index) & """ ", ""))
+            Next
+            Toks.RemoveRange(SelAt + 1, FromAt - SelAt - 1)
+            Toks.InsertRange(SelAt + 1, Rebuilt)
+        End Sub
 
 #Region "Tokens"
         Private Shared Function Tokenize(ByVal S As String) As List(Of Tok)
@@ -590,7 +622,8 @@ Namespace Global.JetStandIn
                         Dim P As Integer = PrevSig(Toks, I - 1)
                         Dim Value As String = T.Text
                         If P >= 0 AndAlso IsWord(Toks(P), "LIKE") Then Value = Value.Replace("*"c, "%"c).Replace("?"c, "_"c)
-                        Toks(I) = New Tok(K.Raw, QuoteText(Value), T.Src) With {.IsString = True}
+                        ' Jet compares text without regard to case.
+                        Toks(I) = New Tok(K.Raw, QuoteText(Value) & " COLLATE NOCASE", T.Src) With {.IsString = True}
                     Case K.DateLit
                         Toks(I) = New Tok(K.Raw, QuoteText(JetDatabase.DateText(JetDatabase.ParseDate(T.Text))), T.Src)
                     Case K.Question
