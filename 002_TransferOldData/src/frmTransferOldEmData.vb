@@ -45,7 +45,7 @@ Private Sub frmTransferOldData_Load(ByVal sender As Object, ByVal e As System.Ev
 
     ' Do we have a password?
     myForm = New frmAdministratorLogin
-    OpenAccDbPwd(DbPath & DbName, AccDb)
+    OpenAccDb(DbPath & DbName, AccDb)
     Buf = "Select Admin from tblAdmin"
     OpenAccRS(Buf, AccRs, AccDb)
     Password = AccRs.Fields(0).Value.ToString
@@ -177,7 +177,7 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
 
     ' Open Access database
     Dim Path As String = DbPath & DbName
-    OpenAccDbPwd(Path, AccDb)
+    OpenAccDb(Path, AccDb)
 
     ' Open error file
     FileOpen(1, "C:\CopyErrors.txt", OpenMode.Output)
@@ -432,8 +432,8 @@ Private Sub CompactDatabase()
     ' Compact database.
     ' Note: Destination database must end in *.mdb.
     Try
-        jetCmd.CompactDatabase(GetConnectString(strCurrentDb), _
-        GetConnectString(strCompactDb) & _
+        jetCmd.CompactDatabase(OpenAccConnStr(strCurrentDb), _
+        OpenAccConnStr(strCompactDb) & _
         ";Jet OLEDB:Engine Type=5")
     Catch ex As Exception
         MsgBox("Warning: unable to compact database. Is it locked by someone else (check for an .LDB file in the same folder)?", MsgBoxStyle.Exclamation)
