@@ -97,29 +97,25 @@ Namespace Global.JetStandIn
         End Sub
 
         ''' <summary>
-        ''' Translates the Access SQL and binds its values: a PARAMETERS name gets the OleDb
-        ''' parameter of that name (else the one at its position), a ? gets the next one.
+        ''' Translates the Access SQL and binds its values: a PARAMETERS name or an @name takes the
+        ''' OleDb parameter of that name, else (and a ?) the one at its own place in order.
         ''' </summary>
         Public Function Prepare(ByVal AccessSql As String, ByVal Values As IList(Of KeyValuePair(Of String, Object))) As SqliteCommand
             Dim Tr As New JetSql(Me)
             Dim SqlText As String = Tr.Translate(AccessSql)
             Dim Cmd As SqliteCommand = Sqlite.CreateCommand()
             Cmd.CommandText = SqlText
-            Dim Positional As Integer = 0
             For Each Ref As JetSql.ParamRef In Tr.Params
                 Dim Value As Object = Nothing
                 Dim Found As Boolean = False
-                If Ref.Name Is Nothing Then
-                    If Positional < Values.Count Then Value = Values(Positional).Value : Found = True
-                    Positional += 1
-                Else
+                If Ref.Name IsNot Nothing Then
                     For Each V As KeyValuePair(Of String, Object) In Values
                         If V.Key IsNot Nothing AndAlso V.Key.TrimStart("@"c).Equals(Ref.Name, StringComparison.OrdinalIgnoreCase) Then
                             Value = V.Value : Found = True : Exit For
                         End If
                     Next
-                    If Not Found AndAlso Ref.Position < Values.Count Then Value = Values(Ref.Position).Value : Found = True
                 End If
+                If Not Found AndAlso Ref.Position < Values.Count Then Value = Values(Ref.Position).Value : Found = True
                 If Not Found Then
                     Cmd.Dispose()
                     Throw New InvalidOperationException("No value given for one or more required parameters.")
@@ -160,7 +156,7 @@ Namespace Global.JetStandIn
                     End If
                     Return If(CBool(Value), -1L, 0L)
                 Case "TEXT"
-                    If TypeOf Value Is Date Then Return CDate(Value).ToString(CultureInfo.GetCultureInfo("en-US"))
+                    If TypeOf Value Is Date Then Return CDate(Value).ToString(If(CDate(Value).TimeOfDay.Ticks = 0, "M/d/yyyy", "M/d/yyyy h:mm:ss tt"), CultureInfo.GetCultureInfo("en-US"))
                     Return Convert.ToString(Value, CultureInfo.InvariantCulture)
             End Select
             ' No declared type: keep the value, storing dates, booleans and decimals Jet's way.
@@ -302,6 +298,7 @@ Namespace Global.JetStandIn
         Private ReadOnly Declared As New Dictionary(Of String, ParamRef)(StringComparer.OrdinalIgnoreCase)
         Private ReadOnly Expanding As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
         Public ReadOnly Params As New List(Of ParamRef)
+        Private Placeholders As Integer
 
         Public Sub New(ByVal Db As JetDatabase)
             Me.Db = Db
@@ -423,8 +420,14 @@ Namespace Global.JetStandIn
                     Cur.Add(G)
                     I += 1
                 ElseIf C = "?"c Then
-                    Cur.Add(New Tok(K.Question, "?", "?"))
+                    Cur.Add(New Tok(K.Question, Nothing, "?"))
                     I += 1
+                ElseIf C = "@"c AndAlso I + 1 < S.Length AndAlso (Char.IsLetter(S(I + 1)) OrElse S(I + 1) = "_"c) Then
+                    ' A named placeholder: bound by name, else by its place among the placeholders.
+                    J = I + 1
+                    Do While J < S.Length AndAlso (Char.IsLetterOrDigit(S(J)) OrElse S(J) = "_"c) : J += 1 : Loop
+                    Cur.Add(New Tok(K.Question, S.Substring(I + 1, J - I - 1), S.Substring(I, J - I)))
+                    I = J
                 Else
                     Dim Two As String = If(I + 1 < S.Length, S.Substring(I, 2), "")
                     If Two = "<>" OrElse Two = "<=" OrElse Two = ">=" OrElse Two = "!=" Then
@@ -627,9 +630,10 @@ Namespace Global.JetStandIn
                     Case K.DateLit
                         Toks(I) = New Tok(K.Raw, QuoteText(JetDatabase.DateText(JetDatabase.ParseDate(T.Text))), T.Src)
                     Case K.Question
-                        Dim Ref As New ParamRef With {.Name = Nothing, .SqliteName = "@jq" & Params.Count}
+                        Dim Ref As New ParamRef With {.Name = T.Text, .Position = Placeholders, .SqliteName = "@jq" & Params.Count}
+                        Placeholders += 1
                         Params.Add(Ref)
-                        Toks(I) = New Tok(K.Raw, Ref.SqliteName, T.Src)
+                        Toks(I) = New Tok(K.Raw, Ref.SqliteName & " COLLATE NOCASE", T.Src)
                     Case K.Op
                         If T.Text = "!" Then Toks(I) = New Tok(K.Op, ".", T.Src)
                         If T.Text = "\" Then Toks(I) = New Tok(K.Op, "/", T.Src)
@@ -671,7 +675,7 @@ Namespace Global.JetStandIn
             If Qualified Then Return False
             Dim Ref As ParamRef = Nothing
             If Declared.TryGetValue(T.Text, Ref) Then
-                Toks(I) = New Tok(K.Raw, Ref.SqliteName, T.Src)
+                Toks(I) = New Tok(K.Raw, Ref.SqliteName & If(JetDatabase.JetKind(Ref.JetType) = "TEXT", " COLLATE NOCASE", ""), T.Src)
                 Return True
             End If
             If Db.Queries.ContainsKey(T.Text) AndAlso Not Db.Tables.Contains(T.Text) AndAlso Not (N >= 0 AndAlso Toks(N).Kind = K.Group AndAlso N = I + 1) Then
