@@ -208,7 +208,8 @@ Namespace Global.JetStandIn
             Dim V As Object
             Try
                 V = R.GetValue(I)
-            Catch ex As FormatException
+            Catch ex As Exception
+                ' Text that does not read as the declared type comes back as it is stored.
                 V = R.GetString(I)
             End Try
             If V Is Nothing OrElse TypeOf V Is DBNull Then Return DBNull.Value
@@ -544,9 +545,9 @@ Namespace Global.JetStandIn
         ''' <summary>
         ''' TRANSFORM agg(x) SELECT rows... FROM ... GROUP BY rows PIVOT p [IN (v1, v2 ...)]
         ''' becomes SELECT rows..., agg(IIf(p=v1,x,Null)) AS [v1], ... FROM ... GROUP BY rows,
-        ''' ordered by the row headings. Without an IN list the values are read first.
+        ''' ordered by the row headings.
         ''' </summary>
-        Private Function Crosstab(ByVal Toks As List(Of Tok)) As List(Of Tok)
+        Private Shared Function Crosstab(ByVal Toks As List(Of Tok)) As List(Of Tok)
             Dim First As Integer = NextSig(Toks, 0)
             If First < 0 OrElse Not IsWord(Toks(First), "TRANSFORM") Then Return Toks
             Dim SelAt As Integer = Toks.FindIndex(Function(T) IsWord(T, "SELECT"))
@@ -571,26 +572,7 @@ Namespace Global.JetStandIn
                     Values.Add(Source(Part).Trim)
                 Next
             Else
-                PivotExpr = Source(PivotToks).Trim.TrimEnd(";"c)
-                Dim GroupAt As Integer = Rest.FindIndex(Function(T) IsWord(T, "GROUP"))
-                Dim FromWhere As String = Source(If(GroupAt >= 0, Rest.GetRange(0, GroupAt), Rest))
-                Dim Inner As New JetSql(Db)
-                For Each P As KeyValuePair(Of String, ParamRef) In Declared
-                    Inner.Declared(P.Key) = P.Value
-                Next
-                Using Cmd As SqliteCommand = Db.Sqlite.CreateCommand()
-                    Cmd.CommandText = Inner.TranslateStatement("SELECT DISTINCT " & PivotExpr & " " & FromWhere & " ORDER BY 1")
-                    For Each Ref As ParamRef In Inner.Params
-                        If Not Params.Contains(Ref) Then Params.Add(Ref)
-                    Next
-                    Using R As SqliteDataReader = Cmd.ExecuteReader()
-                        Do While R.Read()
-                            If R.IsDBNull(0) Then Continue Do
-                            Dim V As Object = R.GetValue(0)
-                            If TypeOf V Is String Then Values.Add(QuoteText(CStr(V))) Else Values.Add(Convert.ToString(V, CultureInfo.InvariantCulture))
-                        Loop
-                    End Using
-                End Using
+                Throw New InvalidOperationException("This crosstab needs its column headings: PIVOT ... IN (...).")
             End If
             Dim Sb As New StringBuilder(SelectPart)
             For Each V As String In Values
@@ -708,10 +690,8 @@ Namespace Global.JetStandIn
 
         Private Shared ReadOnly Functions As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {
             "IIF", "NZ", "LEFT", "RIGHT", "MID", "LEN", "TRIM", "LTRIM", "RTRIM", "UCASE", "LCASE", "INSTR", "CSTR",
-            "CINT", "CLNG", "CDBL", "CSNG", "CCUR", "CBOOL", "VAL", "CDATE", "DATEVALUE", "YEAR", "MONTH", "DAY",
-            "HOUR", "MINUTE", "SECOND", "WEEKDAY", "DATESERIAL", "DATEADD", "DATEDIFF", "FORMAT", "NOW", "DATE",
-            "ISNULL", "ABS", "ROUND", "INT", "FIX", "CHR", "ASC", "FIRST", "LAST", "SUM", "COUNT", "AVG", "MIN",
-            "MAX", "SWITCH", "STR", "SPACE"}
+            "CINT", "CLNG", "CDBL", "CCUR", "VAL", "CDATE", "YEAR", "MONTH", "DAY", "DATESERIAL", "FORMAT", "NOW",
+            "DATE", "ISNULL", "FIRST", "LAST", "SUM", "COUNT", "AVG", "MIN", "MAX"}
 
         Private Shared Function IsFunction(ByVal Name As String) As Boolean
             Return Functions.Contains(Name)
@@ -742,68 +722,22 @@ Namespace Global.JetStandIn
                     Return "(CASE WHEN " & Found & ">0 THEN " & Found & "+(" & A(0) & ")-1 ELSE 0 END)"
                 Case "CSTR" : Return "CAST(" & A(0) & " AS TEXT)"
                 Case "CINT", "CLNG" : Return "CAST(round(" & A(0) & ") AS INTEGER)"
-                Case "CDBL", "CSNG" : Return "CAST(" & A(0) & " AS REAL)"
+                Case "CDBL" : Return "CAST(" & A(0) & " AS REAL)"
                 Case "CCUR" : Return "round(CAST(" & A(0) & " AS REAL),4)"
-                Case "CBOOL" : Return "(CASE WHEN " & A(0) & " THEN -1 ELSE 0 END)"
                 Case "VAL" : Return "CAST(trim(" & A(0) & ") AS REAL)"
                 Case "CDATE" : Return "jet_cdate(" & A(0) & ")"
-                Case "DATEVALUE" : Return "(substr(jet_cdate(" & A(0) & "),1,10)||' 00:00:00')"
                 Case "YEAR" : Return "CAST(strftime('%Y'," & D & ") AS INTEGER)"
                 Case "MONTH" : Return "CAST(strftime('%m'," & D & ") AS INTEGER)"
                 Case "DAY" : Return "CAST(strftime('%d'," & D & ") AS INTEGER)"
-                Case "HOUR" : Return "CAST(strftime('%H'," & D & ") AS INTEGER)"
-                Case "MINUTE" : Return "CAST(strftime('%M'," & D & ") AS INTEGER)"
-                Case "SECOND" : Return "CAST(strftime('%S'," & D & ") AS INTEGER)"
-                Case "WEEKDAY" : Return "(CAST(strftime('%w'," & D & ") AS INTEGER)+1)"
                 Case "DATESERIAL"
                     Need(Name, A, 3)
                     Return "datetime(printf('%04d-01-01'," & A(0) & "),printf('%+d months',(" & A(1) & ")-1),printf('%+d days',(" & A(2) & ")-1))"
-                Case "DATEADD"
-                    Need(Name, A, 3)
-                    Dim Unit As String = Nothing, Mult As String = "1"
-                    Select Case Interval(ArgToks(0))
-                        Case "yyyy" : Unit = "years"
-                        Case "q" : Unit = "months" : Mult = "3"
-                        Case "m" : Unit = "months"
-                        Case "d", "y", "w" : Unit = "days"
-                        Case "ww" : Unit = "days" : Mult = "7"
-                        Case "h" : Unit = "hours"
-                        Case "n" : Unit = "minutes"
-                        Case "s" : Unit = "seconds"
-                    End Select
-                    If Unit Is Nothing Then Throw New InvalidOperationException("Invalid procedure call: DateAdd interval.")
-                    Return "datetime(" & D & ",printf('%+d " & Unit & "',(" & A(1) & ")*" & Mult & "))"
-                Case "DATEDIFF"
-                    Need(Name, A, 3)
-                    Dim D1 As String = "jet_cdate(" & A(1) & ")", D2 As String = "jet_cdate(" & A(2) & ")"
-                    Dim Months As String = "((strftime('%Y'," & D2 & ")-strftime('%Y'," & D1 & "))*12+strftime('%m'," & D2 & ")-strftime('%m'," & D1 & "))"
-                    Dim Days As String = "CAST(julianday(date(" & D2 & "))-julianday(date(" & D1 & ")) AS INTEGER)"
-                    Select Case Interval(ArgToks(0))
-                        Case "yyyy" : Return "(strftime('%Y'," & D2 & ")-strftime('%Y'," & D1 & "))"
-                        Case "q" : Return "(" & Months & "/3)"
-                        Case "m" : Return Months
-                        Case "d", "y" : Return Days
-                        Case "w", "ww" : Return "(" & Days & "/7)"
-                    End Select
-                    Throw New InvalidOperationException("Invalid procedure call: DateDiff interval.")
                 Case "FORMAT" : Return "jet_format(" & A(0) & "," & If(A.Count > 1, A(1), "''") & ")"
                 Case "NOW" : Return "strftime('%Y-%m-%d %H:%M:%S','now','localtime')"
                 Case "DATE" : Return "strftime('%Y-%m-%d 00:00:00','now','localtime')"
                 Case "ISNULL" : Return "(CASE WHEN (" & A(0) & ") IS NULL THEN -1 ELSE 0 END)"
-                Case "INT" : Return "(CAST(" & A(0) & " AS INTEGER)-(CAST(" & A(0) & " AS INTEGER)>" & A(0) & "))"
-                Case "FIX" : Return "CAST(" & A(0) & " AS INTEGER)"
-                Case "CHR" : Return "char(" & A(0) & ")"
-                Case "ASC" : Return "unicode(" & A(0) & ")"
-                Case "STR" : Return "(CASE WHEN " & A(0) & ">=0 THEN ' ' ELSE '' END||" & A(0) & ")"
-                Case "SPACE" : Return "printf('%*s'," & A(0) & ",'')"
                 Case "FIRST" : Return "jet_first(" & A(0) & ")"
                 Case "LAST" : Return "jet_last(" & A(0) & ")"
-                Case "SWITCH"
-                    Dim Sb As New StringBuilder("(CASE")
-                    For J As Integer = 0 To A.Count - 2 Step 2
-                        Sb.Append(" WHEN ").Append(A(J)).Append(" THEN ").Append(A(J + 1))
-                    Next
-                    Return Sb.Append(" END)").ToString
             End Select
             Return Name & "(" & String.Join(",", A) & ")"
         End Function
@@ -811,14 +745,6 @@ Namespace Global.JetStandIn
         Private Shared Sub Need(ByVal Name As String, ByVal A As List(Of String), ByVal Count As Integer)
             If A.Count <> Count Then Throw New InvalidOperationException("Wrong number of arguments used with function in query expression '" & Name & "'.")
         End Sub
-
-        Private Shared Function Interval(ByVal Arg As List(Of Tok)) As String
-            Dim T As Tok = Arg.Find(Function(X) X.Kind <> K.Space)
-            If T Is Nothing Then Return ""
-            Dim S As String = T.Src.Trim
-            If S.Length >= 2 AndAlso (S(0) = "'"c OrElse S(0) = """"c) Then S = S.Substring(1, S.Length - 2)
-            Return S.ToLowerInvariant
-        End Function
 
         ''' <summary>
         ''' a &amp; b joins text with Null as empty; + next to a string literal joins text with
