@@ -42,6 +42,9 @@ Public Class clsTableBuilderUpdate
         End If
         Return LValue
     End Function
+    Public Sub NoLiteral(ByRef Name As String, ByRef Value As String)
+        Add(Name, Value, "")
+    End Sub
     Public Sub StringLiteral(ByRef Name As String, ByRef Value As String)
         Add(Name, Value, "'")
     End Sub

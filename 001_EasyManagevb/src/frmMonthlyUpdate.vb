@@ -139,9 +139,9 @@ Public Class frmMonthlyUpdate
             'Update tenant records
             Builder = New clsTableBuilderUpdate
             conditions = New clsTableBuilderWhere
-            Builder.NumberLiteral("PastDue", "PastDue+Rent")
-            conditions.NumberLiteral("MovedOut", "Null", " is ")
-            conditions.NumberLiteral("TenantLast_1", "Null", " is not ")
+            Builder.NoLiteral("PastDue", "PastDue+Rent")
+            conditions.NoLiteral("MovedOut", "Null", " is ")
+            conditions.NoLiteral("TenantLast_1", "Null", " is not ")
             sCmdText = Builder.ToString("tblTenants") & conditions.ToString
             Builder = Nothing
             conditions = Nothing
@@ -150,12 +150,12 @@ Public Class frmMonthlyUpdate
             Builder = New clsTableBuilderUpdate
             conditions = New clsTableBuilderWhere
 
-            Builder.NumberLiteral("PastDue", "PastDue+LateFee")
+            Builder.NoLiteral("PastDue", "PastDue+LateFee")
             ' Only tenants who already owe something get a late fee.
             conditions.NumberLiteral("PastDue", "0", ">")
-            conditions.NumberLiteral("LateFee", "Null", " is not ")
-            conditions.NumberLiteral("MovedOut", "Null", " is ")
-            conditions.NumberLiteral("TenantLast_1", "Null", " is not ")
+            conditions.NoLiteral("LateFee", "Null", " is not ")
+            conditions.NoLiteral("MovedOut", "Null", " is ")
+            conditions.NoLiteral("TenantLast_1", "Null", " is not ")
             sCmdText = Builder.ToString("tblTenants") & conditions.ToString
             Builder = Nothing
             conditions = Nothing
