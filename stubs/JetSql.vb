@@ -30,6 +30,21 @@ Namespace Global.JetStandIn
             RegisterFunctions()
             Sqlite = New SqliteConnection("Data Source=" & FilePath & ";Version=3;")
             Sqlite.Open()
+            Try
+                ReadNames()
+            Catch
+                Sqlite.Close()
+                Throw
+            End Try
+            SyncLock OpenCounts
+                Dim n As Integer = 0
+                OpenCounts.TryGetValue(FileKey(FilePath), n)
+                OpenCounts(FileKey(FilePath)) = n + 1
+            End SyncLock
+        End Sub
+
+        ''' <summary>The tables, and the saved queries of MSysQueries.</summary>
+        Private Sub ReadNames()
             Using cmd As SqliteCommand = Sqlite.CreateCommand()
                 cmd.CommandText = "SELECT name FROM sqlite_master WHERE type IN ('table','view')"
                 Using r As SqliteDataReader = cmd.ExecuteReader()
@@ -46,11 +61,6 @@ Namespace Global.JetStandIn
                     End Using
                 End If
             End Using
-            SyncLock OpenCounts
-                Dim n As Integer = 0
-                OpenCounts.TryGetValue(FileKey(FilePath), n)
-                OpenCounts(FileKey(FilePath)) = n + 1
-            End SyncLock
         End Sub
 
         Public Sub Close()
@@ -256,7 +266,7 @@ Namespace Global.JetStandIn
     ''' <summary>Access SQL to SQLite SQL, for one statement.</summary>
     Friend Class JetSql
 
-        ''' <summary>A value the translated text takes: a PARAMETERS name or a positional ?.</summary>
+        ''' <summary>A value the translated text takes: a PARAMETERS name, a ? or an @name.</summary>
         Friend Class ParamRef
             Public Name As String
             Public JetType As String
@@ -545,7 +555,7 @@ Namespace Global.JetStandIn
         ''' <summary>
         ''' TRANSFORM agg(x) SELECT rows... FROM ... GROUP BY rows PIVOT p [IN (v1, v2 ...)]
         ''' becomes SELECT rows..., agg(IIf(p=v1,x,Null)) AS [v1], ... FROM ... GROUP BY rows,
-        ''' ordered by the row headings.
+        ''' ordered by the row headings. The IN list is needed.
         ''' </summary>
         Private Shared Function Crosstab(ByVal Toks As List(Of Tok)) As List(Of Tok)
             Dim First As Integer = NextSig(Toks, 0)
@@ -563,17 +573,12 @@ Namespace Global.JetStandIn
             Dim Rest As List(Of Tok) = Toks.GetRange(FromAt, PivAt - FromAt)
             Dim PivotToks As List(Of Tok) = Toks.GetRange(PivAt + 1, Toks.Count - PivAt - 1)
             Dim InAt As Integer = PivotToks.FindIndex(Function(T) IsWord(T, "IN"))
-            Dim PivotExpr As String
+            If InAt < 0 Then Throw New InvalidOperationException("This crosstab needs its column headings: PIVOT ... IN (...).")
+            Dim PivotExpr As String = Source(PivotToks.GetRange(0, InAt)).Trim
             Dim Values As New List(Of String)
-            If InAt >= 0 Then
-                PivotExpr = Source(PivotToks.GetRange(0, InAt)).Trim
-                Dim G As Integer = NextSig(PivotToks, InAt + 1)
-                For Each Part As List(Of Tok) In SplitCommas(PivotToks(G).Children)
-                    Values.Add(Source(Part).Trim)
-                Next
-            Else
-                Throw New InvalidOperationException("This crosstab needs its column headings: PIVOT ... IN (...).")
-            End If
+            For Each Part As List(Of Tok) In SplitCommas(PivotToks(NextSig(PivotToks, InAt + 1)).Children)
+                Values.Add(Source(Part).Trim)
+            Next
             Dim Sb As New StringBuilder(SelectPart)
             For Each V As String In Values
                 Dim Label As String = V
