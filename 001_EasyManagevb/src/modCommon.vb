@@ -518,4 +518,67 @@ L0:
         ClickedFunctionText = lbl.Text.Substring(3).Replace("&&", "&")
     End Sub
 
+    Function TryAgainDate(ByVal flgEmptyOK As Boolean, ByVal ucDate As ucDateGetter.ucDateGetter) As Boolean
+        'check the date of a date control: empty only if flgEmptyOK
+        'return TRUE if bad (the user was told and the focus is back on the date)
+        Dim sMessage As String = ""
+
+        If ucDate.strDate.Length = 0 Then
+            If flgEmptyOK Then Return False
+            sMessage = "Date is missing"
+        ElseIf Not IsDate(ucDate.strDate) Then
+            sMessage = "Not a valid date"
+        End If
+
+        If sMessage.Length = 0 Then Return False
+        MsgBox("Error: " & sMessage & ". Try again.", MsgBoxStyle.Critical, ucDate.strDate)
+        ucDate.Refocus()
+        Return True
+    End Function
+
+    Function TryAgainDateBuf(ByVal flgEmptyOK As Boolean, ByVal ParamArray ucDates() As ucDateGetter.ucDateGetter) As Boolean
+        'check each date control in turn, stop at the first bad one
+        'return TRUE if bad
+
+        For Each ucDate As ucDateGetter.ucDateGetter In ucDates
+            If TryAgainDate(flgEmptyOK, ucDate) Then Return True
+        Next
+        Return False
+    End Function
+
+    Function TryAgainAmount(ByVal flgEmptyOK As Boolean, ByVal txt As TextBox) As Boolean
+        'check the amount in a text box: empty only if flgEmptyOK
+        'return TRUE if bad (the user was told and the focus is back on the amount)
+        Dim sMessage As String = ""
+
+        If txt.Text.Length = 0 Then
+            If flgEmptyOK Then Return False
+            sMessage = "Amount is missing"
+        ElseIf Not IsNumeric(txt.Text) Then
+            sMessage = "Not a valid amount"
+        End If
+
+        If sMessage.Length = 0 Then Return False
+        MsgBox("Error: " & sMessage & ". Try again.", MsgBoxStyle.Critical, txt.Text)
+        txt.SelectionStart = 0
+        txt.SelectionLength = txt.Text.Length
+        txt.Focus()
+        Return True
+    End Function
+
+    Function TryAgainAmountBuf(ByVal flgEmptyOK As Boolean, ByVal ParamArray txts() As TextBox) As Boolean
+        'check each amount text box in turn, stop at the first bad one
+        'return TRUE if bad
+
+        For Each txt As TextBox In txts
+            If TryAgainAmount(flgEmptyOK, txt) Then Return True
+        Next
+        Return False
+    End Function
+
+    Sub Upperize(ByVal e As KeyPressEventArgs)
+        'make the typed character a capital (KeyPress handlers)
+        e.KeyChar = Char.ToUpper(e.KeyChar)
+    End Sub
+
 End Module
