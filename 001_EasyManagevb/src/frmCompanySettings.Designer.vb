@@ -68,6 +68,7 @@ Partial Class frmCompanySettings
         'txtCompanyName
         '
         Me.txtCompanyName.Location = New System.Drawing.Point(152, 16)
+        Me.txtCompanyName.MaxLength = 50
         Me.txtCompanyName.Name = "txtCompanyName"
         Me.txtCompanyName.Size = New System.Drawing.Size(256, 22)
         Me.txtCompanyName.TabIndex = 0
@@ -85,6 +86,7 @@ Partial Class frmCompanySettings
         'txtAddress_1
         '
         Me.txtAddress_1.Location = New System.Drawing.Point(152, 48)
+        Me.txtAddress_1.MaxLength = 50
         Me.txtAddress_1.Name = "txtAddress_1"
         Me.txtAddress_1.Size = New System.Drawing.Size(256, 22)
         Me.txtAddress_1.TabIndex = 1
@@ -102,6 +104,7 @@ Partial Class frmCompanySettings
         'txtAddress_2
         '
         Me.txtAddress_2.Location = New System.Drawing.Point(152, 80)
+        Me.txtAddress_2.MaxLength = 50
         Me.txtAddress_2.Name = "txtAddress_2"
         Me.txtAddress_2.Size = New System.Drawing.Size(256, 22)
         Me.txtAddress_2.TabIndex = 2
@@ -119,6 +122,7 @@ Partial Class frmCompanySettings
         'txtCity
         '
         Me.txtCity.Location = New System.Drawing.Point(152, 112)
+        Me.txtCity.MaxLength = 25
         Me.txtCity.Name = "txtCity"
         Me.txtCity.Size = New System.Drawing.Size(160, 22)
         Me.txtCity.TabIndex = 3
@@ -136,6 +140,7 @@ Partial Class frmCompanySettings
         'txtState
         '
         Me.txtState.Location = New System.Drawing.Point(152, 144)
+        Me.txtState.MaxLength = 2
         Me.txtState.Name = "txtState"
         Me.txtState.Size = New System.Drawing.Size(48, 22)
         Me.txtState.TabIndex = 4
@@ -153,6 +158,7 @@ Partial Class frmCompanySettings
         'txtZip
         '
         Me.txtZip.Location = New System.Drawing.Point(152, 176)
+        Me.txtZip.MaxLength = 10
         Me.txtZip.Name = "txtZip"
         Me.txtZip.Size = New System.Drawing.Size(96, 22)
         Me.txtZip.TabIndex = 5
@@ -170,6 +176,7 @@ Partial Class frmCompanySettings
         'txtPhone
         '
         Me.txtPhone.Location = New System.Drawing.Point(152, 208)
+        Me.txtPhone.MaxLength = 20
         Me.txtPhone.Name = "txtPhone"
         Me.txtPhone.Size = New System.Drawing.Size(160, 22)
         Me.txtPhone.TabIndex = 6
