@@ -70,7 +70,7 @@ Public Class frmMain
         End If
         DbPath = DbDir
         Dim lidrExist As String
-        lidrExist = Directory.Exists(DbDir)
+        lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
         If Not CBool(lidrExist) Then
             DbPath = "C:\EasyManage\database\"
             OleDbOpen()
@@ -104,7 +104,7 @@ Public Class frmMain
 
 
         End If
-        If Not File.Exists(DbDir & DbName) Then
+        If Not File.Exists(Path.GetFullPath(DbDir & DbName)) Then
             FileCopy("C:\EasyManage\database\" & DbName, DbDir & DbName)
 
             SettingPut("LocateFilename", DbDir)
@@ -112,7 +112,7 @@ Public Class frmMain
 
             DbPath = lidr
         Else
-            lidrExist = Directory.Exists(DbDir)
+            lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
             If Not CBool(lidrExist) Then
                 DbPath = "C:\EasyManage\database\"
                 DbDir = DbPath
@@ -177,7 +177,7 @@ ReAttach:
 
     Private Sub CheckWord()
 
-        If Not File.Exists("c:\export.mdb") Then
+        If Not File.Exists(Path.GetFullPath("c:\export.mdb")) Then
             Exit Sub
         End If
 
