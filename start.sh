@@ -2,7 +2,8 @@
 # Starts a program under Mono from the run folder run/, which stands in for the Windows drive:
 # the code's fixed paths (C:\EasyManage\database\, C:\EasyManage\Notices\, C:\EM) are found there as
 # run/C:/EasyManage/... under MONO_IOMAP=all. The first start lays the folder out from what ships
-# with the code: the database made from its schema, Export.mdb, the notice templates.
+# with the code: the database made from its schema, the Export.mdb template, the notice templates.
+# Windows finds C:\EasyManage\Database\ and c:\ whatever their case; links in the run folder do here.
 #   ./start.sh easymanage      EasyManage
 #   ./start.sh transfer        TransferOldData
 set -e
@@ -10,9 +11,10 @@ root=$(cd "$(dirname "$0")" && pwd)
 run="$root/run"
 shipped="$root/001_EasyManagevb"
 mkdir -p "$run/C:/EasyManage/database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
-for db in EasyManage6 Export; do
-  [ -f "$run/C:/EasyManage/database/$db.mdb" ] || sqlite3 "$run/C:/EasyManage/database/$db.mdb" < "$shipped/database/$db.sql"
-done
+[ -f "$run/C:/EasyManage/database/EasyManage6.mdb" ] || sqlite3 "$run/C:/EasyManage/database/EasyManage6.mdb" < "$shipped/database/EasyManage6.sql"
+[ -f "$run/C:/EasyManage/Export.mdb" ] || sqlite3 "$run/C:/EasyManage/Export.mdb" < "$shipped/database/Export.sql"
+ln -sfn database "$run/C:/EasyManage/Database"
+ln -sfn C: "$run/c:"
 cp -n "$shipped/Notices/"* "$run/C:/EasyManage/Notices/"
 case "${1:-easymanage}" in
   transfer) project=002_TransferOldData/src/TransferOldData.vbproj exe=002_TransferOldData/src/bin/Debug/net48/TransferOldData.exe ;;

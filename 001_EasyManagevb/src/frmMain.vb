@@ -66,7 +66,7 @@ Public Class frmMain
         If lidr.Length = 0 Then
             DbDir = "C:\EasyManage\database\"
         Else
-            DbDir = lidr
+            DbDir = lidr & conFolderDatabase
         End If
         DbPath = DbDir
         Dim lidrExist As String
@@ -107,10 +107,10 @@ Public Class frmMain
         If Not File.Exists(Path.GetFullPath(DbDir & DbName)) Then
             FileCopy("C:\EasyManage\database\" & DbName, DbDir & DbName)
 
-            SettingPut("LocateFilename", DbDir)
+            SettingPut("LocateFilename", DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
 
 
-            DbPath = lidr
+            DbPath = DbDir
         Else
             lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
             If Not CBool(lidrExist) Then

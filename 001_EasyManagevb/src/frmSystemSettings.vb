@@ -183,7 +183,7 @@ Default1:
         End If
 
         dbPath = Path.GetDirectoryName(boxCurrentDatabase.Text)
-        SettingPut("LocateFilename", dbPath & "\")
+        SettingPut("LocateFilename", Path.GetDirectoryName(dbPath) & "\")
         dbPath = dbPath & "\"
 
         MsgBox("Changed location path")

@@ -15,7 +15,7 @@ Public Module TestDb
         Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/database"))
         Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/Notices"))
         Exec(Path.Combine(Root, "C:/EasyManage/database/EasyManage6.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/EasyManage6.sql")))
-        Exec(Path.Combine(Root, "C:/EasyManage/database/Export.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/Export.sql")))
+        Exec(Path.Combine(Root, "C:/EasyManage/Export.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/Export.sql")))
         For Each Notice As String In Directory.GetFiles(Path.Combine(Shipped, "Notices"))
             File.Copy(Notice, Path.Combine(Root, "C:/EasyManage/Notices", Path.GetFileName(Notice)))
         Next
