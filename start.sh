@@ -15,12 +15,16 @@ mkdir -p "$run/C:/EasyManage/database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
 [ -f "$run/C:/EasyManage/Export.mdb" ] || sqlite3 "$run/C:/EasyManage/Export.mdb" < "$shipped/database/Export.sql"
 ln -sfn database "$run/C:/EasyManage/Database"
 ln -sfn C: "$run/c:"
+ln -sfn .. "$run/C:/EasyManage/C:"
 cp -n "$shipped/Notices/"* "$run/C:/EasyManage/Notices/"
 case "${1:-easymanage}" in
-  transfer) project=002_TransferOldData/src/TransferOldData.vbproj exe=002_TransferOldData/src/bin/Debug/net48/TransferOldData.exe ;;
-  *)        project=001_EasyManagevb/src/EasyManagevb.vbproj exe=001_EasyManagevb/src/bin/Debug/net48/EasyManagevb.exe ;;
+  transfer) project=002_TransferOldData/src/TransferOldData.vbproj exe=002_TransferOldData/src/bin/Debug/net48/TransferOldData.exe
+            # It runs from the program folder C:\EasyManage, as installed, whose Database\ it fills;
+            # there C:\EM and C:\CopyErrors.txt are found through the link C: -> .. (the drive).
+            cwd="$run/C:/EasyManage" ;;
+  *)        project=001_EasyManagevb/src/EasyManagevb.vbproj exe=001_EasyManagevb/src/bin/Debug/net48/EasyManagevb.exe cwd="$run" ;;
 esac
 [ -f "$root/$exe" ] || dotnet build "$root/$project" >/dev/null
 export MONO_IOMAP=all PATH="$root/stubs:$PATH"
-cd "$run"
+cd "$cwd"
 exec mono "$root/$exe"

@@ -24,7 +24,7 @@ Namespace Global.System.Data.Odbc
             DefaultDir = Nothing
             For Each Part As String In ConnectionString.Split(";"c)
                 Dim Pair() As String = Part.Split(New Char() {"="c}, 2)
-                If Pair.Length = 2 AndAlso Pair(0).Trim.ToLower = "defaultdir" Then DefaultDir = Pair(1).Trim
+                If Pair.Length = 2 AndAlso Pair(0).Trim.ToLower = "defaultdir" Then DefaultDir = Path.GetFullPath(Pair(1).Trim)
             Next
             If DefaultDir Is Nothing OrElse Not Directory.Exists(DefaultDir) Then
                 Throw New OdbcException("Invalid DefaultDir: " & DefaultDir)
