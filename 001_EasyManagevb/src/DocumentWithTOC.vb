@@ -14,10 +14,13 @@ Public Class DocumentWithTOC
 
     Public Sub New()
         ' Prints on the printer chosen in System Settings; none chosen or conDefaultPrinter is the
-        ' system's default printer.
+        ' system's default printer, and so is a chosen printer no longer installed, as System
+        ' Settings shows it.
         Dim PrinterName As String = SettingGet(conKeyPrinter)
         If PrinterName.Length > 0 And PrinterName <> conDefaultPrinter Then
-            PrinterSettings.PrinterName = PrinterName
+            For Each Installed As String In PrinterSettings.InstalledPrinters
+                If Installed = PrinterName Then PrinterSettings.PrinterName = PrinterName
+            Next
         End If
     End Sub
 
