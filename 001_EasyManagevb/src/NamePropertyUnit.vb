@@ -37,9 +37,9 @@ Namespace Global.NamePropertyUnit
             Dim Order As New clsTableBuilderOrderBy
             Dim dr As OleDbDataReader
 
-            If MovedStatus <> 1 Then sb.Append(SelectTenants(conTableTenants, ""))
+            If MovedStatus <> 1 Then sb.Append(SelectTenants(conTableTenants))
             If MovedStatus = 2 Then sb.Append(" Union All ")
-            If MovedStatus <> 0 Then sb.Append(SelectTenants(conTableMovedOut, "2"))
+            If MovedStatus <> 0 Then sb.Append(SelectTenants(conTableMovedOut))
             Order.AddField(conFieldProperty)
             Order.AddField(conFieldUnit)
             Order.AddField(conFieldTenantLast_1)
@@ -65,10 +65,10 @@ Namespace Global.NamePropertyUnit
         End Sub
 
         ''' <summary>
-        ''' Select of one table with the filled search boxes as parameters; Suffix keeps the
-        ''' parameter names of the second half of a Union apart.
+        ''' Select of one table with the filled search boxes as parameters, added in the order of
+        ''' their placeholders.
         ''' </summary>
-        Private Function SelectTenants(ByVal Table As String, ByVal Suffix As String) As String
+        Private Function SelectTenants(ByVal Table As String) As String
             Dim SelectFrom As New clsTableBuilderSelect
             Dim Where As New clsTableBuilderWhere
 
@@ -79,16 +79,16 @@ Namespace Global.NamePropertyUnit
             SelectFrom.AddField(conFieldMovedIn)
             SelectFrom.AddField(conFieldMovedOut)
             If txtTenant.Text.Trim.Length > 0 Then
-                Where.NoLiteral(conFieldTenantLast_1, "pTenant" & Suffix, conDbLike)
-                AddParam("pTenant" & Suffix, LikeWildBoth(txtTenant.Text.Trim))
+                Where.NoLiteral(conFieldTenantLast_1, "?", conDbLike)
+                AddParam("pTenant", LikeWildBoth(txtTenant.Text.Trim))
             End If
             If txtProperty.Text.Trim.Length > 0 Then
-                Where.NoLiteral(conFieldProperty, "pProperty" & Suffix, conDbLike)
-                AddParam("pProperty" & Suffix, LikeWildRight(txtProperty.Text.Trim))
+                Where.NoLiteral(conFieldProperty, "?", conDbLike)
+                AddParam("pProperty", LikeWildRight(txtProperty.Text.Trim))
             End If
             If txtUnit.Text.Trim.Length > 0 Then
-                Where.NoLiteral(conFieldUnit, "pUnit" & Suffix, conDbLike)
-                AddParam("pUnit" & Suffix, LikeWildRight(txtUnit.Text.Trim))
+                Where.NoLiteral(conFieldUnit, "?", conDbLike)
+                AddParam("pUnit", LikeWildRight(txtUnit.Text.Trim))
             End If
             Return SelectFrom.ToString(Table) & Where.ToString
         End Function

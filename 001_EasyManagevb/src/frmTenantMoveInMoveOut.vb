@@ -122,8 +122,8 @@ Public Class frmTenantMoveInMoveOut
     Private Function WhereParamPropertyUnit() As String
         Dim Where As New clsTableBuilderWhere
 
-        Where.NoLiteral(conFieldProperty, "pProperty", conConditionEqual)
-        Where.NoLiteral(conFieldUnit, "pUnit", conConditionEqual)
+        Where.NoLiteral(conFieldProperty, "?", conConditionEqual)
+        Where.NoLiteral(conFieldUnit, "?", conConditionEqual)
         AddParameter("pProperty", cboProperty.Text)
         AddParameter("pUnit", cboUnit.Text)
         Return Where.ToString
@@ -178,7 +178,7 @@ Public Class frmTenantMoveInMoveOut
 
         SelectFrom = New clsTableBuilderSelect
         SelectFrom.AddField(conDbAll)
-        Where.NoLiteral(conFieldID, "pID", conConditionEqual)
+        Where.NoLiteral(conFieldID, "?", conConditionEqual)
         AddParameter("pID", TenantID.ToString)
         DbCmd.CommandText = SelectFrom.ToString(conTableTenants) & Where.ToString
         dr = DbCmd.ExecuteReader
