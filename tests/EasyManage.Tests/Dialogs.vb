@@ -29,26 +29,26 @@ Public Class Dialogs
     End Function
 
     Private Sub Ticker_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Ticker.Tick
-        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList
-            If Seen.Contains(Open) OrElse Not Open.Visible Then Continue For
-            Seen.Add(Open)
-            If Open.GetType.Name = "MessageBoxForm" Then
-                Dim Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
-                Messages.Add(CStr(Open.GetType.GetField("msgbox_text", Flags).GetValue(Open)))
-                Dim Buttons() As Button = CType(Open.GetType.GetField("buttons", Flags).GetValue(Open), Button())
-                Dim Pick As Button = Buttons(0)
-                If Answers.Count > 0 Then
-                    Dim Wanted As String = Answers.Dequeue
-                    Pick = Buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Wanted)
-                End If
-                Open.BeginInvoke(New Action(AddressOf Pick.PerformClick))
-            ElseIf Actions.Count > 0 Then
-                ' Posted, not run here: a timer does not tick again while its own Tick runs, and the
-                ' action may open windows of its own.
-                Dim Act As Action(Of Form) = Actions.Dequeue
-                Open.BeginInvoke(New Action(Sub() Act(Open)))
+        ' Only the window on top: the one that the user would see and answer.
+        Dim Open As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
+        If Open Is Nothing OrElse Seen.Contains(Open) Then Exit Sub
+        Seen.Add(Open)
+        If Open.GetType.Name = "MessageBoxForm" Then
+            Dim Flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+            Messages.Add(CStr(Open.GetType.GetField("msgbox_text", Flags).GetValue(Open)))
+            Dim Buttons() As Button = CType(Open.GetType.GetField("buttons", Flags).GetValue(Open), Button())
+            Dim Pick As Button = Buttons(0)
+            If Answers.Count > 0 Then
+                Dim Wanted As String = Answers.Dequeue
+                Pick = Buttons.First(Function(b) b IsNot Nothing AndAlso b.Text.Replace("&", "") = Wanted)
             End If
-        Next
+            Open.BeginInvoke(New Action(AddressOf Pick.PerformClick))
+        ElseIf Actions.Count > 0 Then
+            ' Posted, not run here: a timer does not tick again while its own Tick runs, and the
+            ' action may open windows of its own.
+            Dim Act As Action(Of Form) = Actions.Dequeue
+            Open.BeginInvoke(New Action(Sub() Act(Open)))
+        End If
     End Sub
 
     ' Finds a control of a form by its name, wherever it sits.
