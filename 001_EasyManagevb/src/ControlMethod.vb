@@ -18,8 +18,13 @@ Public Class ControlMethod
 
         ' The report's handlers draw every page once, adding the contents entries as they go.
         Document.DefaultPageSettings.Landscape = LandscapeFlag
-        Document.PrintController = New PreviewPrintController
+        Dim Controller As New PreviewPrintController
+        Document.PrintController = Controller
         Document.Print()
+        ' The pages shown are the document's own (DocumentWithTOC.Pages); the controller's are blank.
+        For Each Blank As PreviewPageInfo In Controller.GetPreviewPageInfo
+            Blank.Image.Dispose()
+        Next
 
         For Each Entry As TableOfContentsEntry In Document.TableOfContents
             lstContents.Items.Add(Entry)
