@@ -370,6 +370,7 @@ Public Class frmTenantFunctions
     ''' </summary>
     Private Sub LoadRents()
         Dim strSQL As String
+        Dim pMovedIn As New OleDbParameter
 
         ds.Clear()
         DbCmd.Parameters.Clear()
@@ -378,12 +379,18 @@ Public Class frmTenantFunctions
         AddParameter("pProperty", strProperty)
         AddParameter("pUnit", strUnit)
         If strMovedIn.Length > 0 Then
+            ' A date value, so that it compares as a date.
             strSQL &= " And PaidDate>=?"
-            AddParameter("pMovedIn", strMovedIn)
+            pMovedIn.ParameterName = "pMovedIn"
+            pMovedIn.Value = CDate(strMovedIn)
+            DbCmd.Parameters.Add(pMovedIn)
         End If
         DbCmd.CommandText = strSQL & " Order By PaidDate Desc, ID Desc"
         da.Fill(ds, conTableName)
         DbCmd.Parameters.Clear()
+        ' Mono's read-only DataGrid shows no rows that come after its binding, so it is bound anew.
+        DataGrid1.DataSource = Nothing
+        DataGrid1.DataSource = ds.Tables(0)
 
         SelectedIdx = -1
         SelectedID = -1
