@@ -60,7 +60,6 @@ Public Class frmTenantFunctions
             'moved out: details as stored, only the comments and note are edited
             pnlRent.Visible = False
             ClientSize = New Size(ClientSize.Width, pnlRent.Top)
-            SetReadOnly()
         End If
 
         LoadDisplay()
@@ -231,6 +230,8 @@ Public Class frmTenantFunctions
 
         lblPropertyUnit.Text = strProperty & ": " & strUnit
         pnlDetails.Enabled = True
+        ' After Enabled, which gives the date controls their editable colour back.
+        If Not flgTenantFunctions Then SetReadOnly()
         btnCommentsNotes.Visible = Not flgTenantFunctions
 
         If flgTenantFunctions Then
