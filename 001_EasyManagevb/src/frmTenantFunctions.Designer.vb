@@ -897,6 +897,7 @@ Partial Class frmTenantFunctions
         '
         'txtNote
         '
+        Me.txtNote.AcceptsReturn = True
         Me.txtNote.Location = New System.Drawing.Point(536, 240)
         Me.txtNote.MaxLength = 32000
         Me.txtNote.Multiline = True

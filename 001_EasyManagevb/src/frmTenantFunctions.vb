@@ -24,6 +24,7 @@ Public Class frmTenantFunctions
     Private flgDelete As Boolean = False
     Private SelectedIdx As Integer = -1
     Private SelectedID As Integer = -1
+    Private ModifyID As Integer = -1
 
     ''' <summary>
     ''' Tenant ID of each lstDisplay item, in the same order.
@@ -473,7 +474,7 @@ Public Class frmTenantFunctions
         btnSaveRent.Visible = False
         Cursor = Cursors.WaitCursor
 
-        If flgDelete Then DeleteRent()
+        If flgDelete Then DeleteRent(ModifyID)
 
         PaidFor = CInt(txtMonth.Text).ToString & txtYear.Text
         PaidForDate = Format(DateSerial(CInt(txtYear.Text), CInt(txtMonth.Text), 1), strFmtDate)
@@ -538,16 +539,16 @@ Public Class frmTenantFunctions
         If Not RentInputAllowed() Then Exit Sub
         If Not AreYouSureDelete("Rent Payment") Then Exit Sub
 
-        DeleteRent()
+        DeleteRent(SelectedID)
         LoadRents()
     End Sub
 
-    Private Sub DeleteRent()
-        Dim r As DataRow = dt.Rows.Find(SelectedID)
+    Private Sub DeleteRent(ByVal RentID As Integer)
+        Dim r As DataRow = dt.Rows.Find(RentID)
 
         DbCmd.Parameters.Clear()
         DbCmd.CommandText = "Delete from " & conTableName & " where ID=?"
-        AddParameter("pID", CStr(SelectedID))
+        AddParameter("pID", CStr(RentID))
         DbCmd.ExecuteNonQuery()
         DbCmd.Parameters.Clear()
 
@@ -559,6 +560,7 @@ Public Class frmTenantFunctions
 
     Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
         LoadFromRow()
+        ModifyID = SelectedID
         flgDelete = True
     End Sub
 
