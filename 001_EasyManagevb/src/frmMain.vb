@@ -66,11 +66,11 @@ Public Class frmMain
         If lidr.Length = 0 Then
             DbDir = "C:\EasyManage\database\"
         Else
-            DbDir = lidr
+            DbDir = lidr & conFolderDatabase
         End If
         DbPath = DbDir
         Dim lidrExist As String
-        lidrExist = Directory.Exists(DbDir)
+        lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
         If Not CBool(lidrExist) Then
             DbPath = "C:\EasyManage\database\"
             OleDbOpen()
@@ -104,15 +104,15 @@ Public Class frmMain
 
 
         End If
-        If Not File.Exists(DbDir & DbName) Then
+        If Not File.Exists(Path.GetFullPath(DbDir & DbName)) Then
             FileCopy("C:\EasyManage\database\" & DbName, DbDir & DbName)
 
-            SettingPut("LocateFilename", DbDir)
+            SettingPut("LocateFilename", DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
 
 
-            DbPath = lidr
+            DbPath = DbDir
         Else
-            lidrExist = Directory.Exists(DbDir)
+            lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
             If Not CBool(lidrExist) Then
                 DbPath = "C:\EasyManage\database\"
                 DbDir = DbPath
@@ -177,7 +177,7 @@ ReAttach:
 
     Private Sub CheckWord()
 
-        If Not File.Exists("c:\export.mdb") Then
+        If Not File.Exists(Path.GetFullPath("c:\export.mdb")) Then
             Exit Sub
         End If
 
