@@ -233,6 +233,24 @@ L0:
 
     End Function
 
+    Function ChklstInParam(ByRef chlst As CheckedListBox) As String
+        'as ChklstInOp, but each SELECTED item goes to DbCmd as a parameter
+        'and the text returned holds only the markers: "(?,?)"
+
+        Dim iii As Int16
+        Dim Ccc As New clsCommaDelimited
+
+        With chlst
+            For iii = 0 To .CheckedItems.Count - 1
+                Ccc.AddField("?")
+                AddParameter(conParamProperty & iii, .Items(.CheckedIndices(iii)))
+            Next
+        End With
+
+        Return "(" & Ccc.ToString & ")"
+
+    End Function
+
     Sub SetClearChecks(ByVal bool As Boolean, ByRef chklst As CheckedListBox, ByRef pnl As Panel)
 
         Dim iii As Int16
