@@ -28,8 +28,8 @@ Public Class frmReportRent
         ToolTip1.SetToolTip(btnPreview, conTtPreview)
         ToolTip1.SetToolTip(btnSelectAll, conTtSelectAll)
         ToolTip1.SetToolTip(btnDeSelectAll, conTtDeSelectAll)
-        ToolTip1.SetToolTip(ucDateFrom, conTtEnterDate)
-        ToolTip1.SetToolTip(ucDateTo, conTtEnterDate)
+        ucDateFrom.SetTT(conTtEnterDate)
+        ucDateTo.SetTT(conTtEnterDate)
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
