@@ -53,7 +53,7 @@ Module modCommon
 
     End Function
 
-    Sub AddParameter(ByRef Name As String, ByVal Value As String)
+    Sub AddParameter(ByRef Name As String, ByVal Value As Object)
         Dim ccc As New OleDb.OleDbParameter
         ccc.ParameterName = Name
         ccc.Value = Value
@@ -230,6 +230,24 @@ L0:
         End With
 
         Return In1.ToString
+
+    End Function
+
+    Function ChklstInParam(ByRef chlst As CheckedListBox) As String
+        'as ChklstInOp, but each SELECTED item goes to DbCmd as a parameter
+        'and the text returned holds only the markers: "(?,?)"
+
+        Dim iii As Int16
+        Dim Ccc As New clsCommaDelimited
+
+        With chlst
+            For iii = 0 To .CheckedItems.Count - 1
+                Ccc.AddField("?")
+                AddParameter(conParamProperty & iii, .Items(.CheckedIndices(iii)))
+            Next
+        End With
+
+        Return "(" & Ccc.ToString & ")"
 
     End Function
 
