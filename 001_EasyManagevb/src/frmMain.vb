@@ -369,7 +369,7 @@ fred:   OleDbClose()
 
         DoButtonLabels(btnExpenses)
         BtnIdx = enBtnIdx.Expenses
-        LoadPanel("1. Enter Expenses", "2. Revise Expenses", "3. Expense Report")
+        LoadPanel("1. Enter Expenses", "2. Revise Expenses", "3. Expense Report", "4. Expense QIF Import")
         Deleg_1 = AddressOf exEnterExpenses
         Deleg_2 = AddressOf exReviseExpenses
         Deleg_3 = AddressOf exExpenseReport
