@@ -177,7 +177,7 @@ ReAttach:
 
     Private Sub CheckWord()
 
-        If Not File.Exists("c:\export.mdb") Then
+        If Dir("c:\export.mdb") = "" Then
             Exit Sub
         End If
 

@@ -32,9 +32,16 @@ Public Class frmReportNoticesWord
     End Sub
     Private Sub ShowWordDocument()
         Dim ob As New Process
+        Dim DocFile As String = NoticesPath & "\" & lstDocfiles.SelectedItem
         ' Opens the file in the application associated with its type; a missing or unassociated
         ' file raises an exception.
-        ob.Start(NoticesPath & "\" & lstDocfiles.SelectedItem)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            ' Mono's Process.Start tries to run a document itself and never hands it on to the
+            ' opener (xdg-open), and maps no Windows path for it, so the opener gets the full path.
+            ob.Start("xdg-open", """" & IO.Path.GetFullPath(DocFile.Replace("\", "/")) & """")
+        Else
+            ob.Start(DocFile)
+        End If
     End Sub
 
     ''' <summary>
