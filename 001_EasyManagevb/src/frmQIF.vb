@@ -71,7 +71,7 @@ Public Class frmQIF
                 r = dt.NewRow
                 r.Item(2) = cmboProperty.Text
                 r.Item(3) = ""
-                r.Item(5) = GetCategoryFrom(cmboCategory.Text & "  ")
+                r.Item(5) = ChosenCategory()
                 r.Item(7) = ""
                 Memo = ""
                 QifCategory = ""
@@ -124,6 +124,11 @@ Public Class frmQIF
         End If
     End Sub
 
+    Private Function ChosenCategory() As String
+        If cmboCategory.Items.Count = 0 Then Return ""
+        Return GetCategoryFrom(cmboCategory.Text)
+    End Function
+
     Private Sub SetSaveVisible()
         btnSave.Visible = dt.Rows.Count > 0 And _
                           cmboProperty.Items.Count > 0 And _
@@ -135,7 +140,7 @@ Public Class frmQIF
 
         For Each r In dt.Rows
             r.Item(2) = cmboProperty.Text
-            r.Item(5) = GetCategoryFrom(cmboCategory.Text & "  ")
+            r.Item(5) = ChosenCategory()
         Next
     End Sub
 
@@ -146,14 +151,14 @@ Public Class frmQIF
     Private Sub DoSave()
         Dim strSQL As String
         Dim r As DataRow
-        Dim i As Integer
         Dim Saved As Integer = 0
 
         btnSave.Visible = False
         Cursor = Cursors.WaitCursor
 
-        For i = dt.Rows.Count - 1 To 0 Step -1
-            r = dt.Rows(i)
+        ' Select hands back the rows in file order as an array of their own, so saved rows can be
+        ' deleted on the way.
+        For Each r In dt.Select()
             If r.Item(0).ToString = conYes Then
                 strSQL = tblLedgerInsert(CStr(r.Item(6)), r.Item(2).ToString, _
                                           r.Item(3).ToString, CDate(r.Item(1)).ToShortDateString, _
@@ -204,6 +209,7 @@ Public Class frmQIF
         Dim r As DataRow = dt.Rows(SelectedIdx)
 
         r.Item(0) = IIf(r.Item(0).ToString = conYes, conNo, conYes)
+        DataGrid1.Refresh()
         pnlModifySave.Visible = False
     End Sub
 
