@@ -16,7 +16,6 @@ mkdir -p "$run/C:/EasyManage/database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
 ln -sfn database "$run/C:/EasyManage/Database"
 ln -sfn C: "$run/c:"
 ln -sfn .. "$run/C:/EasyManage/C:"
-ln -sfn ../Notices "$run/C:/EasyManage/database/Notices"
 cp -n "$shipped/Notices/"* "$run/C:/EasyManage/Notices/"
 case "${1:-easymanage}" in
   transfer) project=002_TransferOldData/src/TransferOldData.vbproj exe=002_TransferOldData/src/bin/Debug/net48/TransferOldData.exe
