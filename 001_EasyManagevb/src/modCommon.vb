@@ -521,7 +521,7 @@ L0:
     Function LoggedInPowerUser() As Boolean
         'return TRUE if a PowerUser (or Admin) is logged in, else warn
 
-        If flgLoggedInPowerUser Then Return True
+        If flgLoggedInPowerUser Or flgLoggedInAdmin Then Return True
         LoggedInWarning("PowerUser or Admin")
         Return False
 
