@@ -4,16 +4,17 @@
 # run/C:/EasyManage/... under MONO_IOMAP=all. The first start lays the folder out from what ships
 # with the code: the database made from its schema, the Export.mdb template, the notice templates.
 # Windows finds C:\EasyManage\Database\ and c:\ whatever their case; links in the run folder do here.
+# Database\ is the real folder and database\ the link: Restore Database deletes and remakes Database\.
 #   ./start.sh easymanage      EasyManage
 #   ./start.sh transfer        TransferOldData
 set -e
 root=$(cd "$(dirname "$0")" && pwd)
 run="$root/run"
 shipped="$root/001_EasyManagevb"
-mkdir -p "$run/C:/EasyManage/database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
-[ -f "$run/C:/EasyManage/database/EasyManage6.mdb" ] || sqlite3 "$run/C:/EasyManage/database/EasyManage6.mdb" < "$shipped/database/EasyManage6.sql"
+mkdir -p "$run/C:/EasyManage/Database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
+[ -f "$run/C:/EasyManage/Database/EasyManage6.mdb" ] || sqlite3 "$run/C:/EasyManage/Database/EasyManage6.mdb" < "$shipped/database/EasyManage6.sql"
 [ -f "$run/C:/EasyManage/Export.mdb" ] || sqlite3 "$run/C:/EasyManage/Export.mdb" < "$shipped/database/Export.sql"
-ln -sfn database "$run/C:/EasyManage/Database"
+ln -sfn Database "$run/C:/EasyManage/database"
 ln -sfn C: "$run/c:"
 ln -sfn .. "$run/C:/EasyManage/C:"
 cp -n "$shipped/Notices/"* "$run/C:/EasyManage/Notices/"

@@ -12,15 +12,15 @@ Public Module TestDb
 
     Public Function NewRunFolder() As String
         Dim Root As String = Path.Combine(Path.GetTempPath(), "easymanage-test-" & Guid.NewGuid.ToString("N"))
-        Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/database"))
+        Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/Database"))
         Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/Notices"))
-        Exec(Path.Combine(Root, "C:/EasyManage/database/EasyManage6.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/EasyManage6.sql")))
+        Exec(Path.Combine(Root, "C:/EasyManage/Database/EasyManage6.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/EasyManage6.sql")))
         Exec(Path.Combine(Root, "C:/EasyManage/Export.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/Export.sql")))
         For Each Notice As String In Directory.GetFiles(Path.Combine(Shipped, "Notices"))
             File.Copy(Notice, Path.Combine(Root, "C:/EasyManage/Notices", Path.GetFileName(Notice)))
         Next
         ' Windows finds C:\EasyManage\Database\ and c:\ whatever their case; links do here.
-        Process.Start("ln", "-s database """ & Path.Combine(Root, "C:/EasyManage/Database") & """").WaitForExit()
+        Process.Start("ln", "-s Database """ & Path.Combine(Root, "C:/EasyManage/database") & """").WaitForExit()
         Process.Start("ln", "-s C: """ & Path.Combine(Root, "c:") & """").WaitForExit()
         Directory.SetCurrentDirectory(Root)
         ' The program's settings start empty, as on a new machine.
