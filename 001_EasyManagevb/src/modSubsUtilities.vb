@@ -255,13 +255,13 @@ Module modSubsUtilities
 
     Private Sub RemoveMakeFolder(ByVal Folder As String)
 
-        If Directory.Exists(Folder) Then
+        If Directory.Exists(Path.GetFullPath(Folder)) Then
 
-            Directory.Delete(Folder, True)
+            Directory.Delete(Path.GetFullPath(Folder), True)
 
         End If
 
-        Directory.CreateDirectory(Folder)
+        Directory.CreateDirectory(Path.GetFullPath(Folder))
 
     End Sub
 
@@ -270,7 +270,7 @@ Module modSubsUtilities
         Dim strFullFrom As String
         Dim temp() As String
 
-        For Each strFullFrom In Directory.GetFiles(FromFolder)
+        For Each strFullFrom In Directory.GetFiles(Path.GetFullPath(FromFolder))
 
             temp = Split(strFullFrom, "\")
 
