@@ -12,6 +12,7 @@ Partial Public Class frmSmokeDetectorReport
 #Region "Form Handlers"
 
     Private Sub frmSmokeDetectorReport_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Text = ClickedFunctionText
         OleDbOpen()
         LoadProperties(chlstProperty, False)
         ToolTip1.SetToolTip(btnExit, "Click to Exit this form")
