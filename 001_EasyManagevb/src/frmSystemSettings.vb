@@ -85,7 +85,7 @@ Public Class frmSystemSettings
     Private Function GetSize(ByRef sss As String) As String
         Dim x As FileInfo
 
-        x = New FileInfo(sss)
+        x = New FileInfo(Path.GetFullPath(sss))
         GetSize = Format(x.Length / 1024, "#,##0.0 Kb")
 
     End Function
@@ -177,7 +177,7 @@ Default1:
             Exit Sub
         End If
 
-        If Not File.Exists(boxCurrentDatabase.Text) Then
+        If Not File.Exists(Path.GetFullPath(boxCurrentDatabase.Text)) Then
             MsgBox("Path entered does not have a valid EasyManage database.")
             Exit Sub
         End If
