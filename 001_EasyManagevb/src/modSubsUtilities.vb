@@ -272,7 +272,7 @@ Module modSubsUtilities
 
         For Each strFullFrom In Directory.GetFiles(Path.GetFullPath(FromFolder))
 
-            temp = Split(strFullFrom, "\")
+            temp = Split(strFullFrom, Path.DirectorySeparatorChar)
 
             File.Copy(strFullFrom, ToFolder & temp(UBound(temp)))
 
