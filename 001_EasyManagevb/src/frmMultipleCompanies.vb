@@ -22,7 +22,7 @@ Public Class frmMultipleCompanies
     Private Sub LoadListbox()
         With Me.lstCompanies
             .Items.Clear()
-            If System.IO.File.Exists(DbPath & "MultipleCompanies.txt") Then
+            If System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & "MultipleCompanies.txt")) Then
                 Dim file As System.IO.StreamReader = System.IO.File.OpenText(DbPath & "MultipleCompanies.txt")
                 Dim FromFile As String = file.ReadLine
                 While FromFile IsNot Nothing
@@ -56,9 +56,9 @@ Public Class frmMultipleCompanies
         Dim OrigName As String = DbPath & DbName
         Dim NewName As String = DbPath & ObjNew.NewName
         ' A file of that name not in the list is overwritten by the copy.
-        If System.IO.File.Exists(NewName) Then System.IO.File.Delete(NewName)
+        If System.IO.File.Exists(System.IO.Path.GetFullPath(NewName)) Then System.IO.File.Delete(System.IO.Path.GetFullPath(NewName))
         System.IO.File.Copy(OrigName, NewName)
-        Dim FlgFileExists As Boolean = System.IO.File.Exists(DbPath & "MultipleCompanies.txt")
+        Dim FlgFileExists As Boolean = System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & "MultipleCompanies.txt"))
 
         Dim objOutput As New System.IO.StreamWriter(DbPath & "MultipleCompanies.txt", True)
         ' On the first creation the original database is written ahead of the new one so it stays
@@ -148,7 +148,7 @@ EndThisSub:
             Exit Sub
         End If
 
-        System.IO.File.Delete(DbPath & Me.lstCompanies.SelectedItem)
+        System.IO.File.Delete(System.IO.Path.GetFullPath(DbPath & Me.lstCompanies.SelectedItem))
         Me.lstCompanies.Items.RemoveAt(lstCompanies.SelectedIndex)
         ' Without append the file is rewritten from the items left in the list.
         Dim objOutput As New System.IO.StreamWriter(DbPath & "MultipleCompanies.txt")
