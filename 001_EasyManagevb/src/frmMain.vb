@@ -131,6 +131,8 @@ Public Class frmMain
 ReAttach:
 
         Try
+            ' OleDbOpen swallows its errors, so a missing database is looked for here.
+            If Not File.Exists(Path.GetFullPath(DbPath & DbName)) Then Throw New FileNotFoundException(DbPath & DbName)
             OleDbOpen()
         Catch ex As Exception
             If MsgBox("Warning: the database file can no longer be found at" & vbCrLf & vbCrLf & DbPath & DbName & vbCrLf & vbCrLf & "Do you want to ATTACH to another database?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then
