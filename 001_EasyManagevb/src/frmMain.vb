@@ -435,7 +435,8 @@ fred:   OleDbClose()
         For LblIndex = 0 To LastIndex
             Panel1.Controls.Item(LblIndex).Text = Buf(LblIndex)
         Next
-        Panel1.Height = LblIndex * 40 + 8
+        ' From the last label's place, which Mono scales with the font, so the last item stays in view.
+        Panel1.Height = Panel1.Controls.Item(LastIndex).Bottom + 16
         LblMax = LblIndex + 1
 
     End Sub
