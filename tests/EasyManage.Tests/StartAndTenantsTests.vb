@@ -82,4 +82,246 @@ Public Class StartAndTenantsTests
         Assert.Equal(Other & "\", GetSetting("EasyManage6", "General", "LocateFilename"))
     End Sub
 
+    <Fact>
+    Public Sub DemoRegistrationRefusesABadKey()
+        TestDb.NewRunFolder()
+        Using D As New Dialogs("Yes", "OK")
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtRegistrationKey").Text = "12345678"
+                         Dialogs.Find(Of Button)(f, "btnRegister").PerformClick()
+                         Dialogs.Find(Of Button)(f, "btnExit").PerformClick()
+                     End Sub)
+            EasyManage.vb.modGetDbVersion.GetDbVersion()
+            Assert.Equal({"Warning: 90 days remaining in demo period." & vbCrLf & vbCrLf & "Do you have the key to register now?",
+                          "Error: INVALID registration key. Try again or Exit."}, D.Messages)
+        End Using
+        Assert.Equal("d", CStr(TestDb.Scalar("SELECT RegisterKey FROM tblUnlock")))
+    End Sub
+
+    ' The main window after a start on the sample database, no passwords set.
+    Private Shared Function StartSample() As EasyManage.vb.frmMain
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs("No")
+            D.OnForm(Sub(f) f.Close())
+            Return StartMain(D)
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub MenuItemsOpenTheirJobsByKeyAndByMouse()
+        Dim Main As EasyManage.vb.frmMain = StartSample()
+        Dim Opened As New List(Of String)
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Opened.Add(f.Name & ": " & f.Text)
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(f)
+                         Opened.Add(f.Name & ": " & f.Text)
+                         f.Close()
+                     End Sub)
+            KeyPress(Main, "2"c)
+            ' The Utilities list has 11 items; the last is in view and answers the mouse.
+            Dialogs.Find(Of Button)(Main, "btnUtilities").Focus()
+            Dim Panel As Panel = Dialogs.Find(Of Panel)(Main, "Panel1")
+            Dim Last As Label = Dialogs.Find(Of Label)(Main, "lbl11")
+            Assert.True(Panel.ClientRectangle.Contains(Last.Bounds))
+            Last.GetType.GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Last, New Object() {EventArgs.Empty})
+        End Using
+        Main.Hide()
+        Assert.Equal({"frmTenantMoveInMoveOut: Move In/Move Out Tenants", "frmMultipleCompanies: Multiple Companies"}, Opened)
+    End Sub
+
+    <Fact>
+    Public Sub F1OnTheMainMenuShowsTheHelpOfTheSelectedMenu()
+        Dim Main As EasyManage.vb.frmMain = StartSample()
+        Dim Help As String = ""
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Help = Dialogs.Find(Of TextBox)(f, "txtMenuHelp").Text
+                         f.Close()
+                     End Sub)
+            Dialogs.Find(Of Button)(Main, "btnExpenses").Focus()
+            KeyDown(Main, Keys.F1)
+        End Using
+        Main.Hide()
+        Assert.StartsWith("Expenses: enter, revise and report", Help)
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyRentUpdatePostsTheRentOfEachCurrentTenant()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        TestDb.Exec(Db, "UPDATE tblPostDate SET LastPostRentDate = date('now', 'start of month', '-2 months') || ' 00:00:00'")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+            Assert.Empty(D.Messages)
+        End Using
+        Assert.Equal("Jones Bob -700|Smith John -650", CStr(TestDb.Scalar("SELECT group_concat(Tenant || ' ' || Amount, '|') FROM (SELECT * FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE' ORDER BY Tenant)")))
+        Assert.Equal(750.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+        Assert.Equal(DateSerial(Now.Year, Now.Month - 1, 1), CDate(TestDb.Scalar("SELECT LastPostRentDate FROM tblPostDate")))
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyUpdateForNextMonthIsRefused()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        TestDb.Exec(Db, "UPDATE tblPostDate SET LastPostRentDate = date('now', 'start of month') || ' 00:00:00'")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Dim SaveVisible As Boolean = True
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         SaveVisible = Dialogs.Find(Of Button)(f, "btnSave").Visible
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+            Assert.Equal({"Error: Cannot UPDATE for a Future month. Update not allowed."}, D.Messages)
+        End Using
+        Assert.False(SaveVisible)
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
+    End Sub
+
+    <Fact>
+    Public Sub FirstLateFeeUpdateAsksTheMonthAndChargesWhoOwes()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Using D As New Dialogs()
+            D.OnForm(Sub(f) KeyDown(CType(f, Form), Keys.F5))
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyLateFeeUpdate()
+        End Using
+        Assert.Equal("Jones Bob -30", CStr(TestDb.Scalar("SELECT group_concat(Tenant || ' ' || Amount, '|') FROM tblRents WHERE PaidBy = 'Late Fee'")))
+        Assert.Equal(80.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+        Assert.Equal(DateSerial(Now.Year, Now.Month, 1), CDate(TestDb.Scalar("SELECT LastPostLateFeeDate FROM tblPostDate")))
+    End Sub
+
+    ' Tenant Functions on the sample database with the tenant found by the start of the last name;
+    ' Act runs on the form, which is then closed.
+    Private Shared Sub WithTenant(ByVal Last As String, ByVal Act As Action(Of Form), ParamArray Answers() As String)
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Using D As New Dialogs(Answers)
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtTenant").Text = Last
+                         Act(f)
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpTenantFunctions()
+        End Using
+    End Sub
+
+    ' A click on the first row of the rent grid, as the user picks a payment to change.
+    Private Shared Sub ClickFirstRent(ByVal f As Form)
+        Dim Grid As DataGrid = Dialogs.Find(Of DataGrid)(f, "DataGrid1")
+        Dim Cell As System.Drawing.Rectangle = Grid.GetCellBounds(0, 1)
+        Grid.GetType.GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 2, Cell.Y + 2, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub TenantFunctionsFindsATenantAndSavesChangedDetails()
+        WithTenant("Jo", Sub(f)
+                             Dialogs.Find(Of TextBox)(f, "txtHomePhone_1").Text = "555-9999"
+                             Dialogs.Find(Of TextBox)(f, "txtEmployer").Text = "Acme"
+                             Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         End Sub)
+        Assert.Equal("555-9999|Acme", CStr(TestDb.Scalar("SELECT HomePhone_1 || '|' || Employer FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+    End Sub
+
+    <Fact>
+    Public Sub RentPaymentIsEnteredForItsMonthAndComesOffPastDue()
+        Dim Rows As Integer
+        WithTenant("Jo", Sub(f)
+                             Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "700"
+                             Dialogs.Find(Of TextBox)(f, "txtPaidBy").Text = "Jones"
+                             Dialogs.Find(Of TextBox)(f, "txtMonth").Text = "2"
+                             Dialogs.Find(Of Button)(f, "btnSaveRent").PerformClick()
+                             Rows = CType(Dialogs.Find(Of DataGrid)(f, "DataGrid1").DataSource, DataTable).Rows.Count
+                         End Sub)
+        Assert.Equal(2, Rows)
+        Assert.Equal("2" & Now.Year & "|" & Now.Year & "-02-01", CStr(TestDb.Scalar("SELECT PaidFor || '|' || substr(PaidForDate, 1, 10) FROM tblRents WHERE Amount = 700 AND PaidBy = 'Jones' AND PaidFor <> 1" & Now.Year)))
+        Assert.Equal(-650.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+    End Sub
+
+    <Fact>
+    Public Sub RentPaymentIsModifiedFromTheGrid()
+        WithTenant("Sm", Sub(f)
+                             ClickFirstRent(f)
+                             Dialogs.Find(Of Button)(f, "btnModify").PerformClick()
+                             Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "600"
+                             Dialogs.Find(Of Button)(f, "btnSaveRent").PerformClick()
+                         End Sub)
+        Assert.Equal("600|1" & Now.Year, CStr(TestDb.Scalar("SELECT group_concat(Amount || '|' || PaidFor) FROM tblRents WHERE Unit = '1'")))
+        Assert.Equal(50.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Smith'")))
+    End Sub
+
+    <Fact>
+    Public Sub RentPaymentIsDeletedFromTheGrid()
+        WithTenant("Sm", Sub(f)
+                             ClickFirstRent(f)
+                             Dialogs.Find(Of Button)(f, "btnDelete").PerformClick()
+                         End Sub, "Yes")
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE Unit = '1'")))
+        Assert.Equal(650.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Smith'")))
+    End Sub
+
+    <Fact>
+    Public Sub MovedTenantCommentsAndNoteAreEditedAndSaved()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtTenant").Text = "Br"
+                         Dialogs.Find(Of Button)(f, "btnCommentsNotes").PerformClick()
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtComment_2").Text = "Keys returned"
+                         Dialogs.Find(Of TextBox)(f, "txtNote").Text = "Deposit sent back"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMovedTenantInformation()
+        End Using
+        Assert.Equal("Left town|Keys returned|Deposit sent back", CStr(TestDb.Scalar("SELECT Comment_1 || '|' || Comment_2 || '|' || Misc FROM tblMovedOut WHERE TenantLast_1 = 'Brown'")))
+    End Sub
+
+    ' Move In/Move Out with the unit picked and the date given; F5 saves.
+    Private Shared Sub Move(ByVal Prop As String, ByVal Unit As String, ByVal Day As String)
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of ComboBox)(f, "cboProperty").Text = Prop
+                         Dialogs.Find(Of ComboBox)(f, "cboUnit").Text = Unit
+                         Dialogs.Find(Of ucDateGetter.ucDateGetter)(f, "ucDate").strDate = Day
+                         KeyDown(f, Keys.F5)
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpTenantMoveInMoveOut()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MoveInCreatesTheTenantOfAnEmptyUnit()
+        Move("Oak Ave", "A", "3/1/" & Now.Year)
+        Assert.Equal(New Date(Now.Year, 3, 1), CDate(TestDb.Scalar("SELECT MovedIn FROM tblTenants WHERE Property = 'Oak Ave' AND Unit = 'A'")))
+    End Sub
+
+    <Fact>
+    Public Sub MoveOutTakesTheTenantToTheMovedOutTenants()
+        Move("Elm Street", "2", "4/30/" & Now.Year)
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+        Assert.Equal(New Date(Now.Year, 4, 30), CDate(TestDb.Scalar("SELECT MovedOut FROM tblMovedOut WHERE TenantLast_1 = 'Jones' AND Rent = 700")))
+    End Sub
+
 End Class
