@@ -1,0 +1,155 @@
+Imports System.Reflection
+
+' The Reports menu's jobs, each from its Sub in modSubsReports: the report form is filled as a user
+' fills it, Preview is pressed, and the preview window (ControlMethod) is read: its page count, its
+' table of contents, and what the report read from the database.
+Public Class ReportsTests
+
+    Private Shared Function Field(ByVal Frm As Object, ByVal Name As String) As Object
+        Return Frm.GetType.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Frm)
+    End Function
+
+    ' Runs the menu's Sub; Fill gets the report form, Preview is pressed, and the preview's
+    ' "Page x of n|contents, ..." comes back, with the report form in Report.
+    Private Shared Function Preview(ByVal Menu As Action, ByVal Fill As Action(Of Form), ByRef Report As Form, Optional ByVal Answer As String = "Exit") As String
+        Dim Seen As String = Nothing
+        Dim Shown As Form = Nothing
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Shown = f
+                         Fill(f)
+                         Dialogs.Find(Of Button)(f, "btnPreview").PerformClick()
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(p)
+                         Seen = Dialogs.Find(Of Label)(p, "lblPage").Text & "|" & String.Join(", ", Dialogs.Find(Of ListBox)(p, "lstContents").Items.Cast(Of Object).Select(Function(i) i.ToString.Trim))
+                         Dialogs.Find(Of Button)(p, "btn" & Answer).PerformClick()
+                     End Sub)
+            Menu()
+        End Using
+        Report = Shown
+        Return Seen
+    End Function
+
+    Private Shared Sub SelectAll(ByVal f As Form)
+        Dialogs.Find(Of Button)(f, "btnSelectAll").PerformClick()
+    End Sub
+
+    Private Shared Sub Start(Optional ByVal Title As String = "Report")
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        EasyManage.vb.modSettings.ClickedFunctionText = Title
+        ' The main window reads the company's name for the reports' titles.
+        EasyManage.vb.modOpenClose.OleDbOpen()
+        EasyManage.vb.modCommon.GetPrintableCompanyInfo()
+        EasyManage.vb.modOpenClose.OleDbClose()
+    End Sub
+
+    <Fact>
+    Public Sub LeaseExpirationListsTheLeasesEndingWithinTheDays()
+        Start("Lease Expiration Report")
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpLeaseExpiration, AddressOf SelectAll, Report)
+        Assert.Equal("Page 1 of 1|", Seen)
+        ' Smith's lease ended last February; Jones's runs till next year, beyond the 90 days.
+        Dim Last As Object = Field(Report, "pd")
+        Assert.Equal("Smith, John", Last.GetType.GetField("Name").GetValue(Last))
+    End Sub
+
+    <Fact>
+    Public Sub TenantReportListsTheCurrentTenantsByProperty()
+        Start("Tenant Report")
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpTenant, AddressOf SelectAll, Report)
+        Assert.Equal("Page 1 of 1|Elm Street", Seen)
+        Assert.Equal(1350.0, CDbl(Field(Report, "TotalRent")))
+        Assert.Equal(50.0, CDbl(Field(Report, "TotalPastDue")))
+    End Sub
+
+    <Fact>
+    Public Sub MonthlyProfitLossSetsTheMonthsRentsAgainstItsExpenses()
+        Start("Monthly Profit/Loss Report")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpMonthlyProfitLoss,
+                                     Sub(f)
+                                         Dialogs.Find(Of TextBox)(f, "txtMonth").Text = "1"
+                                         SelectAll(f)
+                                         Dialogs.Find(Of CheckedListBox)(f, "chlstProperty").SetItemChecked(1, False)
+                                     End Sub, Report)
+        Assert.Equal("Page 1 of 1|Elm Street", Seen)
+        Assert.Equal(1350.0, CDbl(Field(Report, "TotalRent")))
+        Assert.Equal(125.5, CDbl(Field(Report, "TotalExpenses")))
+    End Sub
+
+    <Fact>
+    Public Sub IndividualRentRecordFindsTheTenantByPartOfTheName()
+        Start("Individual Rent Record")
+        Dim Report As Form = Nothing
+        Dim Dates As String = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpIndividualRentRecord,
+                                     Sub(f)
+                                         Dialogs.Find(Of TextBox)(f, "txtTenant").Text = "mit"
+                                         Dates = Dialogs.Find(Of ucDateGetter.ucDateGetter)(f, "ucDateFrom").strDate & "-" & Dialogs.Find(Of ucDateGetter.ucDateGetter)(f, "ucDateTo").strDate
+                                     End Sub, Report)
+        Assert.Equal(Format(New Date(Now.Year - 1, 3, 1), "MM/dd/yyyy") & "-" & Format(Now, "MM/dd/yyyy"), Dates)
+        Assert.Equal("Page 1 of 1|1", Seen)
+        Assert.Equal("12 Elm Street", Field(Report, "strAddress"))
+        Dim Last As Object = Field(Report, "pd")
+        Assert.Equal(650.0, CDbl(Last.GetType.GetField("Amount").GetValue(Last)))
+    End Sub
+
+    Private Shared Function PdfJobs() As Integer
+        Dim Lpstat As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Listed As String = Lpstat.StandardOutput.ReadToEnd
+        Lpstat.WaitForExit()
+        Return Listed.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
+    <Fact>
+    Public Sub RentReportTotalsThePeriodAndPrintsOnThePdfPrinter()
+        ' The printer's stand-in: CUPS with the cups-pdf printer as the default.
+        Process.Start("sh", IO.Path.Combine(TestDb.Shipped, "../stubs/printer-pdf.sh")).WaitForExit()
+        Start("Rent Report")
+        Dim Before As Integer = PdfJobs()
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpRent,
+                                     Sub(f)
+                                         Dialogs.Find(Of ucDateGetter.ucDateGetter)(f, "ucDateFrom").strDate = "1/1/" & Now.Year
+                                         SelectAll(f)
+                                     End Sub, Report, "Print")
+        Assert.Equal("Page 1 of 1|Elm Street", Seen)
+        Assert.Equal(2, CInt(Field(Report, "Count")))
+        Assert.Equal(1350.0, CDbl(Field(Report, "GrandTotal")))
+        Assert.True(PdfJobs() > Before)
+    End Sub
+
+    <Fact>
+    Public Sub AnnualProfitLossHasAPagePerPropertyAndOneForTheTotal()
+        Start("Annual Profit/Loss Report")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpAnnualProfitLoss, AddressOf SelectAll, Report)
+        Assert.Equal("Page 1 of 3|Elm Street, Oak Ave", Seen)
+    End Sub
+
+    <Fact>
+    Public Sub VacancyListShowsTheEmptyUnitWithItsLastRent()
+        Start("Vacancy List Report")
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpVacancyList, Sub(f)
+                                                                                          End Sub, Report)
+        Assert.Equal("Page 1 of 1|", Seen)
+        Assert.Equal(500.0, CDbl(Field(Report, "Totals")))
+    End Sub
+
+    <Fact>
+    Public Sub SecurityDepositReportTotalsTheDepositsHeld()
+        Start("Security Deposit Report")
+        Dim Report As Form = Nothing
+        Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpSecurityDeposit, AddressOf SelectAll, Report)
+        Assert.Equal("Page 1 of 1|Elm Street", Seen)
+        Assert.Equal(1350.0, CDbl(Field(Report, "GrandTotal")))
+    End Sub
+
+End Class
