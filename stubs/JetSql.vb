@@ -598,16 +598,18 @@ Namespace Global.JetStandIn
 #End Region
 
 #Region "Expressions"
-        ''' <summary>Rewrites one level (a statement or the inside of parentheses) in place.</summary>
+        ''' <summary>
+        ''' Rewrites one level (a statement or the inside of parentheses) in place, in textual order,
+        ''' so that each ? takes its place among the placeholders as written.
+        ''' </summary>
         Private Sub Process(ByVal Toks As List(Of Tok))
-            For Each T As Tok In Toks
-                If T.Kind = K.Group Then Process(T.Children)
-            Next
             TopToLimit(Toks)
             Dim I As Integer = 0
             Do While I < Toks.Count
                 Dim T As Tok = Toks(I)
                 Select Case T.Kind
+                    Case K.Group
+                        Process(T.Children)
                     Case K.Str
                         Dim P As Integer = PrevSig(Toks, I - 1)
                         Dim Value As String = T.Text
@@ -628,6 +630,7 @@ Namespace Global.JetStandIn
                         If Not RewriteName(Toks, I) Then
                             Dim N As Integer = NextSig(Toks, I + 1)
                             If T.Kind = K.Word AndAlso N >= 0 AndAlso Toks(N).Kind = K.Group AndAlso (N = I + 1 OrElse IsFunction(T.Text)) Then
+                                Process(Toks(N).Children)
                                 Dim Call1 As String = CallText(T.Text, Toks(N).Children)
                                 Toks.RemoveRange(I, N - I + 1)
                                 Toks.Insert(I, New Tok(K.Raw, Call1, T.Src))
