@@ -20,6 +20,7 @@ Namespace Global.JetStandIn
         Public ReadOnly FilePath As String
         Public ReadOnly Queries As New Dictionary(Of String, String)(StringComparer.OrdinalIgnoreCase)
         Public ReadOnly Tables As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
+        Public ReadOnly DateColumns As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase)
 
         ''' <summary>Opens the file named by Data Source; a missing file fails, as with Jet.</summary>
         Public Sub New(ByVal ConnectionString As String)
@@ -43,7 +44,7 @@ Namespace Global.JetStandIn
             End SyncLock
         End Sub
 
-        ''' <summary>The tables, and the saved queries of MSysQueries.</summary>
+        ''' <summary>The tables, the names of their date columns, and the saved queries of MSysQueries.</summary>
         Private Sub ReadNames()
             Using cmd As SqliteCommand = Sqlite.CreateCommand()
                 cmd.CommandText = "SELECT name FROM sqlite_master WHERE type IN ('table','view')"
@@ -52,6 +53,14 @@ Namespace Global.JetStandIn
                         Tables.Add(r.GetString(0))
                     Loop
                 End Using
+                For Each Table As String In Tables
+                    cmd.CommandText = "PRAGMA table_info(""" & Table.Replace("""", """""") & """)"
+                    Using r As SqliteDataReader = cmd.ExecuteReader()
+                        Do While r.Read()
+                            If JetKind(Convert.ToString(r("type"))) = "DATE" Then DateColumns.Add(r.GetString(1))
+                        Loop
+                    End Using
+                Next
                 If Tables.Contains("MSysQueries") Then
                     cmd.CommandText = "SELECT Name, SQL FROM MSysQueries"
                     Using r As SqliteDataReader = cmd.ExecuteReader()
@@ -620,6 +629,8 @@ Namespace Global.JetStandIn
                         Toks(I) = New Tok(K.Raw, QuoteText(JetDatabase.DateText(JetDatabase.ParseDate(T.Text))), T.Src)
                     Case K.Question
                         Dim Ref As New ParamRef With {.Name = T.Text, .Position = Placeholders, .SqliteName = "@jq" & Params.Count}
+                        ' Compared with a date column, text is taken as a date, as Jet converts it.
+                        If ComparedWithDate(Toks, I) Then Ref.JetType = "DATETIME"
                         Placeholders += 1
                         Params.Add(Ref)
                         Toks(I) = New Tok(K.Raw, Ref.SqliteName & " COLLATE NOCASE", T.Src)
@@ -641,6 +652,18 @@ Namespace Global.JetStandIn
             Loop
             Concatenate(Toks)
         End Sub
+
+        ''' <summary>True when the placeholder at I and a date column stand on the two sides of a comparison.</summary>
+        Private Function ComparedWithDate(ByVal Toks As List(Of Tok), ByVal I As Integer) As Boolean
+            Dim Op As Integer = PrevSig(Toks, I - 1)
+            Dim Col As Integer = If(Op >= 0, PrevSig(Toks, Op - 1), -1)
+            If Op < 0 OrElse Toks(Op).Kind <> K.Op Then
+                Op = NextSig(Toks, I + 1)
+                Col = If(Op >= 0, NextSig(Toks, Op + 1), -1)
+            End If
+            If Op < 0 OrElse Col < 0 OrElse Toks(Op).Kind <> K.Op OrElse Array.IndexOf(New String() {"=", "<>", "<", ">", "<=", ">="}, Toks(Op).Text) < 0 Then Return False
+            Return (Toks(Col).Kind = K.Word OrElse Toks(Col).Kind = K.Ident) AndAlso Db.DateColumns.Contains(Toks(Col).Text)
+        End Function
 
         ''' <summary>
         ''' Words with a meaning of their own: True/False, DISTINCTROW, Mod, a declared
