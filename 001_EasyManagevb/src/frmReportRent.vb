@@ -92,15 +92,14 @@ Public Class frmReportRent
         Select1.AddField(conFieldPaidFor)
         Select1.AddField(conFieldAmount)
 
-        ' The parameters go to DbCmd in the order of their markers, the dates as dates so that they
-        ' compare as dates. Both ends of the period are included, and only money received (a
-        ' positive amount) is counted; charges are negative.
-        Where1.DoIn(conFieldProperty, ChklstInParam(chlstProperty), conDbIn)
+        ' The parameters go to DbCmd in the order of their markers. Both ends of the period are
+        ' included, and only money received (a positive amount) is counted; charges are negative.
         Where1.NoLiteral(conFieldPaidDate, "?", conConditionGreaterThanOrEqual)
-        AddParameter("pStartDate", CDate(ucDateFrom.strDate))
+        AddParameter("pStartDate", ucDateFrom.strDate)
         Where1.NoLiteral(conFieldPaidDate, "?", conConditionLessThanOrEqual)
-        AddParameter("pEndDate", CDate(ucDateTo.strDate))
+        AddParameter("pEndDate", ucDateTo.strDate)
         Where1.NumberLiteral(conFieldAmount, "0", conConditionGreaterThan)
+        Where1.DoIn(conFieldProperty, ChklstInParam(chlstProperty), conDbIn)
         OrderBy.AddField(conFieldProperty)
         OrderBy.AddField(conFieldUnit)
         OrderBy.AddField(conFieldPaidDate)
