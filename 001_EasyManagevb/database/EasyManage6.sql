@@ -117,6 +117,7 @@ CREATE TABLE tblTenants (
     Email_2 TEXT(50),
     Email_3 TEXT(50),
     Email_4 TEXT(50),
+    SecurityDepositDate DATETIME,
     ID INTEGER PRIMARY KEY AUTOINCREMENT
 );
 
@@ -156,6 +157,7 @@ CREATE TABLE tblMovedOut (
     Email_2 TEXT(50),
     Email_3 TEXT(50),
     Email_4 TEXT(50),
+    SecurityDepositDate DATETIME,
     ID INTEGER PRIMARY KEY AUTOINCREMENT
 );
 
