@@ -53,7 +53,7 @@ Module modCommon
 
     End Function
 
-    Sub AddParameter(ByRef Name As String, ByVal Value As Object)
+    Sub AddParameter(ByRef Name As String, ByVal Value As String)
         Dim ccc As New OleDb.OleDbParameter
         ccc.ParameterName = Name
         ccc.Value = Value
