@@ -99,19 +99,20 @@ Public Class ReportsTests
         Assert.Equal(650.0, CDbl(Last.GetType.GetField("Amount").GetValue(Last)))
     End Sub
 
-    Private Shared Function PdfJobs() As Integer
+    ' The number of the PDF printer's latest job, whatever others print meanwhile.
+    Private Shared Function LastPdfJob() As Integer
         Dim Lpstat As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim Listed As String = Lpstat.StandardOutput.ReadToEnd
         Lpstat.WaitForExit()
-        Return Listed.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+        Return Text.RegularExpressions.Regex.Matches(Listed, "^PDF-(\d+)", Text.RegularExpressions.RegexOptions.Multiline).Cast(Of Text.RegularExpressions.Match).Select(Function(m) CInt(m.Groups(1).Value)).DefaultIfEmpty(0).Max
     End Function
 
     <Fact>
     Public Sub RentReportTotalsThePeriodAndPrintsOnThePdfPrinter()
         ' The printer's stand-in: CUPS with the cups-pdf printer as the default.
-        Process.Start("sh", IO.Path.Combine(TestDb.Shipped, "../stubs/printer-pdf.sh")).WaitForExit()
+        Process.Start("sh", """" & IO.Path.Combine(TestDb.Shipped, "../stubs/printer-pdf.sh") & """").WaitForExit()
         Start("Rent Report")
-        Dim Before As Integer = PdfJobs()
+        Dim Before As Integer = LastPdfJob()
         Dim Report As Form = Nothing
         Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpRent,
                                      Sub(f)
@@ -121,7 +122,7 @@ Public Class ReportsTests
         Assert.Equal("Page 1 of 1|Elm Street", Seen)
         Assert.Equal(2, CInt(Field(Report, "Count")))
         Assert.Equal(1350.0, CDbl(Field(Report, "GrandTotal")))
-        Assert.True(PdfJobs() > Before)
+        Assert.True(LastPdfJob() > Before)
     End Sub
 
     <Fact>
@@ -150,6 +151,29 @@ Public Class ReportsTests
         Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpSecurityDeposit, AddressOf SelectAll, Report)
         Assert.Equal("Page 1 of 1|Elm Street", Seen)
         Assert.Equal(1350.0, CDbl(Field(Report, "GrandTotal")))
+    End Sub
+
+    <Fact>
+    Public Sub F1InAReportAfterItsPreviewShowsItsHelpRow()
+        ' The report's queries and F1's share the command and connection that the form opens in
+        ' Load and closes only when it closes.
+        Start("Individual Rent Record")
+        Dim Help As String = Nothing
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtTenant").Text = "Jon"
+                         Dialogs.Find(Of Button)(f, "btnPreview").PerformClick()
+                         f.GetType.GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f, New Object() {New KeyEventArgs(Keys.F1)})
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(p) Dialogs.Find(Of Button)(p, "btnExit").PerformClick())
+            D.OnForm(Sub(h)
+                         Help = Dialogs.Find(Of TextBox)(h, "txtMenuHelp").Text
+                         h.Close()
+                     End Sub)
+            EasyManage.vb.modSubsReports.rpIndividualRentRecord()
+        End Using
+        Assert.StartsWith("Individual Rent Record", Help)
     End Sub
 
 End Class
