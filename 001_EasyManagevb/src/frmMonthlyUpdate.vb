@@ -70,10 +70,10 @@ Public Class frmMonthlyUpdate
             frM.txtYear.Text = ddd.Date.Year.ToString
             frM.Text = Me.Text
             frM.ShowDialog()
-            ' A midnight-only date means no month was chosen. The queued Esc reaches btnExit, the
-            ' CancelButton, and closes the form.
+            ' A midnight-only date means no month was chosen. The posted click reaches btnExit, the
+            ' CancelButton, once the form shows, and closes it (a queued Esc finds no window under Mono).
             If frM.MonthYear = #12:00:00 AM# Then
-                SendKeys.Send("{Esc}")
+                BeginInvoke(New MethodInvoker(AddressOf btnExit.PerformClick))
                 Exit Sub
             End If
             this_update = frM.MonthYear
