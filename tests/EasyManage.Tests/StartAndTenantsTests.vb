@@ -205,6 +205,24 @@ Public Class StartAndTenantsTests
         Assert.Equal(DateSerial(Now.Year, Now.Month, 1), CDate(TestDb.Scalar("SELECT LastPostLateFeeDate FROM tblPostDate")))
     End Sub
 
+    <Fact>
+    Public Sub IgnoringTheFirstMonthClosesTheUpdateUnposted()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Dim StayedOpen As Boolean = False
+        Using D As New Dialogs()
+            D.OnForm(Sub(f) Dialogs.Find(Of Button)(f, "btnIgnore").PerformClick())
+            D.OnForm(Sub(f)
+                         StayedOpen = True
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+        End Using
+        Assert.False(StayedOpen)
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
+    End Sub
+
     ' Tenant Functions on the sample database with the tenant found by the start of the last name;
     ' Act runs on the form, which is then closed.
     Private Shared Sub WithTenant(ByVal Last As String, ByVal Act As Action(Of Form), ParamArray Answers() As String)
