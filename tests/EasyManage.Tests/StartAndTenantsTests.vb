@@ -17,7 +17,7 @@ Public Class StartAndTenantsTests
 
     ' The main window, started as modMain starts it; its closing ends the program (End), so a test
     ' only hides it.
-    Private Shared Function StartMain(ByVal D As Dialogs) As EasyManage.vb.frmMain
+    Private Shared Function StartMain() As EasyManage.vb.frmMain
         Dim Main As New EasyManage.vb.frmMain
         Main.Show()
         Application.DoEvents()
@@ -39,7 +39,7 @@ Public Class StartAndTenantsTests
                          Dialogs.Find(Of TextBox)(f, "txtPassword").Text = "boss"
                          Dialogs.Find(Of Button)(f, "btnExit").PerformClick()
                      End Sub)
-            Main = StartMain(D)
+            Main = StartMain()
             Assert.Equal(3, D.Messages.Count)
             Assert.StartsWith("Warning: the database version does not match", D.Messages(0))
             Assert.StartsWith("Warning: 90 days remaining in demo period.", D.Messages(1))
@@ -73,7 +73,7 @@ Public Class StartAndTenantsTests
                          CType(Tree.GetType.GetField("parentDialog", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Tree), FolderBrowserDialog).SelectedPath = Other
                          f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
                      End Sub)
-            Main = StartMain(D)
+            Main = StartMain()
             Assert.StartsWith("Warning: the database file can no longer be found", D.Messages(0))
         End Using
         Dim Title As String = Main.Text
@@ -104,7 +104,7 @@ Public Class StartAndTenantsTests
         TestDb.SeedSample()
         Using D As New Dialogs("No")
             D.OnForm(Sub(f) f.Close())
-            Return StartMain(D)
+            Return StartMain()
         End Using
     End Function
 
