@@ -104,6 +104,9 @@ Public Class frmEnterExpenses
         r.Item(6) = txtCheckNr.Text
         r.Item(7) = id    'ID
         dt.Rows.Add(r)
+        ' Mono's read-only DataGrid shows no rows that come after its binding, so it is bound anew.
+        DataGrid1.DataSource = Nothing
+        DataGrid1.DataSource = ds.Tables(0)
 
         btnClear.Visible = True
         lblModifyDelete.Visible = True

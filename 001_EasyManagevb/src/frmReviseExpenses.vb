@@ -147,6 +147,9 @@ Public Class frmReviseExpenses
         DbCmd.CommandText = strSQL
 
         da.Fill(ds, conTableName)
+        ' Mono's read-only DataGrid shows no rows that come after its binding, so it is bound anew.
+        DataGrid1.DataSource = Nothing
+        DataGrid1.DataSource = ds.Tables(0)
 
         boxRecords.Text = CStr(dt.Rows.Count)
 
