@@ -233,6 +233,8 @@ Public Class frmReportNotices
         Dim WherePartBuilder As New clsTableBuilderWhere
 
         chklstTenants.Items.Clear()
+        ' A new list has nothing checked, so Preview and Print go until a tenant is checked.
+        Panel1.Visible = False
 
         If rbPastDueOnly.Checked Then
             WherePartBuilder.NumberLiteral("PastDue", "0", ">")
