@@ -118,7 +118,7 @@ Public Class frmMain
                 DbDir = DbPath
             End If
 
-            SettingPut("LocateFilename", DbDir)
+            SettingPut("LocateFilename", DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
         End If
 
         lidr = SettingGet("CurrentCompany")
