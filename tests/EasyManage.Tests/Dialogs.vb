@@ -11,6 +11,7 @@ Public Class Dialogs
     Private ReadOnly Actions As New Queue(Of Action(Of Form))
     Private ReadOnly Seen As New HashSet(Of Form)
     Private WithEvents Ticker As New Timer With {.Interval = 40}
+    Private Failure As Exception
 
     Public Sub New(ParamArray Answer() As String)
         For Each Text As String In Answer
@@ -46,8 +47,16 @@ Public Class Dialogs
         ElseIf Actions.Count > 0 Then
             ' Posted, not run here: a timer does not tick again while its own Tick runs, and the
             ' action may open windows of its own.
+            ' A failing action closes its window, so the test goes on, and fails when it ends.
             Dim Act As Action(Of Form) = Actions.Dequeue
-            Open.BeginInvoke(New Action(Sub() Act(Open)))
+            Open.BeginInvoke(New Action(Sub()
+                                            Try
+                                                Act(Open)
+                                            Catch ex As Exception
+                                                If Failure Is Nothing Then Failure = ex
+                                                Open.Close()
+                                            End Try
+                                        End Sub))
         End If
     End Sub
 
@@ -59,6 +68,7 @@ Public Class Dialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         Ticker.Stop()
         Ticker.Dispose()
+        If Failure IsNot Nothing Then Throw New Exception("A window's action failed", Failure)
     End Sub
 
 End Class
