@@ -131,6 +131,8 @@ Public Class frmMain
 ReAttach:
 
         Try
+            ' OleDbOpen swallows its errors, so a missing database is looked for here.
+            If Not File.Exists(Path.GetFullPath(DbPath & DbName)) Then Throw New FileNotFoundException(DbPath & DbName)
             OleDbOpen()
         Catch ex As Exception
             If MsgBox("Warning: the database file can no longer be found at" & vbCrLf & vbCrLf & DbPath & DbName & vbCrLf & vbCrLf & "Do you want to ATTACH to another database?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then
@@ -433,7 +435,8 @@ fred:   OleDbClose()
         For LblIndex = 0 To LastIndex
             Panel1.Controls.Item(LblIndex).Text = Buf(LblIndex)
         Next
-        Panel1.Height = LblIndex * 40 + 8
+        ' From the last label's place, which Mono scales with the font, so the last item stays in view.
+        Panel1.Height = Panel1.Controls.Item(LastIndex).Bottom + 16
         LblMax = LblIndex + 1
 
     End Sub
