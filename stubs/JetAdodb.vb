@@ -51,12 +51,6 @@ Namespace Global.ADODB
             Me.Index = Index
         End Sub
 
-        Public ReadOnly Property Name() As String
-            Get
-                Return Rs.Names(Index)
-            End Get
-        End Property
-
         Public Property Value() As Object
             Get
                 Return Rs.GetValue(Index)
@@ -74,21 +68,9 @@ Namespace Global.ADODB
             Me.Rs = Rs
         End Sub
 
-        Public ReadOnly Property Count() As Integer
+        ''' <summary>A field by position.</summary>
+        Default Public ReadOnly Property Item(ByVal Ordinal As Integer) As Field
             Get
-                Return Rs.Names.Count
-            End Get
-        End Property
-
-        ''' <summary>A field by position or by name.</summary>
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Field
-            Get
-                If TypeOf Index Is String Then
-                    Dim I As Integer = Rs.Names.FindIndex(Function(N) N.Equals(CStr(Index), StringComparison.OrdinalIgnoreCase))
-                    If I < 0 Then Throw New IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal.")
-                    Return New Field(Rs, I)
-                End If
-                Dim Ordinal As Integer = CInt(Index)
                 If Ordinal < 0 OrElse Ordinal >= Rs.Names.Count Then Throw New IndexOutOfRangeException("Item cannot be found in the collection corresponding to the requested name or ordinal.")
                 Return New Field(Rs, Ordinal)
             End Get
@@ -149,12 +131,6 @@ Namespace Global.ADODB
         Public ReadOnly Property Fields() As Fields
             Get
                 Return New Fields(Me)
-            End Get
-        End Property
-
-        Public ReadOnly Property EOF() As Boolean
-            Get
-                Return NewRow Is Nothing AndAlso Position >= Rows.Count
             End Get
         End Property
 

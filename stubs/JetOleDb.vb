@@ -21,12 +21,6 @@ Namespace Global.System.Data.OleDb
             End Set
         End Property
 
-        Public ReadOnly Property State() As ConnectionState
-            Get
-                Return If(Db Is Nothing, ConnectionState.Closed, ConnectionState.Open)
-            End Get
-        End Property
-
         Public Sub Open()
             If Db IsNot Nothing Then Throw New InvalidOperationException("The connection is already Open (state=Open).")
             Db = New JetDatabase(mConnectionString)
@@ -55,18 +49,6 @@ Namespace Global.System.Data.OleDb
         Public Sub Clear()
             Items.Clear()
         End Sub
-
-        Public ReadOnly Property Count() As Integer
-            Get
-                Return Items.Count
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As OleDbParameter
-            Get
-                Return Items(Index)
-            End Get
-        End Property
 
         Friend Function Values() As List(Of KeyValuePair(Of String, Object))
             Return Items.ConvertAll(Function(P) New KeyValuePair(Of String, Object)(P.ParameterName, P.Value))
