@@ -142,6 +142,7 @@ Public Class frmQIF
             r.Item(2) = cmboProperty.Text
             r.Item(5) = ChosenCategory()
         Next
+        DataGrid1.Refresh()
     End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click

@@ -38,6 +38,16 @@ Public Class ExpensesAndNoticesTests
         Return Contents.ToArray
     End Function
 
+    ' The pixels that the screen shows of a part of a control, once it has painted what is due.
+    Private Shared Function OnScreen(ByVal Ctl As Control, ByVal Part As Drawing.Rectangle) As String
+        Application.DoEvents()
+        Using Shot As New Drawing.Bitmap(Part.Width, Part.Height), g As Drawing.Graphics = Drawing.Graphics.FromImage(Shot), Png As New MemoryStream
+            g.CopyFromScreen(Ctl.PointToScreen(Part.Location), Drawing.Point.Empty, Part.Size)
+            Shot.Save(Png, Drawing.Imaging.ImageFormat.Png)
+            Return Convert.ToBase64String(Png.ToArray)
+        End Using
+    End Function
+
     Private Shared Function Ledger(ByVal Sql As String) As Object
         Return TestDb.Scalar("SELECT " & Sql & " FROM tblLedger WHERE PaidTo = 'Gas Co'")
     End Function
@@ -109,6 +119,13 @@ Public Class ExpensesAndNoticesTests
                          Dim Category As ComboBox = Dialogs.Find(Of ComboBox)(f, "cmboCategory")
                          Category.SelectedIndex = Category.FindString("UT")
                          Dialogs.Find(Of Button)(f, "btnBrowse").PerformClick()
+                         ' Set All puts the property picked on every row, and the grid on the screen shows it.
+                         Dim Prop As ComboBox = Dialogs.Find(Of ComboBox)(f, "cmboProperty")
+                         Prop.SelectedIndex = Prop.FindStringExact("Oak Ave")
+                         Dim Grid As DataGrid = Dialogs.Find(Of DataGrid)(f, "DataGrid1")
+                         Dim Before As String = OnScreen(Grid, Grid.GetCellBounds(1, 2))
+                         Dialogs.Find(Of Button)(f, "btnSetAll").PerformClick()
+                         Assert.NotEqual(Before, OnScreen(Grid, Grid.GetCellBounds(1, 2)))
                          Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
                          f.Close()
                      End Sub)
@@ -121,7 +138,7 @@ Public Class ExpensesAndNoticesTests
             EasyManage.vb.modSubsExpenses.exExpenseQifImport()
             Assert.Equal({"2 Expense(s) saved."}, D.Messages)
         End Using
-        Assert.Equal("2|1245.25|UT", CStr(TestDb.Scalar("SELECT COUNT(*) || '|' || SUM(Amount) || '|' || MIN(Category) FROM tblLedger WHERE PaidTo IN ('Landscaping Inc', 'Gas Co', 'Deposit')")))
+        Assert.Equal("2|1245.25|UT|Oak Ave", CStr(TestDb.Scalar("SELECT COUNT(*) || '|' || SUM(Amount) || '|' || MIN(Category) || '|' || MAX(Property) FROM tblLedger WHERE PaidTo IN ('Landscaping Inc', 'Gas Co', 'Deposit')")))
     End Sub
 
     <Fact>
