@@ -70,11 +70,11 @@ Private Sub LoadPath()
     Dim DefaultPath As String = "C:\EM"
 
     'Does this exist?
-    If Dir(DefaultPath & conDbfTestFile).Length = 0 Then
+    If Dir(DefaultPath & conDbfTestFile).Length = 0 And Dir(DefaultPath & UCase(conDbfTestFile)).Length = 0 Then
         DefaultPath = "C:\"
     End If
     Me.DirListBox1.Path = DefaultPath
-    If Dir(DefaultPath & conDbfTestFile).Length > 0 Then
+    If Dir(DefaultPath & conDbfTestFile).Length > 0 Or Dir(DefaultPath & UCase(conDbfTestFile)).Length > 0 Then
         Me.btnDoIt.Enabled = True
     Else
         Me.btnDoIt.Enabled = False
@@ -86,7 +86,7 @@ Private Sub DirListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As 
     Dim Buf As String
 
     Buf = Me.DirListBox1.DirList(Me.DirListBox1.DirListIndex)
-    If Dir(Buf & conDbfTestFile).Length > 0 Then
+    If Dir(Buf & conDbfTestFile).Length > 0 Or Dir(Buf & UCase(conDbfTestFile)).Length > 0 Then
         Me.btnDoIt.Enabled = True
     Else
         Me.btnDoIt.Enabled = False

@@ -7,7 +7,8 @@ Public Class TransferTests
     Private Root As String
 
     ' A new machine: the program folder C:\EasyManage holds Database\EasyManage6.mdb made from the
-    ' schema, the old DOS data sits in C:\EM, and the program runs from its folder.
+    ' schema, the old DOS data sits in C:\EM under the upper-case names DOS gives its files, and the
+    ' program runs from its folder.
     Public Sub New()
         Root = Path.Combine(Path.GetTempPath(), "transfer-test-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/Database"))
@@ -18,15 +19,15 @@ Public Class TransferTests
         Dim Tenant As String = "PROPERTY:C25,UNIT:C10,TENANT1:C40,TENANT2:C40,TENANT3:C40,TENANT4:C40,HPHONE:C20,WPHONE:C20,RENT:N10.2,LATEFEE:N10.2,MOVEDIN:D8,LEASEEXP:D8,LASTRAISE:D8,SECDEP:N10.2,PASTDUE:N10.2,EMPLOYER:C30,MOVEDOUT:D8,PARKING:C20"
         WriteDbf(Old & "TENANTS.DBF", Tenant & ",APPLIANCE:C30,HPHONE2:C20,WPHONE2:C20,EMERG:C20,COMMENT1:C40,COMMENT2:C40,COMMENT3:C40,MISC:C60",
                  {"Elm Street", "1", "Smith John", "Smith Mary", "", "", "555-1111", "555-2222", "650.00", "25.00", "20060301", "20070228", "", "650.00", "0.00", "Acme", "", "Spot 1", "Stove", "", "", "555-9999", "Good tenant", "", "", ""})
-        WriteDbf(Old & "MovedOut.dbf", Tenant & ",HPHONE2:C20,WPHONE2:C20,EMERG:C20,COMMENT1:C40,COMMENT2:C40,COMMENT3:C40,MISC:C60",
+        WriteDbf(Old & "MOVEDOUT.DBF", Tenant & ",HPHONE2:C20,WPHONE2:C20,EMERG:C20,COMMENT1:C40,COMMENT2:C40,COMMENT3:C40,MISC:C60",
                  {"Oak Ave", "A", "Brown Al", "", "", "", "555-4444", "", "500.00", "20.00", "20040101", "20050101", "", "500.00", "0.00", "", "20051231", "", "", "", "", "Left town", "", "", ""})
-        WriteDbf(Old & "prop_fil.dbf", "PROPERTY:C25,UNIT:C10,SMOKEDATE:D8,ADDRESS:C25,CITY:C25,STATE:C2,ZIP:C10",
+        WriteDbf(Old & "PROP_FIL.DBF", "PROPERTY:C25,UNIT:C10,SMOKEDATE:D8,ADDRESS:C25,CITY:C25,STATE:C2,ZIP:C10",
                  {"Elm Street", "1", "20060115", "12 Elm Street", "Springfield", "IL", "62701"},
                  {"Oak Ave", "A", "", "5 Oak Ave", "Springfield", "IL", "62702"})
-        WriteDbf(Old & "ctgy_fil.dbf", "CATEGORY:C5,DESCRIPT:C25", {"RP", "Repairs"}, {"BAD", "Too long a code"})
-        WriteDbf(Old & "ledger.dbf", "EXPDATE:D8,PROPERTY:C25,PAIDTO:C30,FORWHAT:C30,CATEGORY:C2,AMOUNT:N10.2,CHECKNR:C8",
+        WriteDbf(Old & "CTGY_FIL.DBF", "CATEGORY:C5,DESCRIPT:C25", {"RP", "Repairs"}, {"BAD", "Too long a code"})
+        WriteDbf(Old & "LEDGER.DBF", "EXPDATE:D8,PROPERTY:C25,PAIDTO:C30,FORWHAT:C30,CATEGORY:C2,AMOUNT:N10.2,CHECKNR:C8",
                  {"20070105", "Elm Street", "Joe Plumber", "Leaky faucet", "RP", "125.50", "1001"})
-        WriteDbf(Old & "rent_fil.dbf", "PROPERTY:C25,UNIT:C10,TENANT:C40,BYCHECK:L1,PAIDDATE:D8,AMOUNT:N10.2,PAIDBY:C30,PAIDFOR:N6",
+        WriteDbf(Old & "RENT_FIL.DBF", "PROPERTY:C25,UNIT:C10,TENANT:C40,BYCHECK:L1,PAIDDATE:D8,AMOUNT:N10.2,PAIDBY:C30,PAIDFOR:N6",
                  {"Elm Street", "1", "Smith, John", "T", "20070103", "650.00", "Smith", "122006"},
                  {"Elm Street", "1", "Smith, John", "F", "20070115", "40.00", "Smith", "992007"})
         Try
