@@ -86,7 +86,7 @@ Module modSubsUtilities
 
         End If
 
-        If Filename = SettingGet("LocateFilename") Then
+        If Path.GetFullPath(Filename.Replace("\", "/")) = Path.GetFullPath(SettingGet("LocateFilename").Replace("\", "/")) Then
 
             MsgBox("Error: can't SAVE the database on top of itself. Select any other folder to save to.", MsgBoxStyle.Critical)
 

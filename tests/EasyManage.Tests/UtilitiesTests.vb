@@ -193,6 +193,20 @@ Public Class UtilitiesTests
         Assert.Equal(2L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblTenants")))
     End Sub
 
+    ' Save into the folder of the live Database\ and Notices\, as the picker gives it (a full path
+    ' with /), is refused, and they stay.
+    <Fact>
+    Public Sub SaveOnTopOfTheDatabaseItselfIsRefused()
+        Start()
+        EasyManage.vb.modSettings.SettingPut("SaveFilename", Path.GetFullPath("C:/EasyManage") & "\")
+        Using D As New Dialogs()
+            D.OnForm(Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
+            EasyManage.vb.modSubsUtilities.utSaveDatabase()
+            Assert.StartsWith("Error: can't SAVE the database on top of itself", D.Messages.Single)
+        End Using
+        Assert.Equal(2L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblTenants")))
+    End Sub
+
     <Fact>
     Public Sub CompressKeepsTheData()
         Start()
