@@ -2,7 +2,8 @@
 # Starts a program under Mono from the run folder run/, which stands in for the Windows drive:
 # the code's fixed paths (C:\EasyManage\database\, C:\EasyManage\Notices\, C:\EM) are found there as
 # run/C:/EasyManage/... under MONO_IOMAP=all. The first start lays the folder out from what ships
-# with the code: the database made from its schema, the Export.mdb template, the notice templates.
+# with the code: the database made from its schema, the Export.mdb template, the notice templates,
+# and c:\export.mdb, the templates' mail-merge data source that an installed machine keeps beside Word.
 # Windows finds C:\EasyManage\Database\ and c:\ whatever their case; links in the run folder do here.
 # Database\ is the real folder and database\ the link: Restore Database deletes and remakes Database\.
 #   ./start.sh easymanage      EasyManage
@@ -14,6 +15,7 @@ shipped="$root/001_EasyManagevb"
 mkdir -p "$run/C:/EasyManage/Database" "$run/C:/EasyManage/Notices" "$run/C:/EM"
 [ -f "$run/C:/EasyManage/Database/EasyManage6.mdb" ] || sqlite3 "$run/C:/EasyManage/Database/EasyManage6.mdb" < "$shipped/database/EasyManage6.sql"
 [ -f "$run/C:/EasyManage/Export.mdb" ] || sqlite3 "$run/C:/EasyManage/Export.mdb" < "$shipped/database/Export.sql"
+[ -f "$run/C:/export.mdb" ] || sqlite3 "$run/C:/export.mdb" < "$shipped/database/Export.sql"
 ln -sfn Database "$run/C:/EasyManage/database"
 ln -sfn C: "$run/c:"
 ln -sfn .. "$run/C:/EasyManage/C:"

@@ -218,9 +218,12 @@ Public Class ExpensesAndNoticesTests
     <Fact>
     Public Sub WordNoticesListTheDocTemplatesBesideTheDatabase()
         TestDb.NewRunFolder()
-        ' As the main window finds the database and Word (c:\export.mdb and the .doc class).
+        ' Word registered, as stubs/word-writer.sh does, in the test run's own registry: the main
+        ' window finds it beside c:\export.mdb of the run folder.
+        Microsoft.Win32.Registry.ClassesRoot.CreateSubKey(".doc").SetValue("", "Word.Document.8")
         StartMainWindow()
-        EasyManage.vb.modSettings.flgWordFound = True
+        Microsoft.Win32.Registry.ClassesRoot.DeleteSubKey(".doc")
+        Assert.True(EasyManage.vb.modSettings.flgWordFound)
         Dim Templates As New List(Of String)
         Using D As New Dialogs()
             D.OnForm(Sub(f)

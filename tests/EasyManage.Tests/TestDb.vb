@@ -4,8 +4,9 @@ Imports Mono.Data.Sqlite
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Each test runs the program in a run folder of its own, as the start command does: the folder holds
-' C:/EasyManage/database/ with a database made from the shipped schema, and is made current, so the
-' program's fixed paths (C:\EasyManage\...) find it under MONO_IOMAP=all.
+' C:/EasyManage/database/ with a database made from the shipped schema, and C:/export.mdb, and is
+' made current, so the program's fixed paths (C:\EasyManage\..., c:\export.mdb) find it under
+' MONO_IOMAP=all.
 Public Module TestDb
 
     Public ReadOnly Shipped As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../001_EasyManagevb"))
@@ -16,6 +17,7 @@ Public Module TestDb
         Directory.CreateDirectory(Path.Combine(Root, "C:/EasyManage/Notices"))
         Exec(Path.Combine(Root, "C:/EasyManage/Database/EasyManage6.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/EasyManage6.sql")))
         Exec(Path.Combine(Root, "C:/EasyManage/Export.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/Export.sql")))
+        Exec(Path.Combine(Root, "C:/export.mdb"), File.ReadAllText(Path.Combine(Shipped, "database/Export.sql")))
         For Each Notice As String In Directory.GetFiles(Path.Combine(Shipped, "Notices"))
             File.Copy(Notice, Path.Combine(Root, "C:/EasyManage/Notices", Path.GetFileName(Notice)))
         Next
