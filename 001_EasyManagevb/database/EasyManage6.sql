@@ -319,7 +319,8 @@ INSERT INTO MSysQueries (Name, SQL) VALUES ('qryIndividualRentIn',
 'PARAMETERS pStartDate DateTime, pEndDate DateTime, pProperty Text ( 255 );
 SELECT tblRents.PaidDate, tblRents.Amount, tblRents.PaidBy, tblRents.Unit, qryTenantInfo.PastDue
 FROM tblRents INNER JOIN qryTenantInfo ON (tblRents.Property = qryTenantInfo.Property) AND (tblRents.Unit = qryTenantInfo.Unit)
-WHERE tblRents.Property = [pProperty] AND tblRents.PaidDate Between [pStartDate] And [pEndDate];');
+WHERE tblRents.Property = [pProperty] AND tblRents.PaidDate Between [pStartDate] And [pEndDate]
+AND tblRents.PaidDate >= qryTenantInfo.MovedIn;');
 
 INSERT INTO MSysQueries (Name, SQL) VALUES ('qryIndividualRentOut',
 'PARAMETERS pStartDate DateTime, pEndDate DateTime, pProperty Text ( 255 );

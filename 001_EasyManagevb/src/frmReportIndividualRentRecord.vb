@@ -200,12 +200,12 @@ Public Class frmReportIndividualRentRecord
 
         'now get the data for the property
         s2.AddField("*")
-        sb1.AddField("PaidDate")
         If NPU.IfAnyTenantName = False Then
             sb1.AddField("Unit")
         Else
             w2.StringLiteral("Unit", strUnit, "=")
         End If
+        sb1.AddField("PaidDate")
         If rbCurrent.Checked Then
             strSQL = "qryIndividualRentIn"
         ElseIf rbMovedOut.Checked Then

@@ -99,6 +99,35 @@ Public Class ReportsTests
         Assert.Equal(650.0, CDbl(Last.GetType.GetField("Amount").GetValue(Last)))
     End Sub
 
+    ' Both lists each rent once, under the tenant who lived in the unit on its date (here Elm Street
+    ' 1's former tenant, whose 30 rents fill one page); Property and Unit without a name list the
+    ' whole property a group a unit (Elm Street 1 and 2, a rent a month each, on one page).
+    <Fact>
+    Public Sub IndividualRentRecordListsEachRentOnceAndAGroupAUnit()
+        Start("Individual Rent Record")
+        Dim Y As Integer = Now.Year
+        TestDb.Exec("C:/EasyManage/database/EasyManage6.mdb", String.Join(vbLf, {
+            "INSERT INTO tblMovedOut (Property, Unit, TenantLast_1, TenantFirst_1, MovedIn, MovedOut, PastDue) VALUES",
+            " ('Elm Street', '1', 'Old', 'Tim', '" & (Y - 4) & "-01-01 00:00:00', '" & (Y - 1) & "-02-28 00:00:00', 75);",
+            "WITH RECURSIVE m(i) AS (SELECT 0 UNION ALL SELECT i + 1 FROM m WHERE i < 29)",
+            " INSERT INTO tblRents (Property, Unit, Tenant, PaidDate, Amount, PaidBy) SELECT 'Elm Street', '1', 'Old, Tim',",
+            " date('" & (Y - 4) & "-01-05', '+' || i || ' months') || ' 00:00:00', 600, 'Old' FROM m;",
+            "WITH RECURSIVE m(i) AS (SELECT 3 UNION ALL SELECT i + 1 FROM m WHERE i < 11)",
+            " INSERT INTO tblRents (Property, Unit, Tenant, PaidDate, Amount, PaidBy) SELECT 'Elm Street', u, t,",
+            " date('" & (Y - 1) & "-01-0' || u, '+' || i || ' months') || ' 00:00:00', 650, t FROM m, (SELECT '1' AS u, 'Smith' AS t UNION SELECT '2', 'Jones');"}))
+        Dim Report As Form = Nothing
+        Assert.Equal("Page 1 of 1|1", Preview(AddressOf EasyManage.vb.modSubsReports.rpIndividualRentRecord,
+                                             Sub(f)
+                                                 Dialogs.Find(Of RadioButton)(f, "rbCurrentAndMovedOut").Checked = True
+                                                 Dialogs.Find(Of TextBox)(f, "txtTenant").Text = "Old"
+                                             End Sub, Report))
+        Assert.Equal("Page 1 of 1|1", Preview(AddressOf EasyManage.vb.modSubsReports.rpIndividualRentRecord,
+                                             Sub(f)
+                                                 Dialogs.Find(Of TextBox)(f, "txtProperty").Text = "Elm Street"
+                                                 Dialogs.Find(Of TextBox)(f, "txtUnit").Text = "1"
+                                             End Sub, Report))
+    End Sub
+
     ' The number of the PDF printer's latest job, whatever others print meanwhile.
     Private Shared Function LastPdfJob() As Integer
         Dim Lpstat As Process = Process.Start(New ProcessStartInfo("lpstat", "-W all -o PDF") With {.UseShellExecute = False, .RedirectStandardOutput = True})
