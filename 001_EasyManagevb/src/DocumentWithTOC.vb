@@ -69,4 +69,12 @@ Public Class DocumentWithTOC
         End If
     End Sub
 
+    Protected Overrides Sub OnEndPrint(ByVal e As PrintEventArgs)
+        ' Under Mono the printed pages reach CUPS as drawn, landscape ones as landscape pages; a
+        ' document that also says landscape has CUPS turn every page after the first to portrait and
+        ' cut it off. The document goes to CUPS after this, so it goes as its pages are drawn.
+        MyBase.OnEndPrint(e)
+        If Not PrintController.IsPreview Then DefaultPageSettings.Landscape = False
+    End Sub
+
 End Class
