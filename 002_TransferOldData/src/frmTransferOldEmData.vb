@@ -70,11 +70,11 @@ Private Sub LoadPath()
     Dim DefaultPath As String = "C:\EM"
 
     'Does this exist?
-    If Dir(DefaultPath & conDbfTestFile).Length = 0 And Dir(DefaultPath & UCase(conDbfTestFile)).Length = 0 Then
+    If Not HasOldData(DefaultPath) Then
         DefaultPath = "C:\"
     End If
     Me.DirListBox1.Path = DefaultPath
-    If Dir(DefaultPath & conDbfTestFile).Length > 0 Or Dir(DefaultPath & UCase(conDbfTestFile)).Length > 0 Then
+    If HasOldData(DefaultPath) Then
         Me.btnDoIt.Enabled = True
     Else
         Me.btnDoIt.Enabled = False
@@ -82,11 +82,16 @@ Private Sub LoadPath()
     Me.lblNotFound.Visible = Not Me.btnDoIt.Enabled
 End Sub
 
+' Whether Folder holds the old data, its files named in lower case or in DOS's upper case.
+Private Function HasOldData(ByVal Folder As String) As Boolean
+    Return Dir(Folder & conDbfTestFile).Length > 0 Or Dir(Folder & UCase(conDbfTestFile)).Length > 0
+End Function
+
 Private Sub DirListBox1_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles DirListBox1.SelectedIndexChanged
     Dim Buf As String
 
     Buf = Me.DirListBox1.DirList(Me.DirListBox1.DirListIndex)
-    If Dir(Buf & conDbfTestFile).Length > 0 Or Dir(Buf & UCase(conDbfTestFile)).Length > 0 Then
+    If HasOldData(Buf) Then
         Me.btnDoIt.Enabled = True
     Else
         Me.btnDoIt.Enabled = False
