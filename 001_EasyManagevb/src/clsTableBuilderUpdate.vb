@@ -12,7 +12,7 @@ Public Class clsTableBuilderUpdate
             sb.Append(Value.Replace("'", "''"))
             sb.Append(TypeSpecifier)
         Else
-            If Name = "MovedIn" Or Name = "MovedOut" Or Name = "LeaseExpire" Or Name = "LastRaise" Or Name = "SmokeDate" Or Name = "PaidForDate" Then
+            If Name = "MovedIn" Or Name = "MovedOut" Or Name = "LeaseExpire" Or Name = "LastRaise" Or Name = "SmokeDate" Or Name = "PaidForDate" Or TypeSpecifier.Length = 0 Then
                 sb.Append("Null")
             Else
                 If Name = "Email_1" Or Name = "Email_2" Or Name = "Email_3" Or Name = "Email_4" Then
@@ -29,11 +29,17 @@ Public Class clsTableBuilderUpdate
         mDelim = " Set "
     End Sub
     Public Sub DateLiteral(ByRef Name As String, ByRef Value As String)
-        Add(Name, Value, "#")
+        Add(Name, DateText(Value), "#")
     End Sub
     Public Sub NumberLiteral(ByRef Name As String, ByRef Value As String)
         Add(Name, NumberText(Value), "")
     End Sub
+    Private Shared Function DateText(ByVal Value As String) As String
+        If Value.Trim.Length > 0 AndAlso (Value.Contains("#") OrElse Not IsDate(Value)) Then
+            Throw New ArgumentException("Value is not a date.", "Value")
+        End If
+        Return Value
+    End Function
     Private Shared Function NumberText(ByVal Value As String) As String
         Dim LValue As String = Value.Replace(",", "")
         Dim Parsed As Decimal

@@ -6,7 +6,7 @@ Public Class clsTimeEvent
         mNow = Now()
     End Sub
 
-    Public Function tStop() As Integer
+    Public Function tStop() As Long
         Return DateTime.Now.Subtract(mNow).Ticks
     End Function
 End Class

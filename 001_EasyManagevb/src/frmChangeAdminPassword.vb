@@ -35,8 +35,11 @@ Public Class frmChangeAdminPassword
             tu.StringLiteral("poweruser", Me.TextBox1.Text)
         End If
         DbCmd.CommandText = tu.ToString("tblAdmin")
-        DbCmd.ExecuteNonQuery()
-        OleDbClose()
+        Try
+            DbCmd.ExecuteNonQuery()
+        Finally
+            OleDbClose()
+        End Try
         MsgBox(IIf(rbAdmin.Checked, rbAdmin.Text, rbPowerUser.Text) & " password has been changed")
         Me.Close()
     End Sub

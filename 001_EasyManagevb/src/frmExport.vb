@@ -59,6 +59,7 @@ Public Class frmExport
   Private Sub DoSave()
     Dim tbWhere As New clsTableBuilderWhere
     Dim sDbPath As String
+    Dim sValue As String
     Dim BofA As String
     Dim rdr As OleDbDataReader
     Dim CurrentRow As Short
@@ -150,7 +151,10 @@ Public Class frmExport
         End If
         For Icols = 0 To CShort(rdr.FieldCount - 1)
           If Icols <> 0 Then Print(1, ",")
-          Print(1, rdr.Item(Icols).ToString)
+          ' A value holding a comma, quote or line break is quoted, its quotes doubled.
+          sValue = rdr.Item(Icols).ToString
+          If sValue.IndexOfAny(New Char() {","c, """"c, ControlChars.Cr, ControlChars.Lf}) >= 0 Then sValue = """" & sValue.Replace("""", """""") & """"
+          Print(1, sValue)
         Next
         PrintLine(1)
         ' Counts data rows only, not the header line. As a Short it overflows past 32767 rows.

@@ -131,7 +131,7 @@ Public Class frmMain
 ReAttach:
 
         Try
-            ' OleDbOpen swallows its errors, so a missing database is looked for here.
+            ' A missing database is looked for here; OleDbOpen throws the other errors of opening it.
             If Not File.Exists(Path.GetFullPath(DbPath & DbName)) Then Throw New FileNotFoundException(DbPath & DbName)
             OleDbOpen()
         Catch ex As Exception
@@ -196,6 +196,7 @@ ReAttach:
         End If
         RegVersion = Registry.ClassesRoot.OpenSubKey(SubKeyNames(intSubKey))
         strWordVersion = RegVersion.GetValue(String.Empty)
+        RegVersion.Close()
 
         Dim VersionParts() As String
         VersionParts = Split(strWordVersion, ".")
@@ -341,6 +342,7 @@ ReAttach:
             OleDbClose()
         End If
 fred:   OleDbClose()
+        If Err.Number <> 0 Then MsgBox("Error: " & Err.Description, MsgBoxStyle.Critical)
         End
 
     End Sub
@@ -539,6 +541,7 @@ fred:   OleDbClose()
         pen.StartCap = Drawing2D.LineCap.DiamondAnchor
         pen.EndCap = Drawing2D.LineCap.DiamondAnchor
         g.DrawLine(pen, 140, 16, 140, 440)
+        pen.Dispose()
 
     End Sub
 

@@ -58,6 +58,7 @@ Public Class frmMonthYear
             MsgBox("Error: entered Month/Year CANNOT be AFTER this month. " & _
                     "Only THIS month or prior months allowed. Try again.", _
                     MsgBoxStyle.Critical, Format(MonthYear, conMonthYear))
+            MonthYear = Nothing
             Exit Sub
         End If
 

@@ -121,9 +121,13 @@ Public Class frmMonthlyUpdate
         Dim conditions As clsTableBuilderWhere
         Dim ddd As Date = CType(txtThisUpdate.Text, Date)
         sCmdText = Format(ddd, conMonthYear)
-        ' Only a repeat of the last month is caught here; earlier months pass this check.
+        ' A repeat of the last month, or a month before it, is not posted again.
         If sCmdText = txtLastUpdate.Text Then
             UpdateNotAllowed("THIS")
+            Exit Sub
+        End If
+        If txtLastUpdate.Text.Length > 0 AndAlso ddd < CType(txtLastUpdate.Text, Date) Then
+            UpdateNotAllowed("Prior")
             Exit Sub
         End If
         FutureMonth(ddd)
@@ -172,13 +176,13 @@ Public Class frmMonthlyUpdate
             sCmdText = CreateUpdateString("AUTO-RENT UPDATE", "")
         Else
             ' This runs after balances change, so PastDue>0 here also matches the updated
-            ' balances.
-            sCmdText = CreateUpdateString("Late Fee", " and PastDue>0")
+            ' balances; tenants with no late fee got none.
+            sCmdText = CreateUpdateString("Late Fee", " and PastDue>0 and LateFee is not null")
         End If
         DbCmd.CommandText = sCmdText
         DbCmd.ExecuteNonQuery()
 
-        flgCompactDatabase = False
+        flgCompactDatabase = True
     End Sub
 
     Private Function CreateUpdateString(ByVal PaidBy As String, ByVal WhereSuffix As String) As String

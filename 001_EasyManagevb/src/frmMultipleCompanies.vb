@@ -117,7 +117,7 @@ EndThisSub:
 
     Private Sub lstCompanies_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lstCompanies.SelectedIndexChanged
         ' The active company can be neither reselected nor deleted.
-        Me.btnUseSelected.Enabled = (Me.lstCompanies.SelectedItem <> Me.CurrentCompany)
+        Me.btnUseSelected.Enabled = Me.lstCompanies.SelectedItem IsNot Nothing AndAlso (Me.lstCompanies.SelectedItem <> Me.CurrentCompany)
         Me.btnDeleteSelected.Enabled = Me.btnUseSelected.Enabled
     End Sub
 

@@ -42,9 +42,8 @@ Partial Public Class frmSetInputSecurity
         DbCmd.CommandText = ("Alter table tbladmin ADD column RentInputSecurity text(10)")
         ' next statement possibly in error line if the column already exists
         On Error Resume Next
-        ' On Error Resume Next stays in effect for the rest of DoSave, so a failed update below is
-        ' also passed over and the success message still shows.
         DbCmd.ExecuteNonQuery()
+        On Error GoTo 0
         OleDbClose()
 
         OleDbOpen()

@@ -17,7 +17,7 @@ Public Class frmSystemSettings
 
         If Mid$(dbPath, dbPath.Length) <> "\" Then
             dbPath = dbPath + "\"
-            boxCurrentDatabase.Text = dbPath & "\" & dbName
+            boxCurrentDatabase.Text = dbPath & dbName
         Else
             boxCurrentDatabase.Text = dbPath & dbName
         End If
@@ -79,13 +79,14 @@ Public Class frmSystemSettings
             DefaultIndex = DefaultPrinter
         End If
 
-        cmboPrinters.SelectedIndex = DefaultIndex
+        If cmboPrinters.Items.Count > 0 Then cmboPrinters.SelectedIndex = DefaultIndex
     End Sub
 
     Private Function GetSize(ByRef sss As String) As String
         Dim x As FileInfo
 
         x = New FileInfo(Path.GetFullPath(sss))
+        If Not x.Exists Then Return ""
         GetSize = Format(x.Length / 1024, "#,##0.0 Kb")
 
     End Function
@@ -156,6 +157,9 @@ Public Class frmSystemSettings
             End If
 
             f.ShowDialog()
+            rs.Close()
+            OleDbClose()
+        Else
             rs.Close()
             OleDbClose()
         End If

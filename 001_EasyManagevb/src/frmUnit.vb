@@ -16,7 +16,7 @@ Public Class frmUnit
   ''' </summary>
   Public flgNotes As Boolean
   ''' <summary>
-  ''' Row ID of the last loaded unit, used as the WHERE key in DoSave. ClearBoxes does not reset it.
+  ''' Row ID of the loaded unit, used as the WHERE key in DoSave; 0 when no row was found.
   ''' </summary>
   Private ID As Integer
   '================================================================================================================
@@ -39,9 +39,9 @@ Public Class frmUnit
     End If
     Me.Text = "Property / Unit " & strNote
     LoadTreeview(TreeView1)
-    ' This runs after the mode branch, so in either mode pnlSmoke is hidden when the tree has no
-    ' nodes.
-    pnlSmoke.Visible = TreeView1.Nodes.Count > 0
+    ' This runs after the mode branch: in smoke date mode pnlSmoke is hidden when the tree has no
+    ' nodes, and in notes mode it stays hidden.
+    pnlSmoke.Visible = Not flgNotes AndAlso TreeView1.Nodes.Count > 0
     ToolTip1.SetToolTip(btnExit, "Click to Exit this form")
     ToolTip1.SetToolTip(btnSave, "Click to Save")
     ToolTip1.SetToolTip(btnIgnore, "Click to Ignore")
@@ -94,6 +94,7 @@ Public Class frmUnit
     Dim DbDReader As OleDbDataReader = DbCmd.ExecuteReader()
     ' If no row matches, the boxes stay empty but the editors are still enabled below.
     ClearBoxes()
+    ID = 0
     If DbDReader.Read Then
       ' Column order is fixed: notes, ID, four first/last name pairs, then the smoke date in
       ' column 10.

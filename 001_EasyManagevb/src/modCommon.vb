@@ -473,7 +473,7 @@ L0:
 
     Function GetFirstDayOfMonthYear(ByVal ddd As Date) As Date
         'given a DATE, replace the DAY with a 1 and return the date
-        GetFirstDayOfMonthYear = CDate(Month(ddd).ToString & "/1/" & Year(ddd).ToString)
+        GetFirstDayOfMonthYear = DateSerial(Year(ddd), Month(ddd), 1)
 
     End Function
 

@@ -19,13 +19,13 @@ Module modFmt
     Public Function FmtDollar(ByVal sss As String) As String
         If Not sss.Length > 0 Then Return ""
         If Not IsNumeric(sss) Then Return ""
-        Return Format(CSng(sss), strFmtSingle)
+        Return Format(CDbl(sss), strFmtSingle)
     End Function
 
     Public Function FmtNumber(ByVal sss As String) As String
         If sss.Length = 0 Then Return ""
         If Not IsNumeric(sss) Then Return sss
-        Return Format(CSng(sss), strFmtNumber)
+        Return Format(CDbl(sss), strFmtNumber)
     End Function
 
 End Module

@@ -18,7 +18,7 @@ Module modOpenClose
 
         Exit Sub
 OleDbOpen_error:
-
+        Throw Err.GetException()
     End Sub
 
     Public Sub OleDbClose()

@@ -204,7 +204,7 @@ Module modSubsUtilities
 
                 Dim di As New IO.DirectoryInfo(Filename & "Database\")
 
-                If di.GetFiles("*.mdb").Length = 0 Then
+                If Not di.Exists OrElse di.GetFiles("*.mdb").Length = 0 Then
 
                     MsgBox("Error: can't find database in this folder. Nothing was done.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, Filename)
 
@@ -214,12 +214,15 @@ Module modSubsUtilities
 
                 '... we have multiple companies
                 Dim CheckCompany As New frmMultipleCompanies
+                Dim SaveDbPath As String = DbPath
 
                 DbPath = Filename & "Database\"
 
                 CheckCompany.ShowDialog()
 
                 If Not CheckCompany.flgNewCompany Then
+
+                    DbPath = SaveDbPath
 
                     MsgBox("Error: no database selected. Nothing was done.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly)
 

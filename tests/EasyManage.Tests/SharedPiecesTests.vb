@@ -125,6 +125,18 @@ Public Class SharedPiecesTests
         Assert.Equal("Left keys" & vbCrLf & "with the neighbour", Result)
     End Sub
 
+    ' Where dates read day/month/year, the first of a month is still that month's first day.
+    <Fact>
+    Public Sub FirstDayOfTheMonthUnderADayMonthCulture()
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-GB")
+        Try
+            Assert.Equal(#3/1/2025#, EasyManage.vb.modCommon.GetFirstDayOfMonthYear(#3/15/2025#))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
     <Fact>
     Public Sub CompanySettingsSaveTheRowAndReloadTheTitle()
         TestDb.NewRunFolder()

@@ -187,10 +187,31 @@ Public Class StartAndTenantsTests
         Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
     End Sub
 
+    ' A month before the last one posted is not posted again.
+    <Fact>
+    Public Sub MonthlyUpdateForAMonthBeforeTheLastIsRefused()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        TestDb.Exec(Db, "UPDATE tblPostDate SET LastPostRentDate = date('now', 'start of month', '-1 months') || ' 00:00:00'")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtThisUpdate").Text = Format(DateAdd(DateInterval.Month, -3, Now), "MMM yyyy")
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+            Assert.Equal({"Error: Cannot UPDATE for a Prior month. Update not allowed."}, D.Messages)
+        End Using
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
+    End Sub
+
+    ' Smith owes but has no late fee: no charge for him, no row.
     <Fact>
     Public Sub FirstLateFeeUpdateAsksTheMonthAndChargesWhoOwes()
         TestDb.NewRunFolder()
         TestDb.SeedSample()
+        TestDb.Exec(Db, "UPDATE tblTenants SET PastDue = 40, LateFee = NULL WHERE TenantLast_1 = 'Smith'")
         EasyManage.vb.modSettings.flgLoggedInAdmin = True
         Using D As New Dialogs()
             D.OnForm(Sub(f) KeyDown(CType(f, Form), Keys.F5))
@@ -201,6 +222,7 @@ Public Class StartAndTenantsTests
             EasyManage.vb.modSubsTenantsPayments.tpMonthlyLateFeeUpdate()
         End Using
         Assert.Equal("Jones Bob -30", CStr(TestDb.Scalar("SELECT group_concat(Tenant || ' ' || Amount, '|') FROM tblRents WHERE PaidBy = 'Late Fee'")))
+        Assert.Equal(1L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'Late Fee'")))
         Assert.Equal(80.0, CDbl(TestDb.Scalar("SELECT PastDue FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
         Assert.Equal(DateSerial(Now.Year, Now.Month, 1), CDate(TestDb.Scalar("SELECT LastPostLateFeeDate FROM tblPostDate")))
     End Sub
@@ -218,6 +240,32 @@ Public Class StartAndTenantsTests
                          f.Close()
                      End Sub)
             EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+        End Using
+        Assert.False(StayedOpen)
+        Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
+    End Sub
+
+    ' A next month refused, then the month window closed by its close box: nothing is posted.
+    <Fact>
+    Public Sub RefusedFirstMonthThenClosedClosesTheUpdateUnposted()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        Dim StayedOpen As Boolean = False
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dim NextMonth As Date = DateAdd(DateInterval.Month, 1, Now)
+                         Dialogs.Find(Of TextBox)(f, "txtMonth").Text = NextMonth.Month.ToString
+                         Dialogs.Find(Of TextBox)(f, "txtYear").Text = NextMonth.Year.ToString
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(f)
+                         StayedOpen = True
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsTenantsPayments.tpMonthlyRentUpdate()
+            Assert.StartsWith("Error: entered Month/Year CANNOT be AFTER this month.", D.Messages.Single)
         End Using
         Assert.False(StayedOpen)
         Assert.Equal(0L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblRents WHERE PaidBy = 'AUTO-RENT UPDATE'")))
@@ -251,9 +299,11 @@ Public Class StartAndTenantsTests
         WithTenant("Jo", Sub(f)
                              Dialogs.Find(Of TextBox)(f, "txtHomePhone_1").Text = "555-9999"
                              Dialogs.Find(Of TextBox)(f, "txtEmployer").Text = "Acme"
+                             Dialogs.Find(Of TextBox)(f, "txtLateFee").Text = ""
                              Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
                          End Sub)
-        Assert.Equal("555-9999|Acme", CStr(TestDb.Scalar("SELECT HomePhone_1 || '|' || Employer FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
+        ' A late fee left empty is no late fee (Null), not an empty text in a number column.
+        Assert.Equal("555-9999|Acme|1", CStr(TestDb.Scalar("SELECT HomePhone_1 || '|' || Employer || '|' || (LateFee IS NULL) FROM tblTenants WHERE TenantLast_1 = 'Jones'")))
     End Sub
 
     <Fact>

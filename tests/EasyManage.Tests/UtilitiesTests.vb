@@ -173,6 +173,25 @@ Public Class UtilitiesTests
         End Using
     End Sub
 
+    ' A CSV export quotes a value that holds a comma, so the row keeps its columns.
+    <Fact>
+    Public Sub CsvExportQuotesAValueWithAComma()
+        Start()
+        TestDb.Exec("C:/EasyManage/database/EasyManage6.mdb", "UPDATE tblPropertyUnits SET Address = '12 Elm Street, Apt 2' WHERE Unit = '2'")
+        MenuItem("6. Export")
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of RadioButton)(f, "rbCSV").Checked = True
+                         Dialogs.Find(Of TextBox)(f, "txtTenantLast").Text = "Jo"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsUtilities.utExport()
+        End Using
+        Dim Lines() As String = File.ReadAllLines(AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv")
+        Assert.StartsWith("Elm Street,2,""12 Elm Street, Apt 2"",Springfield,", Lines(1))
+    End Sub
+
     ' Save copies Database\ and Notices\ to the folder picked (the last one offered again); Restore
     ' copies them back over the live ones.
     <Fact>
@@ -242,6 +261,35 @@ Public Class UtilitiesTests
         Assert.Equal("Moved Co", EasyManage.vb.modSettings.PrintCompanyName)
     End Sub
 
+    ' Attach to a folder with no Database\ is refused; so is one whose Database\ holds only other
+    ' companies when none is picked, and the program stays on its database.
+    <Fact>
+    Public Sub AttachToAFolderWithoutTheDatabaseIsRefused()
+        Start()
+        Dim Home As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
+        If Directory.Exists(Path.Combine(Home, "Database")) Then Directory.Delete(Path.Combine(Home, "Database"), True)
+        Dim PickHome As Action(Of Form) = Sub(f)
+                                              Dim Tree As TreeView = f.Controls.OfType(Of TreeView).First
+                                              Tree.SelectedNode = Tree.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "Personal")
+                                              f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                          End Sub
+        Using D As New Dialogs()
+            D.OnForm(PickHome)
+            EasyManage.vb.modSubsUtilities.utAttachToDatabase()
+            Assert.Equal({"Error: can't find database in this folder. Nothing was done."}, D.Messages)
+        End Using
+        Directory.CreateDirectory(Path.Combine(Home, "Database"))
+        File.Copy("C:/EasyManage/Database/EasyManage6.mdb", Path.Combine(Home, "Database/Other.mdb"))
+        Using D As New Dialogs()
+            D.OnForm(PickHome)
+            D.OnForm(Sub(f) Dialogs.Find(Of Button)(f, "btnExit").PerformClick())
+            EasyManage.vb.modSubsUtilities.utAttachToDatabase()
+            Assert.Equal({"Error: no database selected. Nothing was done."}, D.Messages)
+        End Using
+        Directory.Delete(Path.Combine(Home, "Database"), True)
+        Assert.Equal("C:\EasyManage\database\", EasyManage.vb.modSettings.DbPath)
+    End Sub
+
     ' A new company database, emptied and named, is listed beside the first and can be used.
     <Fact>
     Public Sub CreatedCompanyIsListedAndUsed()
@@ -288,6 +336,30 @@ Public Class UtilitiesTests
         Assert.True(File.Exists(Path.GetFullPath(EasyManage.vb.modSettings.SettingGet("LocateFilename") & "Database\EasyManage6.mdb")))
     End Sub
 
+    ' With no saved database in the save folder yet, the settings window still opens. A Save with no
+    ' one chosen to enter rents (the column there, empty) does not say it was set.
+    <Fact>
+    Public Sub SystemSettingsOpenWithNoSavedDatabaseAndSaveNoEmptyRentInputSecurity()
+        Start()
+        TestDb.Exec("C:/EasyManage/database/EasyManage6.mdb", "ALTER TABLE tblAdmin ADD COLUMN RentInputSecurity TEXT(10)")
+        Directory.CreateDirectory("Saved")
+        EasyManage.vb.modSettings.SettingPut("SaveFilename", Path.GetFullPath("Saved") & "\")
+        MenuItem("4. System Settings")
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Assert.Equal("", Dialogs.Find(Of Label)(f, "lblSaveSize").Text)
+                         Dialogs.Find(Of Button)(f, "btnSetRentInput").PerformClick()
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(f)
+                         Assert.ThrowsAny(Of Exception)(Sub() Dialogs.Find(Of Button)(f, "btnSave").PerformClick())
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsUtilities.utSystemSettings()
+            Assert.Empty(D.Messages)
+        End Using
+    End Sub
+
     ' Deleting a company (one with no properties) removes its file and its line in the list.
     <Fact>
     Public Sub DeletedCompanyLeavesNoFile()
@@ -295,15 +367,20 @@ Public Class UtilitiesTests
         File.Copy("C:/EasyManage/Database/EasyManage6.mdb", "C:/EasyManage/Database/Empty.mdb")
         TestDb.Exec("C:/EasyManage/Database/Empty.mdb", "DELETE FROM tblPropertyUnits")
         File.WriteAllLines("C:/EasyManage/Database/MultipleCompanies.txt", {"EasyManage6.mdb", "Empty.mdb"})
+        EasyManage.vb.modSettings.SettingPut("CurrentCompany", "EasyManage6.mdb")
         MenuItem("B. Multiple Companies")
+        Dim Offered As Boolean = True
         Using D As New Dialogs()
             D.OnForm(Sub(f)
                          Dialogs.Find(Of ListBox)(f, "lstCompanies").SelectedItem = "Empty.mdb"
                          Dialogs.Find(Of Button)(f, "btnDeleteSelected").PerformClick()
+                         ' Nothing is selected then: neither Use nor Delete is offered.
+                         Offered = Dialogs.Find(Of Button)(f, "btnUseSelected").Enabled Or Dialogs.Find(Of Button)(f, "btnDeleteSelected").Enabled
                          f.Close()
                      End Sub)
             EasyManage.vb.modSubsUtilities.utMultipleCompanies()
         End Using
+        Assert.False(Offered)
         Assert.False(File.Exists("C:/EasyManage/Database/Empty.mdb"))
         Assert.Equal({"EasyManage6.mdb"}, File.ReadAllLines("C:/EasyManage/Database/MultipleCompanies.txt"))
     End Sub
