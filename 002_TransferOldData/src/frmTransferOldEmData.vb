@@ -159,7 +159,7 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
     Tenants(21, 0) = 29 : Tenants(21, 1) = 25
 
     ' DefaultButton2 makes No the default, so pressing Enter does not wipe the database.
-    If MsgBox("Warning - this operation will remove all existing database entries. Are you sure you want to do this?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+    If MsgBox("Warning - this operation will remove all existing database entries. Are you sure you want to do this?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.YesNo) = MsgBoxResult.No Then
         Exit Sub
     End If
     Me.Cursor = Cursors.WaitCursor
@@ -190,23 +190,30 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
 
     ' This is where it all happens
     ' ****************************
-    DoTenants("TENANTS", "tblTenants", Tenants)
-    DoTenants("MovedOut", "tblMovedOut", tblMovedOut)
-    DoIt("prop_fil", "tblPropertyUnits")
-    DoIt("ctgy_fil", "tblCategories")
-    DoIt("ledger", "tblLedger")
-    DoIt("rent_fil", "tblRents")
+    ' Should a step fail, the old data, the database and the error file are closed and Exit shows
+    ' again all the same.
+    Try
+        DoTenants("TENANTS", "tblTenants", Tenants)
+        DoTenants("MovedOut", "tblMovedOut", tblMovedOut)
+        DoIt("prop_fil", "tblPropertyUnits")
+        DoIt("ctgy_fil", "tblCategories")
+        DoIt("ledger", "tblLedger")
+        DoIt("rent_fil", "tblRents")
 
-    ' This must run after tblRents is filled, because it only rewrites rows already copied.
-    UpdatePaidForDate("tblRents")
-    AccDb.Execute("upd99")
+        ' This must run after tblRents is filled, because it only rewrites rows already copied.
+        UpdatePaidForDate("tblRents")
+        AccDb.Execute("upd99")
 
-    ' Update postdates so that all entries will get processed
-    Buf = "Update tblPostDate set LastPostRentDate=#1/1/1900#, LastPostLateFeeDate=#1/1/1900#"
-    AccDb.Execute(Buf)
-    FileClose(1)
-    cn.Close()
-    AccDb.Close()
+        ' Update postdates so that all entries will get processed
+        Buf = "Update tblPostDate set LastPostRentDate=#1/1/1900#, LastPostLateFeeDate=#1/1/1900#"
+        AccDb.Execute(Buf)
+    Finally
+        FileClose(1)
+        cn.Close()
+        AccDb.Close()
+        Me.btnExit.Visible = True
+        Me.Cursor = Cursors.Default
+    End Try
 
     If flgErrorsFound Then
         Me.lblCopyErrors.Visible = True
@@ -216,8 +223,6 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
     Me.lblAllDone.Visible = True
     Me.lblAllDone.Refresh()
     Me.lblAllDone.Text = "All Done"
-    Me.btnExit.Visible = True
-    Me.Cursor = Cursors.Default
 End Sub
 
 Private Sub UpdatePaidForDate(ByVal Table As String)
@@ -319,7 +324,8 @@ Private Function GetFirst(ByRef Tenant As Object) As Object
     End If
 
     ' The value is split at its first space, so "Smith John" gives last "Smith" and first "John".
-    ' With no space, or one at the very start, both halves come back as Nothing.
+    ' A single word, "Cher", is all last name with no first; a blank value, or one with a space at
+    ' the very start, gives Nothing for both.
     Space = Tenant.IndexOf(" ")
     If Space > 0 Then
         Return Tenant.Substring(Space + 1)
@@ -336,6 +342,8 @@ Private Function GetLast(ByRef Tenant As Object) As Object
     End If
 
     Space = Tenant.IndexOf(" ")
+    ' No space: the whole word is the last name.
+    If Space < 0 Then Space = Tenant.Length
     If Space > 0 Then
         Return Tenant.Substring(0, Space)
     End If

@@ -18,7 +18,7 @@ Public Class TransferTests
         Dim Old As String = Path.Combine(Root, "C:/EM/")
         Dim Tenant As String = "PROPERTY:C25,UNIT:C10,TENANT1:C40,TENANT2:C40,TENANT3:C40,TENANT4:C40,HPHONE:C20,WPHONE:C20,RENT:N10.2,LATEFEE:N10.2,MOVEDIN:D8,LEASEEXP:D8,LASTRAISE:D8,SECDEP:N10.2,PASTDUE:N10.2,EMPLOYER:C30,MOVEDOUT:D8,PARKING:C20"
         WriteDbf(Old & "TENANTS.DBF", Tenant & ",APPLIANCE:C30,HPHONE2:C20,WPHONE2:C20,EMERG:C20,COMMENT1:C40,COMMENT2:C40,COMMENT3:C40,MISC:C60",
-                 {"Elm Street", "1", "Smith John", "Smith Mary", "", "", "555-1111", "555-2222", "650.00", "25.00", "20060301", "20070228", "", "650.00", "0.00", "Acme", "", "Spot 1", "Stove", "", "", "555-9999", "Good tenant", "", "", ""})
+                 {"Elm Street", "1", "Smith John", "Cher", "", "", "555-1111", "555-2222", "650.00", "25.00", "20060301", "20070228", "", "650.00", "0.00", "Acme", "", "Spot 1", "Stove", "", "", "555-9999", "Good tenant", "", "", ""})
         WriteDbf(Old & "MOVEDOUT.DBF", Tenant & ",HPHONE2:C20,WPHONE2:C20,EMERG:C20,COMMENT1:C40,COMMENT2:C40,COMMENT3:C40,MISC:C60",
                  {"Oak Ave", "A", "Brown Al", "", "", "", "555-4444", "", "500.00", "20.00", "20040101", "20050101", "", "500.00", "0.00", "", "20051231", "", "", "", "", "Left town", "", "", ""})
         WriteDbf(Old & "PROP_FIL.DBF", "PROPERTY:C25,UNIT:C10,SMOKEDATE:D8,ADDRESS:C25,CITY:C25,STATE:C2,ZIP:C10",
@@ -46,8 +46,9 @@ Public Class TransferTests
         End Using
     End Function
 
-    ' Transfer with the admin password asked for: every old table lands in the database, rents get
-    ' their PaidForDate, and the row whose category is too long is logged to C:\CopyErrors.txt.
+    ' Transfer with the admin password asked for: every old table lands in the database (a one-word
+    ' tenant name as the last name), rents get their PaidForDate, and the row whose category is too
+    ' long is logged to C:\CopyErrors.txt.
     <Fact>
     Public Sub TransfersOldDataAndLogsTheBadRow()
         Sql("UPDATE tblAdmin SET Admin = 'secret'")
@@ -65,7 +66,7 @@ Public Class TransferTests
             Form.ShowDialog()
             Assert.Contains("remove all existing database entries", d.Messages(0))
         End Using
-        Assert.Equal(1L, Sql("SELECT count(*) FROM tblTenants WHERE TenantLast_1 = 'Smith' AND TenantFirst_1 = 'John' AND TenantLast_2 = 'Smith' AND EmergencyPhone = '555-9999' AND Comment_1 = 'Good tenant'"))
+        Assert.Equal(1L, Sql("SELECT count(*) FROM tblTenants WHERE TenantLast_1 = 'Smith' AND TenantFirst_1 = 'John' AND TenantLast_2 = 'Cher' AND TenantFirst_2 IS NULL AND TenantLast_3 IS NULL AND EmergencyPhone = '555-9999' AND Comment_1 = 'Good tenant'"))
         Assert.Equal(1L, Sql("SELECT count(*) FROM tblMovedOut WHERE TenantLast_1 = 'Brown' AND MovedOut = '2005-12-31 00:00:00' AND Comment_1 = 'Left town'"))
         Assert.Equal(2L, Sql("SELECT count(*) FROM tblPropertyUnits"))
         Assert.Equal("RP", Sql("SELECT group_concat(Category) FROM tblCategories"))
