@@ -91,13 +91,15 @@ Public Class ucDateGetter
         If frm.SelectedDate.Length Then
             txtDate.Text = frm.SelectedDate
         End If
+        frm.Dispose()
         txtDate.Focus()
     End Sub
 
     Private Sub ucDateGetter_EnabledChanged(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles MyBase.EnabledChanged
-        ' Disabling greys the box the same way read-only mode does.
-        If sender.enabled Then
+        ' Disabling greys the box the same way read-only mode does; enabling again leaves a read-only
+        ' box grey.
+        If sender.enabled And Not txtDate.ReadOnly Then
             txtDate.BackColor = Drawing.SystemColors.Window
         Else
             txtDate.BackColor = Drawing.SystemColors.Control
