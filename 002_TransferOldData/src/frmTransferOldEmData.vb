@@ -190,30 +190,23 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
 
     ' This is where it all happens
     ' ****************************
-    ' Should a step fail, the old data, the database and the error file are closed and Exit shows
-    ' again all the same.
-    Try
-        DoTenants("TENANTS", "tblTenants", Tenants)
-        DoTenants("MovedOut", "tblMovedOut", tblMovedOut)
-        DoIt("prop_fil", "tblPropertyUnits")
-        DoIt("ctgy_fil", "tblCategories")
-        DoIt("ledger", "tblLedger")
-        DoIt("rent_fil", "tblRents")
+    DoTenants("TENANTS", "tblTenants", Tenants)
+    DoTenants("MovedOut", "tblMovedOut", tblMovedOut)
+    DoIt("prop_fil", "tblPropertyUnits")
+    DoIt("ctgy_fil", "tblCategories")
+    DoIt("ledger", "tblLedger")
+    DoIt("rent_fil", "tblRents")
 
-        ' This must run after tblRents is filled, because it only rewrites rows already copied.
-        UpdatePaidForDate("tblRents")
-        AccDb.Execute("upd99")
+    ' This must run after tblRents is filled, because it only rewrites rows already copied.
+    UpdatePaidForDate("tblRents")
+    AccDb.Execute("upd99")
 
-        ' Update postdates so that all entries will get processed
-        Buf = "Update tblPostDate set LastPostRentDate=#1/1/1900#, LastPostLateFeeDate=#1/1/1900#"
-        AccDb.Execute(Buf)
-    Finally
-        FileClose(1)
-        cn.Close()
-        AccDb.Close()
-        Me.btnExit.Visible = True
-        Me.Cursor = Cursors.Default
-    End Try
+    ' Update postdates so that all entries will get processed
+    Buf = "Update tblPostDate set LastPostRentDate=#1/1/1900#, LastPostLateFeeDate=#1/1/1900#"
+    AccDb.Execute(Buf)
+    FileClose(1)
+    cn.Close()
+    AccDb.Close()
 
     If flgErrorsFound Then
         Me.lblCopyErrors.Visible = True
@@ -223,6 +216,8 @@ Private Sub btnDoIt_Click(ByVal sender As System.Object, ByVal e As System.Event
     Me.lblAllDone.Visible = True
     Me.lblAllDone.Refresh()
     Me.lblAllDone.Text = "All Done"
+    Me.btnExit.Visible = True
+    Me.Cursor = Cursors.Default
 End Sub
 
 Private Sub UpdatePaidForDate(ByVal Table As String)
