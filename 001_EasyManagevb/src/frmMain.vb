@@ -334,9 +334,9 @@ ReAttach:
         If Not flgDidExport Then
             intResp = intResp
             If intResp = 7 Then
-                intResp = ExportMdb(ExportMdbPrep(""), rowc)
+                ExportMdb(ExportMdbPrep(""), rowc)
             Else
-                intResp = ExportMdb(ExportMdbPrep(""), rowc)
+                ExportMdb(ExportMdbPrep(""), rowc)
             End If
 
             OleDbClose()
