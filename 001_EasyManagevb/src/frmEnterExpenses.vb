@@ -119,6 +119,7 @@ Public Class frmEnterExpenses
         NewExpense()
         txtPaidTo.Focus()
         pnlEditRepeatDelete.Visible = False
+        flgDelete = False
     End Sub
     Private Sub frmEnterExpenses_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         OleDbClose()
@@ -152,7 +153,7 @@ Public Class frmEnterExpenses
         Dim id As Integer
         Dim r As DataRow
 
-        id = CInt(dt.Rows(SelectedIdx).Item(7))
+        id = CInt(dt.DefaultView(SelectedIdx).Item(7))
         strSQL = "Delete from tblLedger where ID=" & id
         r = dt.Rows.Find(id)
         r.Delete()
@@ -192,6 +193,7 @@ Public Class frmEnterExpenses
         btnSave.Visible = False
         pnlEditRepeatDelete.Visible = False
         DataGrid1.UnSelect(SelectedIdx)
+        flgDelete = False
     End Sub
 
     Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown

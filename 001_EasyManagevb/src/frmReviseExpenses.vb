@@ -213,9 +213,10 @@ Public Class frmReviseExpenses
             frmTheModify.CheckNr _
                 = CStr(.Item(SelectedIdx, 6).ToString)
 
-            ' Id is read from the DataTable rather than from a grid column.
+            ' Id has no grid column, so it is read from the table's view, whose rows are in the
+            ' order the grid shows them, also after a click on a column header sorts it.
             frmTheModify.Id _
-                = CInt(ds.Tables(0).Rows(SelectedIdx).Item(7))
+                = CInt(ds.Tables(0).DefaultView(SelectedIdx).Item(7))
 
         End With
 

@@ -17,6 +17,12 @@ Public Class ExpensesAndNoticesTests
         Grid.GetType.GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 2, Cell.Y + 2, 0)})
     End Sub
 
+    ' A click on a column's header, which sorts a grid by that column (from its MouseDown).
+    Private Shared Sub ClickHeader(ByVal Grid As DataGrid, ByVal Column As Integer)
+        Dim Cell As Drawing.Rectangle = Grid.GetCellBounds(0, Column)
+        Grid.GetType.GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Grid, New Object() {New MouseEventArgs(MouseButtons.Left, 1, Cell.X + 2, Cell.Y - 3, 0)})
+    End Sub
+
     ' Runs a report from its menu Sub: Prepare sets its form up and starts the preview, whose
     ' table of contents is handed back; Print presses the preview's Print instead of Exit.
     Private Shared Function PreviewContents(ByVal Report As Action, ByVal Prepare As Action(Of Form), Optional ByVal Print As Boolean = False) As String()
@@ -73,6 +79,63 @@ Public Class ExpensesAndNoticesTests
         Assert.Equal("1|85|Elm Street|RP", CStr(Ledger("COUNT(*) || '|' || MAX(Amount) || '|' || MAX(Property) || '|' || MAX(Category)")))
     End Sub
 
+    ' Clear after Modify, or Repeat of another row after Modify, starts a new expense: saving it
+    ' deleted the row picked before.
+    <Fact>
+    Public Sub ExpenseSavedAfterModifyThenClearOrRepeatIsAdded()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dim Grid As DataGrid = Dialogs.Find(Of DataGrid)(f, "DataGrid1")
+                         Dialogs.Find(Of TextBox)(f, "txtPaidTo").Text = "Gas Co"
+                         Dialogs.Find(Of TextBox)(f, "txtForWhat").Text = "Gas bill"
+                         Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "80"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         ClickRow(Grid, 0)
+                         Dialogs.Find(Of Button)(f, "btnModify").PerformClick()
+                         Dialogs.Find(Of Button)(f, "btnClear").PerformClick()
+                         Dialogs.Find(Of TextBox)(f, "txtPaidTo").Text = "Gas Co"
+                         Dialogs.Find(Of TextBox)(f, "txtForWhat").Text = "Gas meter"
+                         Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "20"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         ClickRow(Grid, 1)
+                         Dialogs.Find(Of Button)(f, "btnModify").PerformClick()
+                         ClickRow(Grid, 0)
+                         Dialogs.Find(Of Button)(f, "btnRepeat").PerformClick()
+                         Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "81"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsExpenses.exEnterExpenses()
+        End Using
+        Assert.Equal("3|181", CStr(Ledger("COUNT(*) || '|' || SUM(Amount)")))
+    End Sub
+
+    ' Sorted by a click on its Paid To header, the grid shows Acme first: Delete removes Acme.
+    <Fact>
+    Public Sub ExpenseDeletedFromTheSortedGridIsTheOneClicked()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs("Yes")
+            D.OnForm(Sub(f)
+                         Dim Grid As DataGrid = Dialogs.Find(Of DataGrid)(f, "DataGrid1")
+                         For Each PaidTo As String In {"Tree Service", "Acme Roofing"}
+                             Dialogs.Find(Of TextBox)(f, "txtPaidTo").Text = PaidTo
+                             Dialogs.Find(Of TextBox)(f, "txtForWhat").Text = "Work"
+                             Dialogs.Find(Of TextBox)(f, "txtAmount").Text = "100"
+                             Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                         Next
+                         ClickHeader(Grid, 2)
+                         ClickRow(Grid, 0)
+                         Dialogs.Find(Of Button)(f, "btnDelete").PerformClick()
+                         f.Close()
+                     End Sub)
+            EasyManage.vb.modSubsExpenses.exEnterExpenses()
+        End Using
+        Assert.Equal("Tree Service", CStr(TestDb.Scalar("SELECT GROUP_CONCAT(PaidTo) FROM tblLedger WHERE ForWhat = 'Work'")))
+    End Sub
+
     <Fact>
     Public Sub RevisedExpenseIsFoundAndChanged()
         TestDb.NewRunFolder()
@@ -92,6 +155,30 @@ Public Class ExpensesAndNoticesTests
             EasyManage.vb.modSubsExpenses.exReviseExpenses()
         End Using
         Assert.Equal("Water and sewer", CStr(TestDb.Scalar("SELECT ForWhat FROM tblLedger WHERE PaidTo = 'City Water'")))
+    End Sub
+
+    ' Sorted by a click on its Paid To header, the grid shows City Water first: Modify changes it.
+    <Fact>
+    Public Sub RevisedExpenseFromTheSortedGridIsTheOneClicked()
+        TestDb.NewRunFolder()
+        TestDb.SeedSample()
+        Using D As New Dialogs()
+            D.OnForm(Sub(f)
+                         Dim Grid As DataGrid = Dialogs.Find(Of DataGrid)(f, "DataGrid1")
+                         Dialogs.Find(Of ucDateGetter.ucDateGetter)(f, "ucDateFrom").strDate = "1/1/" & Now.Year
+                         Dialogs.Find(Of TextBox)(f, "txtCheckNr").Text = "100"
+                         ClickHeader(Grid, 2)
+                         ClickRow(Grid, 0)
+                         Dialogs.Find(Of Button)(f, "btnModify").PerformClick()
+                         f.Close()
+                     End Sub)
+            D.OnForm(Sub(f)
+                         Dialogs.Find(Of TextBox)(f, "txtForWhat").Text = "Water and sewer"
+                         Dialogs.Find(Of Button)(f, "btnSave").PerformClick()
+                     End Sub)
+            EasyManage.vb.modSubsExpenses.exReviseExpenses()
+        End Using
+        Assert.Equal("Joe Plumber: Leaky faucet|City Water: Water and sewer", CStr(TestDb.Scalar("SELECT GROUP_CONCAT(PaidTo || ': ' || ForWhat, '|') FROM tblLedger")))
     End Sub
 
     <Fact>
