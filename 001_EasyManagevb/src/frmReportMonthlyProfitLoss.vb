@@ -349,6 +349,11 @@ MyLoop:
             Case 1
                 rowSize2(1) = expHeadingSize(1)
                 TotalExpenses = Total
+                ' The last category has no next one to print its subtotal, so it comes here.
+                If strLastCategory.Length() <> 0 Then
+                    Prt.PrintRowBuf(lblBold.Font, New String() {"subTotal:", FmtDollar(SubTotal).ToString().PadLeft(10)}, rowSize2)
+                    Prt.NextYpos()
+                End If
             Case 2
                 rowSize2(1) = rowSize3(1)
                 TotalRent = Total

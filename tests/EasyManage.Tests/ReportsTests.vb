@@ -9,6 +9,9 @@ Public Class ReportsTests
         Return Frm.GetType.GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Frm)
     End Function
 
+    ' The first page that the last preview showed.
+    Private Shared FirstPage As Drawing.Bitmap
+
     ' Runs the menu's Sub; Fill gets the report form, Preview is pressed, and the preview's
     ' "Page x of n|contents, ..." comes back, with the report form in Report.
     Private Shared Function Preview(ByVal Menu As Action, ByVal Fill As Action(Of Form), ByRef Report As Form, Optional ByVal Answer As String = "Exit") As String
@@ -22,6 +25,7 @@ Public Class ReportsTests
                          f.Close()
                      End Sub)
             D.OnForm(Sub(p)
+                         FirstPage = CType(Dialogs.Find(Of PictureBox)(p, "picPage").Image, Drawing.Bitmap)
                          Seen = Dialogs.Find(Of Label)(p, "lblPage").Text & "|" & String.Join(", ", Dialogs.Find(Of ListBox)(p, "lstContents").Items.Cast(Of Object).Select(Function(i) i.ToString.Trim))
                          Dialogs.Find(Of Button)(p, "btn" & Answer).PerformClick()
                      End Sub)
@@ -80,6 +84,37 @@ Public Class ReportsTests
         Assert.Equal("Page 1 of 1|Elm Street", Seen)
         Assert.Equal(1350.0, CDbl(Field(Report, "TotalRent")))
         Assert.Equal(125.5, CDbl(Field(Report, "TotalExpenses")))
+    End Sub
+
+    ' How often Text shows on Page, drawn in Fnt at the left margin as clsPrint draws it.
+    Private Shared Function TimesShown(ByVal Page As Drawing.Bitmap, ByVal Text As String, ByVal Fnt As Drawing.Font) As Integer
+        Dim Times As Integer
+        Using Mark As New Drawing.Bitmap(Page.Width, Page.Height), g As Drawing.Graphics = Drawing.Graphics.FromImage(Mark)
+            g.Clear(Drawing.Color.White)
+            g.DrawString(Text, Fnt, Drawing.Brushes.Black, 25, 0)
+            Dim Size As Drawing.Size = Drawing.Size.Ceiling(g.MeasureString(Text, Fnt))
+            For Y As Integer = 0 To Page.Height - Size.Height
+                If Enumerable.Range(0, Size.Width * Size.Height).All(Function(i) Page.GetPixel(25 + i Mod Size.Width, Y + i \ Size.Width) = Mark.GetPixel(25 + i Mod Size.Width, i \ Size.Width)) Then Times += 1
+            Next
+        End Using
+        Return Times
+    End Function
+
+    ' Elm Street's January has Repairs and Utilities: the detail report ends each with its
+    ' subtotal, the last one too.
+    <Fact>
+    Public Sub MonthlyProfitLossDetailSubtotalsEachExpenseCategory()
+        Start("Monthly Profit/Loss Report")
+        EasyManage.vb.modSettings.flgLoggedInAdmin = True
+        TestDb.Exec("C:/EasyManage/database/EasyManage6.mdb", "INSERT INTO tblLedger (ExpenseDate, Property, PaidTo, ForWhat, Category, Amount) VALUES ('" & Now.Year & "-01-12 00:00:00', 'Elm Street', 'Power Co', 'Hall lights', 'UT', 40)")
+        Dim Report As Form = Nothing
+        Preview(AddressOf EasyManage.vb.modSubsReports.rpMonthlyProfitLoss,
+                Sub(f)
+                    Dialogs.Find(Of TextBox)(f, "txtMonth").Text = "1"
+                    SelectAll(f)
+                    Dialogs.Find(Of CheckedListBox)(f, "chlstProperty").SetItemChecked(1, False)
+                End Sub, Report)
+        Assert.Equal(2, TimesShown(FirstPage, "subTotal:", Dialogs.Find(Of Label)(Report, "lblBold").Font))
     End Sub
 
     <Fact>
