@@ -232,10 +232,12 @@ Public Class frmReportTenantPhoneNumbers
 					Exit Do
 				End If
 
-				' PageSoFar is the page being printed, so the entry points to this page.
-				PreviewDoc.AddTOCEntry(FirstProperty, 1, PageSoFar)
+				' PageSoFar is the page being printed, so the entry points to this page. A property
+				' carried on from the last page keeps its entry there.
+				If dtIdx = 0 OrElse dt.Rows(dtIdx - 1).Item(0).ToString <> FirstProperty Then PreviewDoc.AddTOCEntry(FirstProperty, 1, PageSoFar)
 
 				PropertyName = FirstProperty
+				If PropertyName.Length > 35 Then PropertyName = PropertyName.Substring(0, 35)
 
 				Prt.NextYpos()
 				Prt.PrintRow(Prt.GetBoldFont, PropertyName, 0)
@@ -243,8 +245,6 @@ Public Class frmReportTenantPhoneNumbers
 
 			LastProperty = FirstProperty
 			dtIdx = dtIdx + 1
-
-			If PropertyName.Length > 35 Then PropertyName = PropertyName.Substring(0, 35)
 
 			'build data for first person line
 			Dim buf(4) As String
@@ -265,13 +265,15 @@ Public Class frmReportTenantPhoneNumbers
 				Prt.PrintRowBuf(buf, ColHeadSpace)
 			End If
 
-			' buf is reused, so any column not set here keeps whatever the previous name line left
-			' in it.
+			' buf is reused: the third name line sets every column, the fourth only the name, so it
+			' keeps the other columns of the line before it.
 			If LastName3.Length > 0 Then
 				'build data for third name line
+				buf(0) = ""
 				buf(1) = FirstName3 & " " & LastName3
 				buf(2) = ""
 				buf(3) = ""
+				buf(4) = ""
 				Prt.PrintRowBuf(buf, ColHeadSpace)
 			End If
 
