@@ -187,15 +187,11 @@ Public Class frmMaintainCategories
     Private Function CategoryInListbox() As Boolean
         Dim I As Short
         ' Output : True if it is already in the listbox
-        Dim len As Short
-        len = CShort(txtCategory.Text.Length)
         For I = 0 To ListBox1.Items.Count - 1
-            ' Only the first len characters of each list item are compared, and the match is
-            ' case-sensitive. A one-letter entry therefore counts as a duplicate of any code that
-            ' starts with that letter, e.g. "F" against "FO  Food". MaxLength 2 keeps len at 2 or
-            ' less, and every item is padded to at least 4 characters, so Substring never runs
-            ' past the end.
-            If txtCategory.Text = ListBox1.Items.Item(I).substring(0, len) Then
+            ' The whole code of each list item is compared, case-sensitively, so "F" is no
+            ' duplicate of "FO  Food". Every item is padded to at least 4 characters, so
+            ' GetCategoryFrom's Substring never runs past the end.
+            If txtCategory.Text = GetCategoryFrom(ListBox1.Items.Item(I)) Then
                 CategoryInListbox = True
                 Exit Function
             End If
