@@ -78,13 +78,14 @@ Public Class clsPrint
 
         Dim sglY As Short = Y + Yoffset + mFontNormal.GetHeight(e.Graphics) / 2
 
-        e.Graphics.DrawLine(New Pen(Brushes.Black), conOffset, sglY, e.MarginBounds.Right + 75, sglY)
+        e.Graphics.DrawLine(Pens.Black, conOffset, sglY, e.MarginBounds.Right + 75, sglY)
     End Sub
     Public Sub PrintHeading(ByRef Buf() As String, ByRef Xpos() As Short)
 
         Dim fntBold As New Font(conTitleFontName, 10, FontStyle.Bold)
 
         PrintRowBuf(fntBold, Buf, Xpos)
+        fntBold.Dispose()
 
     End Sub
     Public Sub PrintNumber(ByRef fnt As Font, ByRef sss As String, ByRef X As Short, ByVal MeasureExclude As Short)
@@ -143,12 +144,13 @@ Public Class clsPrint
 
         Dim fntBold As New Font(conTitleFontName, 10)
 
-        PrintString(New Font(conTitleFontName, 10), Now, 0)
+        PrintString(fntBold, Now, 0)
         NextYpos(fntBold)
         NextYpos(fntBold)
+        fntBold.Dispose()
     End Sub
     Public Sub PrintShortLine(ByVal sglStart As Short, ByVal sglEnd As Short)
-        e.Graphics.DrawLine(New Pen(Brushes.Black), sglStart, Y + Yoffset, sglEnd, Y + Yoffset)
+        e.Graphics.DrawLine(Pens.Black, sglStart, Y + Yoffset, sglEnd, Y + Yoffset)
     End Sub
 
     Public Sub PrintString(ByVal fnt As Font, ByVal sss As String, ByVal X As Short)
@@ -179,5 +181,6 @@ Public Class clsPrint
         End If
         PrintString(TitleFont, TitleBuf, xPos)
         NextYpos(TitleFont)
+        CompanyNameFont.Dispose() : TitleFont.Dispose()
     End Sub
 End Class

@@ -58,6 +58,7 @@ Public Class frmMovedOutCommentsNotes
 
         'Get text
         txtNote.Text = mForm.Memo
+        mForm.Dispose()
 
     End Sub
 

@@ -210,6 +210,7 @@ Public Class frmReportAnnualProfitLoss
          IncomeCategory(Tlimit) = YearToDate(Tlimit) - ExpenseTotal(Tlimit)
       Next
       FixOutBuf(IncomeCategory, "Profit/Loss", FntUnderline)
+      FntTxt10.Dispose() : FntTxt10Bold.Dispose() : FntTxt10normal.Dispose() : FntTxt10Total.Dispose() : FntUnderline.Dispose()
       ' pYear and pProperty are added again on every page, so they must be cleared here or the
       ' next page would carry duplicates.
       DbCmd.Parameters.Clear()

@@ -157,6 +157,7 @@ Public Class frmReportIndividualRentRecord
             PrintTotals(FntBold)
         End If
         e.HasMorePages = flgNeedsNewPage
+        Fnt10.Dispose() : Fnt7.Dispose() : FntBold.Dispose()
     End Sub
 
     Private Sub PrintTotals(ByVal fnt As Font)

@@ -63,6 +63,7 @@ Public Class frmReportLateRentPayments
         Dim PrevDlg As New ControlMethod
         PrevDlg.Document = PreviewDoc
         Dim CustomDialog As DialogResult = PrevDlg.ShowDialog
+        PrevDlg.Dispose()
         PrevDlg = Nothing
         ' Printing after preview builds a new document in PrintToPaper, so the data is read again.
         PreviewDoc = Nothing

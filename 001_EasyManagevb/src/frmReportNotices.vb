@@ -319,6 +319,7 @@ Public Class frmReportNotices
             flgMultiPage = True ' = NOT EndOfFile and the loop reached the bottom
             e.HasMorePages = True
         End If
+        FontDefault.Dispose()
 
     End Sub
 
