@@ -34,12 +34,6 @@ Public Class clsTableBuilderUpdate
     Public Sub NumberLiteral(ByRef Name As String, ByRef Value As String)
         Add(Name, NumberText(Value), "")
     End Sub
-    Private Shared Function DateText(ByVal Value As String) As String
-        If Value.Trim.Length > 0 AndAlso (Value.Contains("#") OrElse Not IsDate(Value)) Then
-            Throw New ArgumentException("Value is not a date.", "Value")
-        End If
-        Return Value
-    End Function
     Private Shared Function NumberText(ByVal Value As String) As String
         Dim LValue As String = Value.Replace(",", "")
         Dim Parsed As Decimal
