@@ -9,7 +9,7 @@ Public Class frmAdministratorLogin
         Me.Close()
     End Sub
 
-    Private Sub frmLogin_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+    Private Sub frmAdministratorLogin_Closing(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' Runs on every way of closing; only the entry is lower-cased, so strPasswordAdmin must be
         ' lower-case to match.
         flgPasswordAdmin = (txtPassword.Text.ToLower = strPasswordAdmin)

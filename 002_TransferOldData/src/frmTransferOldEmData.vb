@@ -21,7 +21,7 @@ Public Class frmTransferOldEmData
     Private flgTransferInProgress As Boolean = False
     Private Idx As Short
 
-Private Sub frmTransferOldData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+Private Sub frmTransferOldEmData_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
     Dim Path As String
     Dim Password As String
     Dim myForm As frmAdministratorLogin
@@ -403,7 +403,7 @@ Private Sub DoTenants(ByRef DbfFile As String, ByRef AccessTable As String, ByRe
     AccRs.Close()
 End Sub
 
-Private Sub btnCheckErrors_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopyErrors.Click
+Private Sub btnCopyErrors_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCopyErrors.Click
     Shell("notepad c:\copyerrors.txt", AppWinStyle.NormalFocus)
 End Sub
 
