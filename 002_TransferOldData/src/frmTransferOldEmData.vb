@@ -9,7 +9,7 @@ Public Class frmTransferOldEmData
     Private AccDb As New ADODB.Connection
     Private AccRs As New ADODB.Recordset
     Private AccRsError As New ADODB.Recordset
-    Private Const conSection As String = "General"  'General conference
+    Private Const conSection As String = "General"  'section of the saved settings
     Private Const conExeName As String = "EasyManage6"
     Private Const conDbfTestFile As String = "\ctgy_fil.dbf"
     Private DbPath As String
@@ -298,7 +298,7 @@ Private Sub PrintErrorLine()
     Print(1, myValue.PadRight(20))
 
     For myIndice = 0 To dr.FieldCount - 1
-        myValue = (dr(myIndice)).ToString
+        myValue = dr(myIndice).ToString
 
         ' 17 characters plus ".." is 19, leaving at least one space in each 20-wide column.
         If myValue.Length > 17 Then
@@ -385,8 +385,8 @@ Private Sub DoTenants(ByRef DbfFile As String, ByRef AccessTable As String, ByRe
         ' Each FromTo row copies dBase field (col 1) into Access field (col 0); Tenants row 4 puts
         ' dBase field 19 into Access field 12. Both tables must keep these column positions.
         For Row = 0 To UBound(FromTo)
-            AccessIndice = CShort(FromTo(Row, 0))
-            dBaseIndice = CShort(FromTo(Row, 1))
+            AccessIndice = FromTo(Row, 0)
+            dBaseIndice = FromTo(Row, 1)
             AccRs.Fields(AccessIndice).Value = dr(dBaseIndice)
         Next
         Try
@@ -413,10 +413,7 @@ Private Sub btnExit_Click(ByVal sender As Object, ByVal e As System.EventArgs) H
 End Sub
 
 Private Function SettingGet(ByVal Key As String) As String
-    Dim Buf As String
-
-    Buf = GetSetting(conExeName, conSection, Key, "")
-    Return Buf
+    Return GetSetting(conExeName, conSection, Key, "")
 End Function
 Private Sub SettingPut(ByVal Key As String, ByVal Setting As String)
     SaveSetting(conExeName, conSection, Key, Setting)
