@@ -65,7 +65,7 @@ Public Class frmMultipleCompanies
         ' listed, and it becomes the saved current company.
         If Not FlgFileExists Then
             Call objOutput.WriteLine(DbName)
-            Call SettingPut("CurrentCompany", DbName)
+            Call SettingPut(conKeyCurrentCompany, DbName)
             Me.CurrentCompany = DbName
         End If
         objOutput.WriteLine(ObjNew.NewName)
@@ -123,9 +123,9 @@ EndThisSub:
 
     Private Sub btnUseSelected_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnUseSelected.Click
         DbName = CStr(Me.lstCompanies.SelectedItem)
-        Call SettingPut("CurrentCompany", DbName)
-        Call SettingPut("SaveFilename", "")
-        Call SettingPut("DatabaseSaveDate", "")
+        Call SettingPut(conKeyCurrentCompany, DbName)
+        Call SettingPut(conKeySave, "")
+        Call SettingPut(conKeyDatabaseSaveDate, "")
         flgReloadTitle = True
         flgNewCompany = True
         Me.Close()

@@ -18,7 +18,7 @@ Public Class frmReportNoticesWord
         Me.Text = ClickedFunctionText
         ' Templates are read from a Notices subfolder of the LocateFilename setting; the value is
         ' used as a folder prefix.
-        NoticesPath = SettingGet("LocateFilename") & "Notices\"
+        NoticesPath = SettingGet(conKeyLocate) & "Notices\"
         LoadNotices(NoticesPath, lstDocfiles, "DOC")
     End Sub
 

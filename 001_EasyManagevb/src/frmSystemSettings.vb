@@ -22,7 +22,7 @@ Public Class frmSystemSettings
             boxCurrentDatabase.Text = dbPath & dbName
         End If
 
-        x = SettingGet("SaveFilename")
+        x = SettingGet(conKeySave)
 
         If x.Length > 0 Then
             boxSavedDatabase.Text = x & "Database\" & dbName
@@ -34,7 +34,7 @@ Public Class frmSystemSettings
             lblSaveSize.Text = GetSize(boxSavedDatabase.Text)
         End If
 
-        lblLastSaved.Text = SettingGet("DatabaseSaveDate")
+        lblLastSaved.Text = SettingGet(conKeyDatabaseSaveDate)
 
         GetPrinters()
 
@@ -69,7 +69,7 @@ Public Class frmSystemSettings
 
         p = Nothing
 
-        PrinterName = SettingGet("Printer")
+        PrinterName = SettingGet(conKeyPrinter)
         If PrinterName.Length > 0 Then
             DefaultIndex = cmboPrinters.Items.IndexOf(PrinterName)
             If DefaultIndex = -1 Then
@@ -103,7 +103,7 @@ Public Class frmSystemSettings
     End Sub
 
     Private Sub cmboPrinters_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmboPrinters.SelectedIndexChanged
-        SettingPut("Printer", cmboPrinters.Text)
+        SettingPut(conKeyPrinter, cmboPrinters.Text)
     End Sub
 
     Private Sub frmSystemSettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -187,7 +187,7 @@ Default1:
         End If
 
         dbPath = Path.GetDirectoryName(boxCurrentDatabase.Text)
-        SettingPut("LocateFilename", Path.GetDirectoryName(dbPath) & "\")
+        SettingPut(conKeyLocate, Path.GetDirectoryName(dbPath) & "\")
         dbPath = dbPath & "\"
 
         MsgBox("Changed location path")

@@ -19,7 +19,7 @@ Module modFinalExport
         Dim dbConn As New ADODB.Connection
         Dim dbRs As New ADODB.Recordset
 
-        Dim SaveFolder As String = SettingGet("LocateFilename")
+        Dim SaveFolder As String = SettingGet(conKeyLocate)
 
         Dim BaseFilename As String = SaveFolder & "Export.mdb"
         Dim NewFilename As String = System.AppDomain.CurrentDomain.BaseDirectory & "Export.mdb"

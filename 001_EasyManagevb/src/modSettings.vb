@@ -22,24 +22,20 @@ Module modSettings
 
     Public Function SettingGet(ByVal Key As String) As String
 
-        Dim Temp As String
-
-        Temp = GetSetting("EasyManage6", conSection, Key, "")
-
-        Return Temp
+        Return GetSetting(conExeName, conSection, Key, "")
 
     End Function
 
     Public Sub SettingPut(ByVal Key As String, ByVal Setting As String)
 
-        SaveSetting("EasyManage6", conSection, Key, Setting)
+        SaveSetting(conExeName, conSection, Key, Setting)
 
 
     End Sub
 
     Public Sub SettingRemove(ByVal Key As String)
 
-        DeleteSetting("EasyManage6", conSection, Key)
+        DeleteSetting(conExeName, conSection, Key)
 
     End Sub
 

@@ -67,7 +67,7 @@ Module modSubsUtilities
         Dim Filename As String
 
 
-        FileLocation.SelectedPath = SettingGet("SaveFilename")
+        FileLocation.SelectedPath = SettingGet(conKeySave)
         FileLocation.ShowNewFolderButton = True
 
         FileLocation.Description = "Select the base folder that the database will be saved to"
@@ -86,7 +86,7 @@ Module modSubsUtilities
 
         End If
 
-        If Path.GetFullPath(Filename.Replace("\", "/")) = Path.GetFullPath(SettingGet("LocateFilename").Replace("\", "/")) Then
+        If Path.GetFullPath(Filename.Replace("\", "/")) = Path.GetFullPath(SettingGet(conKeyLocate).Replace("\", "/")) Then
 
             MsgBox("Error: can't SAVE the database on top of itself. Select any other folder to save to.", MsgBoxStyle.Critical)
 
@@ -94,10 +94,10 @@ Module modSubsUtilities
 
         End If
 
-        CopyDatabaseAndNotices(SettingGet("LocateFilename"), Filename)
+        CopyDatabaseAndNotices(SettingGet(conKeyLocate), Filename)
 
-        SettingPut("SaveFilename", Filename)
-        SettingPut("DatabaseSaveDate", Now.ToString)
+        SettingPut(conKeySave, Filename)
+        SettingPut(conKeyDatabaseSaveDate, Now.ToString)
 
         MsgBox("The database has been saved in " & Filename)
 
@@ -105,7 +105,7 @@ Module modSubsUtilities
 
     Public Sub utRestoreDatabase()
 
-        Dim OldFolder As String = SettingGet("SaveFilename")
+        Dim OldFolder As String = SettingGet(conKeySave)
 
         If OldFolder.Length = 0 Then
 
@@ -119,7 +119,7 @@ Module modSubsUtilities
 
         If Response = MsgBoxResult.No Then Exit Sub
 
-        CopyDatabaseAndNotices(SettingGet("SaveFilename"), SettingGet("LocateFilename"))
+        CopyDatabaseAndNotices(SettingGet(conKeySave), SettingGet(conKeyLocate))
 
         MsgBox("The database has been Restored from the last Save", MsgBoxStyle.Information)
 
@@ -145,7 +145,7 @@ Module modSubsUtilities
 
         Dim MultipleCompanies As New frmMultipleCompanies
 
-        MultipleCompanies.CurrentCompany = SettingGet("CurrentCompany")
+        MultipleCompanies.CurrentCompany = SettingGet(conKeyCurrentCompany)
 
         MultipleCompanies.ShowDialog()
 
@@ -196,7 +196,7 @@ Module modSubsUtilities
 
             End If
 
-            CopyDatabaseAndNotices(SettingGet("LocateFilename"), Filename)
+            CopyDatabaseAndNotices(SettingGet(conKeyLocate), Filename)
 
         Else
 
@@ -236,7 +236,7 @@ Module modSubsUtilities
 
         MsgBox("Using the database located at" & vbLf & vbLf & Filename)
 
-        SettingPut("LocateFilename", Filename)
+        SettingPut(conKeyLocate, Filename)
 
         DbPath = Filename & "Database\"
 
