@@ -56,22 +56,22 @@ Public Class frmMain
         Dim Splash As New frmSplash
         Splash.ShowDialog()
 
-        Text = "Easy Manage6 - build 2007/7/6, DB Version=" & 60
+        Text = "Easy Manage6 - build " & conBuildDate & ", DB Version=" & conDbVersion
         Me.Show()
 
-        Dim lidr As String
+        Dim SavedSetting As String
         Dim DbDir As String = ""
 
-        lidr = SettingGet("LocateFilename")
-        If lidr.Length = 0 Then
+        SavedSetting = SettingGet(conKeyLocate)
+        If SavedSetting.Length = 0 Then
             DbDir = "C:\EasyManage\database\"
         Else
-            DbDir = lidr & conFolderDatabase
+            DbDir = SavedSetting & conFolderDatabase
         End If
         DbPath = DbDir
-        Dim lidrExist As String
-        lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
-        If Not CBool(lidrExist) Then
+        Dim flgDbDirExists As Boolean
+        flgDbDirExists = Directory.Exists(Path.GetFullPath(DbDir))
+        If Not flgDbDirExists Then
             DbPath = "C:\EasyManage\database\"
             OleDbOpen()
 
@@ -107,25 +107,25 @@ Public Class frmMain
         If Not File.Exists(Path.GetFullPath(DbDir & DbName)) Then
             FileCopy("C:\EasyManage\database\" & DbName, DbDir & DbName)
 
-            SettingPut("LocateFilename", DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
+            SettingPut(conKeyLocate, DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
 
 
             DbPath = DbDir
         Else
-            lidrExist = Directory.Exists(Path.GetFullPath(DbDir))
-            If Not CBool(lidrExist) Then
+            flgDbDirExists = Directory.Exists(Path.GetFullPath(DbDir))
+            If Not flgDbDirExists Then
                 DbPath = "C:\EasyManage\database\"
                 DbDir = DbPath
             End If
 
-            SettingPut("LocateFilename", DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
+            SettingPut(conKeyLocate, DbDir.Substring(0, DbDir.Length - conFolderDatabase.Length))
         End If
 
-        lidr = SettingGet("CurrentCompany")
-        If lidr.Length > 0 Then
-            DbName = lidr
+        SavedSetting = SettingGet(conKeyCurrentCompany)
+        If SavedSetting.Length > 0 Then
+            DbName = SavedSetting
         Else
-            SettingPut("CurrentCompany", DbName)
+            SettingPut(conKeyCurrentCompany, DbName)
         End If
 
 ReAttach:
@@ -326,18 +326,12 @@ ReAttach:
 
         Dim StrSql As String
         Dim rowc As Short
-        Dim intResp As MsgBoxResult
         StrSql = "Delete * from tblRents where Amount=0"
         DbCmd.CommandText = StrSql
         On Error GoTo fred
         DbCmd.ExecuteNonQuery()
         If Not flgDidExport Then
-            intResp = intResp
-            If intResp = 7 Then
-                ExportMdb(ExportMdbPrep(""), rowc)
-            Else
-                ExportMdb(ExportMdbPrep(""), rowc)
-            End If
+            ExportMdb(ExportMdbPrep(""), rowc)
 
             OleDbClose()
         End If
