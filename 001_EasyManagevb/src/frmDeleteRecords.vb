@@ -83,7 +83,7 @@ Public Class frmDeleteRecords
 
     Private Sub frmDeleteRecords_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
-            DoF1(CStr(5), CType(F1Enum, Short))
+            DoF1("5", CType(F1Enum, Short))
         End If
     End Sub
 

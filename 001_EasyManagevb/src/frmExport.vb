@@ -199,7 +199,7 @@ Public Class frmExport
       DoSave()
     End If
     If e.KeyCode = Keys.F1 Then
-      DoF1(CStr(5), 5)
+      DoF1("5", 5)
     End If
   End Sub
   ''' <summary>

@@ -45,7 +45,7 @@ Public Class frmMonthlyUpdate
             DoSave()
         End If
         If e.KeyCode = Keys.F1 Then
-            DoF1(CStr(1), CShort(IIf(UpdateType = "Rent", F1TenantPayments.MonthlyRentUpdate, _
+            DoF1("1", CShort(IIf(UpdateType = "Rent", F1TenantPayments.MonthlyRentUpdate, _
             F1TenantPayments.MonthlyLateFeeUpdate)))
 
         End If

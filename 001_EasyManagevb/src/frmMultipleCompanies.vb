@@ -161,7 +161,7 @@ EndThisSub:
     Private Sub frm_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode <> Keys.F1 Then Exit Sub
         Call OleDbOpen()
-        Call DoF1(CStr(5), 10)
+        Call DoF1("5", 10)
         Call OleDbClose()
     End Sub
 End Class

@@ -295,7 +295,7 @@ Public Class frmReportAnnualProfitLoss
 
    Private Sub frmReportAnnualProfitLoss_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
       If e.KeyCode = Keys.F1 Then
-         DoF1(CStr(3), 8)
+         DoF1("3", 8)
       End If
    End Sub
 

@@ -304,7 +304,7 @@ Public Class frmReportLateRentPayments
 
     Private Sub frmReportLateRentPayments_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
-        If e.KeyCode = Keys.F1 Then DoF1(CStr(3), 1)
+        If e.KeyCode = Keys.F1 Then DoF1("3", 1)
 
     End Sub
 

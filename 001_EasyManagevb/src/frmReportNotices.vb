@@ -332,7 +332,7 @@ Public Class frmReportNotices
     End Sub
 
     Private Sub frmReportNotices_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
-        If e.KeyCode = Keys.F1 Then DoF1(CStr(3), 2)
+        If e.KeyCode = Keys.F1 Then DoF1("3", 2)
 
     End Sub
 

@@ -261,7 +261,7 @@ Public Class frmReviseExpenses
     (ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
     Handles MyBase.KeyDown
         If e.KeyCode = Keys.F1 Then
-            DoF1(CStr(2), 1)
+            DoF1("2", 1)
         End If
     End Sub
 

@@ -109,7 +109,7 @@ Public Class frmSystemSettings
     Private Sub frmSystemSettings_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F1 Then
             OleDbOpen()
-            DoF1(CStr(5), 3)
+            DoF1("5", 3)
             OleDbClose()
         End If
     End Sub

@@ -104,7 +104,7 @@ Public Class frmTenantFunctions
             DoSave()
         End If
 
-        If e.KeyCode = Keys.F1 Then DoF1(CStr(1), CShort(IIf(flgTenantFunctions, 0, 2)))
+        If e.KeyCode = Keys.F1 Then DoF1("1", CShort(IIf(flgTenantFunctions, 0, 2)))
     End Sub
 
 #Region "Find a tenant"

@@ -170,7 +170,7 @@ Public Class frmUnit
     ' KeyPreview is on, so F5 and F1 reach the form whichever control has focus.
     If GotF5(e, btnSave) Then DoSave()
 
-    If e.KeyCode = Keys.F1 Then DoF1(CStr(4), CShort(IIf(flgNotes, F1UnitDetails.UnitPropertyNotes, _
+    If e.KeyCode = Keys.F1 Then DoF1("4", CShort(IIf(flgNotes, F1UnitDetails.UnitPropertyNotes, _
                                                         F1UnitDetails.UpdateSmokeDate)))
   End Sub
   '================================================================================================================
