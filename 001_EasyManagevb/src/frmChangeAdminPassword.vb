@@ -8,7 +8,7 @@ Public Class frmChangeAdminPassword
     Private Sub btnEnter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnter.Click
         SendKeys.Send("{tab}")
     End Sub
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmChangeAdminPassword_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 And TextBox1.Text.Length > 0 Then
             Me.btnSave.Focus()
             DoSave()

@@ -12,7 +12,7 @@ Public Class frmEnterExpenses
     Private SelectedIdx As Integer = -1
     Private ts As New DataGridTableStyle
 
-    Private Sub frmExpenseRecord_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmEnterExpenses_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         btnEnter.Top = btnExit.Top
 
         MakeTableExpensesOut(dt, ts, False)
@@ -196,7 +196,7 @@ Public Class frmEnterExpenses
         flgDelete = False
     End Sub
 
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmEnterExpenses_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 And btnSave.Visible Then
             btnSave.Focus()
             DoSave()

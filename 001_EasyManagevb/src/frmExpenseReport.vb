@@ -393,7 +393,7 @@ Public Class frmExpenseReport
 
 #Region "F8 handler"
 
-    Private Sub frmReportRent_evF8() Handles Me.evF8
+    Private Sub frmExpenseReport_evF8() Handles Me.evF8
         PrintPreview()
     End Sub
 #End Region

@@ -190,7 +190,7 @@ Public Class frmExport
     boxTable.Text = ""
     boxLocation.Text = ""
   End Sub
-  Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+  Private Sub frmExport_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
 
     If e.KeyCode = Windows.Forms.Keys.F5 Then
       ' Moving focus first runs the current field's Leave handling before DoSave reads the text

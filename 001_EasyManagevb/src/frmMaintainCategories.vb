@@ -205,7 +205,7 @@ Public Class frmMaintainCategories
     '            VB will let the built in routine take over.
     '=======================================================================================================
     'vvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvv
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmMaintainCategories_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' F5 saves only while Save is visible, i.e. both fields are filled. KeyPreview lets the
         ' form see the key before the focused box does.
         If e.KeyCode = Keys.F5 _

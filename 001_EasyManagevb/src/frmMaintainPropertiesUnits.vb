@@ -127,7 +127,7 @@ Public Class frmMaintainPropertiesUnits
         Return False
     End Function
 
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMaintainPropertiesUnits_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 And btnSave.Visible Then
             btnSave.Focus()
             DoSave(False)

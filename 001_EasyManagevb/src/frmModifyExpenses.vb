@@ -19,7 +19,7 @@ Public Class frmModifyExpenses
 
     Private flgAllowSave As Boolean = False
 
-    Private Sub frmReviseExpensesEdit_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmModifyExpenses_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         flgReloadGrid = False
         btnEnter.Top = btnExit.Top
         Call LoadProperties(cmboProperty, False)
@@ -90,7 +90,7 @@ Public Class frmModifyExpenses
         Dim tb As TextBox = txtAmount
         LeaveSingle(tb.Text)
     End Sub
-    Private Sub frmEnterRent_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmModifyExpenses_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 And btnSave.Visible = True Then
             btnSave.Focus()
             DoSave()

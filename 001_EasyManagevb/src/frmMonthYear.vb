@@ -27,7 +27,7 @@ Public Class frmMonthYear
 
     End Sub
 
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmMonthYear_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         'Pg 5.3 USERS GUIDE - if press [F5] - act like Save button clicked
         If e.KeyCode = Windows.Forms.Keys.F5 And btnSave.Visible = True Then
             btnSave.Focus()

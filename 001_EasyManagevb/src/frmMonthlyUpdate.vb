@@ -39,7 +39,7 @@ Public Class frmMonthlyUpdate
         End If
     End Sub
 
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmMonthlyUpdate_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.F5 And btnSave.Visible Then
             btnSave.Focus()
             DoSave()

@@ -15,7 +15,7 @@ Public Class frmMovedOutCommentsNotes
     ''' Filling the boxes before the form is shown fires TextChanged; hiding btnSave in Load undoes
     ''' that, so Save appears only after an edit.
     ''' </summary>
-    Private Sub frmCommentsNotes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMovedOutCommentsNotes_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         btnEnter.Left = btnExit.Left
 

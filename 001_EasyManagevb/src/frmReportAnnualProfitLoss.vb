@@ -37,7 +37,7 @@ Public Class frmReportAnnualProfitLoss
    Private Xpos() As Short = {conX0, conX1, conX2, conX3, conX4, conX5, conX6, _
                                conX7, conX8, conX9, conX10, conX11, conX12}
 
-   Private Sub frmReportYearlyProfitLoss_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   Private Sub frmReportAnnualProfitLoss_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
       Text = ClickedFunctionText
       OleDbOpen()
       txtYear.Text = Now.Year
@@ -315,7 +315,7 @@ Public Class frmReportAnnualProfitLoss
    End Function
 
 
-   Private Sub frmReportRent_evF8() Handles Me.evF8
+   Private Sub frmReportAnnualProfitLoss_evF8() Handles Me.evF8
       PrintPreview()
    End Sub
 End Class

@@ -269,7 +269,7 @@ Public Class frmReportIndividualRentRecord
         lblDoubleClick.Visible = (item.Length > 0)
     End Sub
 
-    Private Sub frmReportRent_evF8() Handles Me.evF8
+    Private Sub frmReportIndividualRentRecord_evF8() Handles Me.evF8
         PrintPreview()
     End Sub
 End Class

@@ -16,7 +16,7 @@ Public Class frmReportLateRentPayments
 
     Private WithEvents PreviewDoc As DocumentWithTOC
 
-    Private Sub frmReportTenantPhoneNumbers_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportLateRentPayments_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Text = ClickedFunctionText
         ' DbCmd in BeginPrint needs this connection, which stays open until the form closes.
@@ -308,7 +308,7 @@ Public Class frmReportLateRentPayments
 
     End Sub
 
-    Private Sub frmReportRent_evF8() Handles MyBase.evF8
+    Private Sub frmReportLateRentPayments_evF8() Handles MyBase.evF8
 
         PrintPreview()
 

@@ -19,7 +19,7 @@ Public Class frmReportLeaseExpiration
    Private Prt As New clsPrint
 
 
-   Private Sub frmReportTenantStatus_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+   Private Sub frmReportLeaseExpiration_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
       Me.Text = modSettings.ClickedFunctionText
       ' DbCmd in BeginPrint depends on this connection, which stays open until the form closes.
       OleDbOpen()
@@ -180,7 +180,7 @@ Public Class frmReportLeaseExpiration
       End If
    End Sub
 
-   Private Sub frmReportRent_evF8() Handles Me.evF8
+   Private Sub frmReportLeaseExpiration_evF8() Handles Me.evF8
       PrintPreview()
    End Sub
 

@@ -20,7 +20,7 @@ Public Class frmReportNotices
     Dim NoticesPath As String
     Dim PageSoFar As Integer
     Dim Prt As New clsPrint
-    Private Sub frmPastDueNotices_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportNotices_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Text = ClickedFunctionText
         NoticesPath = "C:\EasyManage\Notices\"
@@ -344,7 +344,7 @@ Public Class frmReportNotices
 
     End Sub
 
-    Private Sub frmReportRent_evF8() Handles MyBase.evF8
+    Private Sub frmReportNotices_evF8() Handles MyBase.evF8
 
         PrintPreview()
 

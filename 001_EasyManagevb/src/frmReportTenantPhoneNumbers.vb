@@ -302,7 +302,7 @@ Public Class frmReportTenantPhoneNumbers
 		End If
 	End Sub
 
-	Private Sub frmReportRent_evF8() Handles MyBase.evF8
+	Private Sub frmReportTenantPhoneNumbers_evF8() Handles MyBase.evF8
 		PrintPreview()
 	End Sub
 End Class

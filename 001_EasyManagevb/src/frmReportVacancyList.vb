@@ -11,7 +11,7 @@ Public Class frmReportVacancyList
     Private Prt As New clsPrint 'provides printing functions
     Private Totals As Double
 
-    Private Sub frmVacancyReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmReportVacancyList_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = ClickedFunctionText
         OleDbOpen()
         ToolTip1.SetToolTip(btnExit, "Click to Exit this form")
@@ -145,7 +145,7 @@ Public Class frmReportVacancyList
         End If
     End Sub
 
-    Private Sub frmReportRent_evF8() Handles Me.evF8
+    Private Sub frmReportVacancyList_evF8() Handles Me.evF8
         PrintPreview()
     End Sub
 End Class

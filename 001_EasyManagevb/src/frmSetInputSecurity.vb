@@ -11,7 +11,7 @@ Partial Public Class frmSetInputSecurity
 
     End Sub
 
-    Private Sub frmChangeAdminPassword_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSetInputSecurity_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ToolTip1.SetToolTip(btnIgnore, "Click to Exit this form")
         ToolTip1.SetToolTip(btnSave, "Click to Save")
     End Sub
@@ -21,7 +21,7 @@ Partial Public Class frmSetInputSecurity
     ''' <summary>
     ''' KeyPreview is set, so F5 reaches the form whichever control has focus.
     ''' </summary>
-    Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub frmSetInputSecurity_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.F5 Then
             btnSave.Focus()
             Call DoSave()

@@ -167,7 +167,7 @@ Partial Public Class frmSmokeDetectorReport
             Call DoF1(4, 2)
         End If
     End Sub
-    Private Sub frmReportRent_evF8() Handles MyBase.evF8
+    Private Sub frmSmokeDetectorReport_evF8() Handles MyBase.evF8
         PrintPreview()
     End Sub
 

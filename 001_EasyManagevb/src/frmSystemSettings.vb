@@ -6,7 +6,7 @@ Imports System.Data.OleDb
 
 Public Class frmSystemSettings
 
-    Private Sub frmSystemDefaults_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSystemSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim x As String
 
         Text = ClickedFunctionText
