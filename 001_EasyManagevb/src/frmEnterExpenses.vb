@@ -115,7 +115,7 @@ Public Class frmEnterExpenses
         Cursor = Cursors.Default
 
     End Sub
-    Private Sub btnNewExpense_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
+    Private Sub btnClear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClear.Click
         NewExpense()
         txtPaidTo.Focus()
         pnlEditRepeatDelete.Visible = False
@@ -164,7 +164,7 @@ Public Class frmEnterExpenses
         pnlEditRepeatDelete.Visible = False
         flgDelete = False
     End Sub
-    Private Sub btnmodify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
+    Private Sub btnModify_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnModify.Click
         LoadFromRow()
         flgDelete = True
     End Sub

@@ -325,7 +325,7 @@ Public Class frmMaintainCategories
     '  Purpose:   Delete this category
     '=====================================================================================================
     'vvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvvv
-    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteCategory.Click
+    Private Sub btnDeleteCategory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteCategory.Click
 
         Dim idx As Short
         Dim Delete As New clsTableBuilderDelete

@@ -106,7 +106,7 @@ Public Class frmReportLateRentPayments
 
     End Sub
 
-    Private Sub PhoneListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
+    Private Sub PreviewDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
 
         Dim SQLstring As String
 
@@ -146,7 +146,7 @@ Public Class frmReportLateRentPayments
 
     End Sub
 
-    Private Sub PhoneListDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
+    Private Sub PreviewDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
 
         Dim blnMore As Boolean = False
 

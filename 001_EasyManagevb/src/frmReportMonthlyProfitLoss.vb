@@ -408,7 +408,7 @@ MyLoop:
     '-------------------------------------------------------------------------------------
     'F8 override from ifReports
     '-------------------------------------------------------------------------------------
-    Private Sub frmReportRent_evF8() Handles MyClass.evF8
+    Private Sub frmReportMonthlyProfitLoss_evF8() Handles MyClass.evF8
         PrintPreview()
     End Sub
 End Class

@@ -54,7 +54,7 @@ Public Class frmReportNotices
     Private Sub LoadListbox()
         Call LoadNotices(NoticesPath, lstTxtfiles, "TXT")
     End Sub
-    Private Sub chlstProperty_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chklstTenants.SelectedIndexChanged
+    Private Sub chklstTenants_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chklstTenants.SelectedIndexChanged
         ' The Preview and Print buttons appear only while at least one tenant is checked and a
         ' template is listed.
         Panel1.Visible = chklstTenants.CheckedItems.Count > 0 And lstTxtfiles.Items.Count > 0
@@ -278,7 +278,7 @@ Public Class frmReportNotices
 
     End Function
 
-    Private Sub PhoneListDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
+    Private Sub PreviewDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
 
         Dim Buf As String
         Dim FontDefault As New Font("Microsoft Sans Serif", 10) ' default font
@@ -326,7 +326,7 @@ Public Class frmReportNotices
     ''' <summary>
     ''' Each preview or print run starts again at the first checked tenant.
     ''' </summary>
-    Private Sub PhoneListDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
+    Private Sub PreviewDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
         IdxPrint = 0
         flgMultiPage = False
     End Sub

@@ -99,7 +99,7 @@ Public Class frmReportTenantPhoneNumbers
 
 	End Sub
 
-	Private Sub PhoneListDoc_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PreviewDoc.BeginPrint
+	Private Sub PreviewDoc_BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PreviewDoc.BeginPrint
 
 		'get data for report here and set pointer
 
@@ -128,7 +128,7 @@ Public Class frmReportTenantPhoneNumbers
 
 	End Sub
 
-	Private Sub PhoneListDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
+	Private Sub PreviewDoc_PrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PreviewDoc.PrintPage
 		Dim Unit As String
 		Dim LastName1 As String
 		Dim FirstName1 As String
