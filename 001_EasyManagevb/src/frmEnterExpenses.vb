@@ -232,7 +232,7 @@ Public Class frmEnterExpenses
         Return f
     End Function
 
-    Private Sub uucExpenseDate_DateChange( _
+    Private Sub ucExpenseDate_DateChange( _
         ByVal sender As Object, ByVal e As System.EventArgs) Handles ucExpenseDate.DateChange
 
         If DateTime.Compare( _

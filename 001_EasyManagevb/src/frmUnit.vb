@@ -20,7 +20,7 @@ Public Class frmUnit
   ''' </summary>
   Private ID As Integer
   '================================================================================================================
-  Private Sub frmUnitPropertyNotes_Load(ByVal sender As System.Object, _
+  Private Sub frmUnit_Load(ByVal sender As System.Object, _
                                         ByVal e As System.EventArgs) Handles MyBase.Load
 
     ' Locate and open the Access database.
@@ -165,7 +165,7 @@ Public Class frmUnit
     TreeView1.Focus()
   End Sub
   '================================================================================================================
-  Private Sub frmEnterRent_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
+  Private Sub frmUnit_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) _
                                                                                          Handles MyBase.KeyDown
     ' KeyPreview is on, so F5 and F1 reach the form whichever control has focus.
     If GotF5(e, btnSave) Then DoSave()
