@@ -203,12 +203,11 @@ Public Class frmReportMonthlyProfitLoss
             Handles PreviewDoc.PrintPage
 
         Dim strOutBuf As String
-        Dim fntBold As New Font("Microsoft Sans Serif", 10)
         Dim headingBuf(), expHeadingBuf() As String
         Dim headingSize(), expHeadingSize() As Short
-        Dim lngTemp As Double
-        Dim strCategory, strDescription, strAmountPaid, strPaidDate, strPaidType, strTenant As String
-        Dim strUnit, stExpenseDate, strPaidTo2, strForWhat As String
+        Dim dblAmount As Double
+        Dim strCategory, strDescription, strAmountPaid, strPaidDate, strTenant As String
+        Dim strUnit, strExpenseDate, strPaidTo, strForWhat As String
         Dim rowSize5(), rowSize3() As Short
         Dim rowBuf2() As String
         Dim rowSize2() As Short
@@ -219,7 +218,7 @@ Public Class frmReportMonthlyProfitLoss
         Prt.PrintTitle(PrintCompanyName, Me.Text, 220)
         ' A single-digit month is zero-padded, so month 3, year 2024 prints as "03/2024, FOR
         ' Month".
-        strOutBuf = Me.txtMonth.Text.ToString().PadLeft(2, "0"c) & "/" & txtYear.Text & ", " & IIf(rbMonthly.Checked, rbMonthly.Text, rbByDate.Text)
+        strOutBuf = txtMonth.Text.PadLeft(2, "0"c) & "/" & txtYear.Text & ", " & IIf(rbMonthly.Checked, rbMonthly.Text, rbByDate.Text)
         Prt.PrintString(strOutBuf, 290S)
         Prt.PrintString(CStr(IIf(rbSummary.Checked, rbSummary.Text, rbDetail.Text) & " Report"), 600S)
 
@@ -277,24 +276,24 @@ MyLoop:
         Do While dr.Read
             Select Case chlstState
                 Case 0 'income detail print
-                    strPaidType = dr(qryMonthlyProfit.Unit).ToString
+                    strUnit = dr(qryMonthlyProfit.Unit).ToString
                     strPaidDate = dr(qryMonthlyProfit.PaidDate).ToString
                     strTenant = dr(qryMonthlyProfit.Tenant).ToString
                     strAmountPaid = dr(qryMonthlyProfit.Amount).ToString
                     ' Val reads leading digits with "." as the decimal point and gives 0 for text,
                     ' so "12.50" gives 12.5.
-                    lngTemp = Val(strAmountPaid)
-                    arrBuf = New String() {strPaidType.PadLeft(10), FmtDate(strPaidDate), strTenant, FmtDollar(strAmountPaid).PadLeft(10)}
+                    dblAmount = Val(strAmountPaid)
+                    arrBuf = New String() {strUnit.PadLeft(10), FmtDate(strPaidDate), strTenant, FmtDollar(strAmountPaid).PadLeft(10)}
                     Prt.PrintRowBuf(lblReg.Font, arrBuf, headingSize)
                     ' Only positive income is added to the total. Zero or negative amounts are
                     ' printed but not counted.
-                    If lngTemp > 0.0 Then Total += lngTemp
+                    If dblAmount > 0.0 Then Total += dblAmount
                 Case 1 'expense print
                     strCategory = dr(qryMonthlyExpense.Description).ToString()
                     strAmountPaid = dr(qryMonthlyExpense.Amount).ToString
-                    lngTemp = Val(strAmountPaid)
-                    stExpenseDate = dr(qryMonthlyExpense.ExpenseDate).ToString()
-                    strPaidTo2 = StringLimit(dr(qryMonthlyExpense.PaidTo).ToString(), 17)
+                    dblAmount = Val(strAmountPaid)
+                    strExpenseDate = dr(qryMonthlyExpense.ExpenseDate).ToString()
+                    strPaidTo = StringLimit(dr(qryMonthlyExpense.PaidTo).ToString(), 17)
                     strForWhat = dr(qryMonthlyExpense.ForWhat).ToString()
                     ' Category names and subtotals work only on consecutive rows with the same
                     ' description. A category is printed on its first row and blanked on the rest.
@@ -303,7 +302,7 @@ MyLoop:
                     Else
                         If strLastCategory.Length() <> 0 Then
                             rowSize2(0) = 0 : rowSize2(1) = expHeadingSize(1)
-                            rowBuf2(0) = "subTotal:" : rowBuf2(1) = FmtDollar(SubTotal).ToString().PadLeft(10)
+                            rowBuf2(0) = "subTotal:" : rowBuf2(1) = FmtDollar(SubTotal).PadLeft(10)
                             Prt.PrintRowBuf(lblBold.Font, rowBuf2, rowSize2)
                             Prt.NextYpos()
                             SubTotal = 0.0
@@ -311,10 +310,10 @@ MyLoop:
                         strLastCategory = strCategory
                     End If
 
-                    rowBuf4 = New String() {strCategory, FmtDollar(strAmountPaid).PadLeft(10), FmtDate(stExpenseDate), strPaidTo2, strForWhat}
+                    rowBuf4 = New String() {strCategory, FmtDollar(strAmountPaid).PadLeft(10), FmtDate(strExpenseDate), strPaidTo, strForWhat}
                     Prt.PrintRowBuf(lblReg.Font, rowBuf4, expHeadingSize)
-                    SubTotal += lngTemp
-                    Total += lngTemp
+                    SubTotal += dblAmount
+                    Total += dblAmount
                 Case 2  'income summary
                     strUnit = dr(qryMonthlySummaryIncome.Unit).ToString()
                     strAmountPaid = dr(qryMonthlySummaryIncome.Amount).ToString()
@@ -339,7 +338,7 @@ MyLoop:
         'Print the totals
         rowSize2(0) = 0
         ' The total is placed under the amount column of whichever section just finished.
-        rowBuf2(0) = "Total:" : rowBuf2(1) = FmtDollar(Total).ToString().PadLeft(10)
+        rowBuf2(0) = "Total:" : rowBuf2(1) = FmtDollar(Total).PadLeft(10)
         Select Case chlstState
             Case 0
                 rowSize2(1) = headingSize(3)
@@ -351,7 +350,7 @@ MyLoop:
                 TotalExpenses = Total
                 ' The last category has no next one to print its subtotal, so it comes here.
                 If strLastCategory.Length() <> 0 Then
-                    Prt.PrintRowBuf(lblBold.Font, New String() {"subTotal:", FmtDollar(SubTotal).ToString().PadLeft(10)}, rowSize2)
+                    Prt.PrintRowBuf(lblBold.Font, New String() {"subTotal:", FmtDollar(SubTotal).PadLeft(10)}, rowSize2)
                     Prt.NextYpos()
                 End If
             Case 2
@@ -372,14 +371,14 @@ MyLoop:
         'at end print difference between rents and expenses
         chlstState = 3
         rowSize2(0) = 350S : rowSize2(1) = 500S
-        rowBuf2(0) = "Rents:" : rowBuf2(1) = FmtDollar(TotalRent).ToString().PadLeft(15)
+        rowBuf2(0) = "Rents:" : rowBuf2(1) = FmtDollar(TotalRent).PadLeft(15)
         Prt.NextYpos()
         Prt.PrintRowBuf(lblBold.Font, rowBuf2, rowSize2)
-        rowBuf2(0) = "Expenses:" : rowBuf2(1) = FmtDollar(TotalExpenses).ToString().PadLeft(15)
+        rowBuf2(0) = "Expenses:" : rowBuf2(1) = FmtDollar(TotalExpenses).PadLeft(15)
         Prt.PrintRowBuf(lblBold.Font, rowBuf2, rowSize2)
         Prt.PrintShortLine(350S, 675S)
         'profit/loss
-        rowBuf2(0) = "Profit/Loss Total:" : rowBuf2(1) = FmtDollar(TotalRent - TotalExpenses).ToString().PadLeft(15)
+        rowBuf2(0) = "Profit/Loss Total:" : rowBuf2(1) = FmtDollar(TotalRent - TotalExpenses).PadLeft(15)
         Prt.PrintRowBuf(lblBold.Font, rowBuf2, rowSize2)
         ' Each property starts on a new page. Printing stops after the last checked property.
         e.HasMorePages = (chlstIdx < chlstProperty.CheckedIndices.Count - 1)
