@@ -416,7 +416,7 @@ fred:   OleDbClose()
         Deleg_6 = AddressOf utExport
         Deleg_7 = AddressOf utSaveDatabase
         Deleg_8 = AddressOf utRestoreDatabase
-        Deleg_9 = AddressOf utMoveDatabase
+        Deleg_9 = AddressOf utCompactDatabase
         Deleg_A = AddressOf utAttachToDatabase
         Deleg_B = AddressOf utMultipleCompanies
 

@@ -126,7 +126,7 @@ Module modSubsUtilities
     End Sub
 
 
-    Public Sub utMoveDatabase()
+    Public Sub utCompactDatabase()
 
 
         CompactDatabase()

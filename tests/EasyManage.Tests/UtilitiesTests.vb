@@ -230,7 +230,7 @@ Public Class UtilitiesTests
     Public Sub CompressKeepsTheData()
         Start()
         Using D As New Dialogs()
-            EasyManage.vb.modSubsUtilities.utMoveDatabase()
+            EasyManage.vb.modSubsUtilities.utCompactDatabase()
             Assert.Equal({"Compression Complete"}, D.Messages)
         End Using
         Assert.Equal(2L, CLng(TestDb.Scalar("SELECT COUNT(*) FROM tblTenants")))
