@@ -34,8 +34,8 @@ Public Class clsPrint
         End Get
     End Property
     Public WriteOnly Property SetFont() As Object
-        Set(ByVal ff As Object)
-            mFontNormal = ff
+        Set(ByVal Value As Object)
+            mFontNormal = Value
         End Set
     End Property
     Public WriteOnly Property SetXoffset() As Object

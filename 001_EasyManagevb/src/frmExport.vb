@@ -58,7 +58,7 @@ Public Class frmExport
   End Sub
   Private Sub DoSave()
     Dim tbWhere As New clsTableBuilderWhere
-    Dim sDbPath As String
+    Dim CsvPath As String
     Dim sValue As String
     Dim BofA As String
     Dim rdr As OleDbDataReader
@@ -132,13 +132,13 @@ Public Class frmExport
 
     If rbCSV.Checked Then
       If Microsoft.VisualBasic.Strings.Right(DbPath, 1) <> "\" Then
-        sDbPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
+        CsvPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
       Else
-        sDbPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
+        CsvPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
       End If
       ' Output mode replaces any earlier file of this name. It always uses file number 1, so this
       ' must not nest with another file opened as 1.
-      FileOpen(1, sDbPath, OpenMode.Output)
+      FileOpen(1, CsvPath, OpenMode.Output)
       While rdr.Read
         ' The header line is written only before the first data row. An empty result leaves an
         ' empty file with no header and a count of 0.
@@ -161,7 +161,7 @@ Public Class frmExport
         CurrentRow += 1S
       End While
       FileClose(1)
-      boxLocation.Text = sDbPath
+      boxLocation.Text = CsvPath
 
     Else
       boxTable.Text = "tblExport"

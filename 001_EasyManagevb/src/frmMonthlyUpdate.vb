@@ -56,7 +56,7 @@ Public Class frmMonthlyUpdate
         Dim sCmdText As String
         Dim this_update As Date
         'INITIAL POPUP FORM
-        Dim frM As New frmMonthYear()
+        Dim MonthYearForm As New frmMonthYear()
         'GET LAST UPDATE
         sCmdText = "Select LastPost" & UpdateType & "Date from tblPostDate"
         DbCmd.CommandText = sCmdText
@@ -66,17 +66,17 @@ Public Class frmMonthlyUpdate
         ' txtLastUpdate stays empty.
         If ddd = #1/1/1900# Then
             ddd = CType(Now, Date)
-            frM.txtMonth.Text = ddd.Date.Month.ToString
-            frM.txtYear.Text = ddd.Date.Year.ToString
-            frM.Text = Me.Text
-            frM.ShowDialog()
+            MonthYearForm.txtMonth.Text = ddd.Date.Month.ToString
+            MonthYearForm.txtYear.Text = ddd.Date.Year.ToString
+            MonthYearForm.Text = Me.Text
+            MonthYearForm.ShowDialog()
             ' A midnight-only date means no month was chosen. The posted click reaches btnExit, the
             ' CancelButton, once the form shows, and closes it (a queued Esc finds no window under Mono).
-            If frM.MonthYear = #12:00:00 AM# Then
+            If MonthYearForm.MonthYear = #12:00:00 AM# Then
                 BeginInvoke(New MethodInvoker(AddressOf btnExit.PerformClick))
                 Exit Sub
             End If
-            this_update = frM.MonthYear
+            this_update = MonthYearForm.MonthYear
             Me.txtThisUpdate.Text = Format(this_update, conMonthYear)
             Exit Sub
         End If

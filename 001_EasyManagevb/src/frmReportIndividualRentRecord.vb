@@ -69,14 +69,14 @@ Public Class frmReportIndividualRentRecord
         ' Page numbers restart at 1 for each new document so the table of contents lines up.
         PageSoFar = 0
         PreviewDoc = New DocumentWithTOC
-        Dim f8 As New ControlMethod
-        f8.Document = PreviewDoc
-        Dim z As DialogResult = f8.ShowDialog()
-        f8 = Nothing
+        Dim PreviewForm As New ControlMethod
+        PreviewForm.Document = PreviewDoc
+        Dim Result As DialogResult = PreviewForm.ShowDialog()
+        PreviewForm = Nothing
         PreviewDoc = Nothing
         ' The preview document is thrown away; printing builds a new document, so BeginPrint runs
         ' the query again.
-        If z = Windows.Forms.DialogResult.OK Then
+        If Result = Windows.Forms.DialogResult.OK Then
             PrintToPaper()
         End If
     End Sub

@@ -62,14 +62,14 @@ Public Class frmReportLateRentPayments
 
         Dim PrevDlg As New ControlMethod
         PrevDlg.Document = PreviewDoc
-        Dim CustomDialog As DialogResult = PrevDlg.ShowDialog
+        Dim Result As DialogResult = PrevDlg.ShowDialog
         PrevDlg.Dispose()
         PrevDlg = Nothing
         ' Printing after preview builds a new document in PrintToPaper, so the data is read again.
         PreviewDoc = Nothing
 
 
-        If CustomDialog = Windows.Forms.DialogResult.OK Then
+        If Result = Windows.Forms.DialogResult.OK Then
             PrintToPaper()
         End If
 

@@ -78,11 +78,11 @@ Public Class frmReportNotices
         PreviewDoc = New DocumentWithTOC
         Dim ctl As New ControlMethod
         ctl.Document = PreviewDoc
-        Dim siz As DialogResult = ctl.ShowDialog()
+        Dim Result As DialogResult = ctl.ShowDialog()
         ctl = Nothing
         PreviewDoc = Nothing
         ' Printing builds a new document, so every notice is rendered again from the start.
-        If siz = DialogResult.OK Then
+        If Result = DialogResult.OK Then
             PrintToPaper()
         End If
 

@@ -20,13 +20,13 @@ Public Class frmReportNoticesSelect
     ''' closes after this dialog returns.
     ''' </summary>
     Private Sub btnNo_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnNo.Click
-        Dim FORM As New frmReportNotices
-        FORM.ShowDialog()
+        Dim Notices As New frmReportNotices
+        Notices.ShowDialog()
 
     End Sub
 
     Private Sub btnYes_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnYes.Click
-        Dim FORM As New frmReportNoticesWord
-        FORM.ShowDialog()
+        Dim Notices As New frmReportNoticesWord
+        Notices.ShowDialog()
     End Sub
 End Class

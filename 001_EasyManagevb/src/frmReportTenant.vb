@@ -63,11 +63,11 @@ Public Class frmReportTenant
         Dim ctlPrt As New ControlMethod
         ctlPrt.LandscapeFlag = True
         ctlPrt.Document = PreviewDoc
-        Dim dr As DialogResult = ctlPrt.ShowDialog
+        Dim Result As DialogResult = ctlPrt.ShowDialog
         ctlPrt = Nothing
         PreviewDoc = Nothing
 
-        If dr = Windows.Forms.DialogResult.OK Then PrintToPaper()
+        If Result = Windows.Forms.DialogResult.OK Then PrintToPaper()
 
     End Sub
 

@@ -59,14 +59,14 @@ Public Class frmReportTenantPhoneNumbers
 		PreviewDoc = New DocumentWithTOC
 		Dim ctlPrt As New ControlMethod
 		ctlPrt.Document = PreviewDoc
-		Dim dr As DialogResult = ctlPrt.ShowDialog
+		Dim Result As DialogResult = ctlPrt.ShowDialog
 		ctlPrt = Nothing
 
 		' Preview and paper each use a new document, so BeginPrint queries the data again for the
 		' paper copy.
 		PreviewDoc = Nothing
 
-		If dr = Windows.Forms.DialogResult.OK Then PrintToPaper()
+		If Result = Windows.Forms.DialogResult.OK Then PrintToPaper()
 
 	End Sub
 
@@ -154,7 +154,7 @@ Public Class frmReportTenantPhoneNumbers
 		Dim HasMorePages As Boolean = False
 
 		Dim ColHead() As String
-		Dim Property_Renamed() As String
+		Dim PropertyHeading() As String
 		Dim ColHeadSpace() As Short
 		Dim PropertySpace() As Short
 
@@ -169,10 +169,10 @@ Public Class frmReportTenantPhoneNumbers
 
 		'print one time headings
 		'       column headings
-		ReDim Property_Renamed(0)
+		ReDim PropertyHeading(0)
 		ReDim PropertySpace(0)
 
-		Property_Renamed(0) = "Property"
+		PropertyHeading(0) = "Property"
 		PropertySpace(0) = 0
 
 		ReDim ColHead(4)
@@ -192,7 +192,7 @@ Public Class frmReportTenantPhoneNumbers
 		ColHeadSpace(3) = 400
 		ColHeadSpace(4) = 550
 
-		Prt.PrintHeading(Property_Renamed, PropertySpace)
+		Prt.PrintHeading(PropertyHeading, PropertySpace)
 		Prt.PrintHeading(ColHead, ColHeadSpace)
 		Prt.PrintActualLine()
 

@@ -77,17 +77,17 @@ Partial Public Class frmSmokeDetectorReport
         ByVal e As System.Drawing.Printing.PrintEventArgs _
     ) Handles PreviewDoc.BeginPrint
         Dim sSQL As String
-        Dim os As New clsTableBuilderSelect()
-        Dim oo As New clsTableBuilderOrderBy()
-        Dim ow As New clsTableBuilderWhere()
-        os.AddField("*")
+        Dim Select1 As New clsTableBuilderSelect()
+        Dim OrderBy As New clsTableBuilderOrderBy()
+        Dim Where1 As New clsTableBuilderWhere()
+        Select1.AddField("*")
         ' The days entered minus 365 go to GetDateFromDays, so 30 gives -335. The text is
         ' converted implicitly, which relies on NumberOfDaysBad having rejected it first.
-        ow.DateLiteral("SmokeDate", GetDateFromDays(txtDays.Text - 365), "<")
-        ow.DoIn("Property", ChklstInOp(chlstProperty), " In")
-        oo.AddField("Property")
-        oo.AddField("Unit")
-        sSQL = os.ToString("qryTenantInfo") + ow.ToString + oo.ToString
+        Where1.DateLiteral("SmokeDate", GetDateFromDays(txtDays.Text - 365), "<")
+        Where1.DoIn("Property", ChklstInOp(chlstProperty), " In")
+        OrderBy.AddField("Property")
+        OrderBy.AddField("Unit")
+        sSQL = Select1.ToString("qryTenantInfo") + Where1.ToString + OrderBy.ToString
         DbCmd.CommandText = sSQL
         dr = DbCmd.ExecuteReader
         ' BeginPrint runs for every print job, so clearing this makes the first row print its

@@ -28,9 +28,9 @@ Module modSubsExpenses
 
     Public Sub exExpenseQifImport()
 
-        Dim QifIimport As New frmQIF
+        Dim QifImport As New frmQIF
 
-        QifIimport.ShowDialog()
+        QifImport.ShowDialog()
 
     End Sub
 
