@@ -13,7 +13,6 @@ Public Class frmMultipleCompanies
         Me.Panel1.Visible = CurrentCompany IsNot Nothing
         Me.LoadListbox()
         Me.ToolTip1.SetToolTip(Me.btnExit, "Click to Exit this form")
-        Exit Sub
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -22,8 +21,8 @@ Public Class frmMultipleCompanies
     Private Sub LoadListbox()
         With Me.lstCompanies
             .Items.Clear()
-            If System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & "MultipleCompanies.txt")) Then
-                Dim file As System.IO.StreamReader = System.IO.File.OpenText(DbPath & "MultipleCompanies.txt")
+            If System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & conFileMultipleCompanies)) Then
+                Dim file As System.IO.StreamReader = System.IO.File.OpenText(DbPath & conFileMultipleCompanies)
                 Dim FromFile As String = file.ReadLine
                 While FromFile IsNot Nothing
                     .Items.Add(FromFile)
@@ -58,9 +57,9 @@ Public Class frmMultipleCompanies
         ' A file of that name not in the list is overwritten by the copy.
         If System.IO.File.Exists(System.IO.Path.GetFullPath(NewName)) Then System.IO.File.Delete(System.IO.Path.GetFullPath(NewName))
         System.IO.File.Copy(OrigName, NewName)
-        Dim FlgFileExists As Boolean = System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & "MultipleCompanies.txt"))
+        Dim FlgFileExists As Boolean = System.IO.File.Exists(System.IO.Path.GetFullPath(DbPath & conFileMultipleCompanies))
 
-        Dim objOutput As New System.IO.StreamWriter(DbPath & "MultipleCompanies.txt", True)
+        Dim objOutput As New System.IO.StreamWriter(DbPath & conFileMultipleCompanies, True)
         ' On the first creation the original database is written ahead of the new one so it stays
         ' listed, and it becomes the saved current company.
         If Not FlgFileExists Then
@@ -151,7 +150,7 @@ EndThisSub:
         System.IO.File.Delete(System.IO.Path.GetFullPath(DbPath & Me.lstCompanies.SelectedItem))
         Me.lstCompanies.Items.RemoveAt(lstCompanies.SelectedIndex)
         ' Without append the file is rewritten from the items left in the list.
-        Dim objOutput As New System.IO.StreamWriter(DbPath & "MultipleCompanies.txt")
+        Dim objOutput As New System.IO.StreamWriter(DbPath & conFileMultipleCompanies)
         For Each CompanyName As String In Me.lstCompanies.Items
             objOutput.WriteLine(CompanyName)
         Next

@@ -23,7 +23,7 @@ Public Class frmMultipleCompaniesCreate
         ' AbleBros gives AbleBros.mdb.
         NewName = Me.txtCompanyName.Text & ".mdb"
         ' On a match the form stays open for another name.
-        If NewName.ToLower = "EasyManage6.mdb".ToLower Then
+        If NewName.ToLower = conFileDefaultMDB.ToLower Then
             Call MsgBox("Error: cannot use the default MDB name", MsgBoxStyle.Critical)
         Else
             Me.Close()

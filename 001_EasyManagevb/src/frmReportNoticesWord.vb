@@ -18,7 +18,7 @@ Public Class frmReportNoticesWord
         Me.Text = ClickedFunctionText
         ' Templates are read from a Notices subfolder of the LocateFilename setting; the value is
         ' used as a folder prefix.
-        NoticesPath = SettingGet(conKeyLocate) & "Notices\"
+        NoticesPath = SettingGet(conKeyLocate) & conFolderNotices
         LoadNotices(NoticesPath, lstDocfiles, "DOC")
     End Sub
 
@@ -31,16 +31,15 @@ Public Class frmReportNoticesWord
         ShowWordDocument()
     End Sub
     Private Sub ShowWordDocument()
-        Dim ob As New Process
         Dim DocFile As String = NoticesPath & "\" & lstDocfiles.SelectedItem
         ' Opens the file in the application associated with its type; a missing or unassociated
         ' file raises an exception.
         If Environment.OSVersion.Platform = PlatformID.Unix Then
             ' Mono's Process.Start tries to run a document itself and never hands it on to the
             ' opener (xdg-open), and maps no Windows path for it, so the opener gets the full path.
-            ob.Start("xdg-open", """" & IO.Path.GetFullPath(DocFile.Replace("\", "/")) & """")
+            Process.Start("xdg-open", """" & IO.Path.GetFullPath(DocFile.Replace("\", "/")) & """")
         Else
-            ob.Start(DocFile)
+            Process.Start(DocFile)
         End If
     End Sub
 

@@ -7,7 +7,7 @@ Module modLoadCombos
         Dim slctCat As New clsTableBuilderSelect
 
         box.items.clear()
-        If flgAll = True Then box.Items.Add("ALL")
+        If flgAll = True Then box.Items.Add(conAll)
         slctCat.AddField("*")
         LoadBox(box, slctCat.ToString("qryCategories"))
     End Sub
@@ -17,7 +17,7 @@ Module modLoadCombos
         Dim SelectFrom As New clsTableBuilderSelect
 
         box.items.clear()
-        If flgAll = True Then box.Items.Add("ALL")
+        If flgAll = True Then box.Items.Add(conAll)
         SelectFrom.AddField("Distinct Property")
         Order.AddField("Property")
         LoadBox(box, SelectFrom.ToString("tblPropertyUnits") & Order.ToString)
@@ -28,7 +28,7 @@ Module modLoadCombos
         Dim SelectFrom As New clsTableBuilderSelect
 
         box.items.clear()
-        If flgAll = True Then box.Items.Add("ALL")
+        If flgAll = True Then box.Items.Add(conAll)
         SelectFrom.AddField("Distinct Unit")
         Order.AddField("Unit")
         LoadBox(box, SelectFrom.ToString("tblPropertyUnits") & Order.ToString)
@@ -40,8 +40,8 @@ Module modLoadCombos
         Dim Where As New clsTableBuilderWhere
 
         box.items.clear()
-        If flgAll = True Then box.Items.Add("ALL")
-        If strProperty = "ALL" Then
+        If flgAll = True Then box.Items.Add(conAll)
+        If strProperty = conAll Then
             ' Nothing is queried for "ALL". This needs flgAll set, or index 0 is selected on an
             ' empty list.
             box.SelectedIndex = 0

@@ -2,9 +2,9 @@ Module modMenuColors
     Public Sub KeysUpDown(ByRef e As System.Windows.Forms.KeyEventArgs, _
                           ByRef pnl As Panel, ByRef Idx As Short, ByVal IdxMax As Short)
         Dim ctl As Label
-        ' Keys.D1 is 49, so digit keys pick entries from index 0; key 3 gives index 2. Only
+        ' Digit keys pick entries from index 0: key 1 gives index 0, key 3 gives index 2. Only
         ' indexes below IdxMax are reachable this way.
-        Dim Test As Integer = CInt(e.KeyCode) - 49
+        Dim Test As Integer = CInt(e.KeyCode) - Keys.D1
         If Test >= 0 And Test < IdxMax Then
             ctl = pnl.Controls(Idx)
             ColorClear(ctl)

@@ -200,9 +200,9 @@ Module modSubsUtilities
 
         Else
 
-            If File.Exists(Filename & "Database\" & DbName) = False Then
+            If File.Exists(Filename & conFolderDatabase & DbName) = False Then
 
-                Dim di As New IO.DirectoryInfo(Filename & "Database\")
+                Dim di As New IO.DirectoryInfo(Filename & conFolderDatabase)
 
                 If Not di.Exists OrElse di.GetFiles("*.mdb").Length = 0 Then
 
@@ -216,7 +216,7 @@ Module modSubsUtilities
                 Dim CheckCompany As New frmMultipleCompanies
                 Dim SaveDbPath As String = DbPath
 
-                DbPath = Filename & "Database\"
+                DbPath = Filename & conFolderDatabase
 
                 CheckCompany.ShowDialog()
 
@@ -238,7 +238,7 @@ Module modSubsUtilities
 
         SettingPut(conKeyLocate, Filename)
 
-        DbPath = Filename & "Database\"
+        DbPath = Filename & conFolderDatabase
 
         GetDbVersion()
 
@@ -248,11 +248,11 @@ Module modSubsUtilities
 
     Private Sub CopyDatabaseAndNotices(ByVal strFrom As String, ByVal strTo As String)
 
-        RemoveMakeFolder(strTo & "Database\")
-        RemoveMakeFolder(strTo & "Notices\")
+        RemoveMakeFolder(strTo & conFolderDatabase)
+        RemoveMakeFolder(strTo & conFolderNotices)
 
-        CopyFilesInFolder(strFrom & "Database\", strTo & "Database\")
-        CopyFilesInFolder(strFrom & "Notices\", strTo & "Notices\")
+        CopyFilesInFolder(strFrom & conFolderDatabase, strTo & conFolderDatabase)
+        CopyFilesInFolder(strFrom & conFolderNotices, strTo & conFolderNotices)
 
     End Sub
 
