@@ -1,10 +1,7 @@
 Option Explicit On
 
-Imports adodb
-
 Public Class TableOfContentsEntry
     Public EntryText As String, Indent As Byte, PageNumber As Integer
-#Region "Initializers"
 
     Public Overrides Function ToString() As String
         ' Indent is clamped to 1-10; level 3 gives 10 spaces.
@@ -12,5 +9,4 @@ Public Class TableOfContentsEntry
         Return sIndent + Me.EntryText
     End Function
 
-#End Region ' Initializers
 End Class
