@@ -65,7 +65,7 @@ Public Class frmDeleteRecords
         ' confirmed.
         DbCmd.CommandText = "Delete * from " & TableName & sqlWhere
 
-        records = CInt(DbCmd.ExecuteNonQuery)
+        records = DbCmd.ExecuteNonQuery
 
         DbCmd.CommandText = sql
         rowsafter = CInt(DbCmd.ExecuteScalar())

@@ -73,7 +73,7 @@ Public Class frmExpenseReport
 
     Private Sub PrintPrep()
 
-        Dim ExpSelect, RetStr As String
+        Dim ExpSelect As String
         Dim daExpenseReport As OleDbDataAdapter
         Dim GroupBy As New clsTableBuilderGroupBy
         Dim OrderBy As New clsTableBuilderOrderBy
@@ -144,10 +144,9 @@ Public Class frmExpenseReport
         AmountPad = IIf(rbDetails.Checked, 10, 20)
     End Sub
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click
-        Dim flgMilesOK As Boolean = False
 
         ' A True result stops the print so the dates can be entered again.
-        If TryAgainDateBuf(flgMilesOK, ucDateFrom, ucDateTo) Then
+        If TryAgainDateBuf(False, ucDateFrom, ucDateTo) Then
             Return
         End If
 
@@ -158,8 +157,7 @@ Public Class frmExpenseReport
         PrintPreview()
     End Sub
     Private Sub PrintPreview()
-        Dim flgMilesOK As Boolean = False
-        If TryAgainDateBuf(flgMilesOK, ucDateFrom, ucDateTo) Then
+        If TryAgainDateBuf(False, ucDateFrom, ucDateTo) Then
             Return
         End If
 
@@ -227,9 +225,7 @@ Public Class frmExpenseReport
         Dim Amount As Single, TempStr As String, DescrStr As String, Category As String
         Dim ForWhat As String
         Dim DatasetRow As DataRow
-        Dim fHead As String()
-        Dim z As Short() 'tabs
-        Dim Description As String, CurrentProperty As String
+        Dim CurrentProperty As String
         Dim flgMorePages As Boolean = False
         '===========================================================
 
@@ -245,10 +241,7 @@ Public Class frmExpenseReport
         Dim Heading As String() = {"Property - Address", "Amount", "Date", "Check#", "Paid To", "For What"}
 
         'the tab list for the spreadsheet
-        Dim z1() As Short = {0, 190, 280, 360, 445, 700}
-        ' z points at the same array as z1. z1 is rebuilt on every page, so the +90 below never
-        ' builds up from page to page.
-        z = z1
+        Dim Tabs() As Short = {0, 190, 280, 360, 445, 700}
         'define tabs
         ' property - address   description
         ' amount   date       check nr      paid to             for what
@@ -256,12 +249,12 @@ Public Class frmExpenseReport
         If rbSummary.Checked Then
             ' This keeps only "Property - Address" and "Amount". The summary prints no date, check
             ' or payee columns.
-            ReDim Preserve Heading(1) 'add another dimension for not printing description
+            ReDim Preserve Heading(1)
             ' Moves the Amount column from 190 to 280.
-            z(1) += 90           'move everything else over 
+            Tabs(1) += 90
         End If
 
-        Prt.PrintHeading(Heading, z)
+        Prt.PrintHeading(Heading, Tabs)
         Prt.PrintActualLine()
 
         ' dsIdx and the running totals live on the form, so each PrintPage call carries on from

@@ -131,11 +131,7 @@ Public Class frmExport
     rdr = ExportMdbPrep(tbWhere.ToString)
 
     If rbCSV.Checked Then
-      If Microsoft.VisualBasic.Strings.Right(DbPath, 1) <> "\" Then
-        CsvPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
-      Else
-        CsvPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
-      End If
+      CsvPath = System.AppDomain.CurrentDomain.BaseDirectory & "EMexport.csv"
       ' Output mode replaces any earlier file of this name. It always uses file number 1, so this
       ' must not nest with another file opened as 1.
       FileOpen(1, CsvPath, OpenMode.Output)
@@ -237,19 +233,17 @@ Public Class frmExport
     Dim BA As Char
     Dim IsBeforeOrAfter As String
     If rbAfter.Checked Then
-      BA = CChar(">")
+      BA = ">"c
       IsBeforeOrAfter = conDateAfter
     Else
-      BA = CChar("<")
+      BA = "<"c
       IsBeforeOrAfter = conDateBefore
     End If
-    lblMovedIn.Text = "Moved IN " & CStr(BA)
-    lblMovedOut.Text = "Moved Out " & CStr(BA)
-    lblLeaseExpire.Text = "Lease Expire " & CStr(BA)
-    lblLastRaise.Text = "Last Raise " & CStr(BA)
-    lblSmokeDate.Text = "Smoke Date " & CStr(BA)
-
-    ucMovedIn.SetTT(IsBeforeOrAfter)
+    lblMovedIn.Text = "Moved IN " & BA
+    lblMovedOut.Text = "Moved Out " & BA
+    lblLeaseExpire.Text = "Lease Expire " & BA
+    lblLastRaise.Text = "Last Raise " & BA
+    lblSmokeDate.Text = "Smoke Date " & BA
 
     ucMovedIn.SetTT(IsBeforeOrAfter)
     ucMovedOut.SetTT(IsBeforeOrAfter)

@@ -349,7 +349,7 @@ Public Class frmMaintainCategories
         ' The index is read before LoadListbox, because reloading clears the list.
         idx = CShort(ListBox1.SelectedIndex)
         ' After a delete the previous item is selected. Index 0 stays 0 and -1 stays -1.
-        If idx > 0 Then idx -= CShort(1) 'Don't allow underrange
+        If idx > 0 Then idx -= 1 'Don't allow underrange
         LoadListbox(idx)
 
     End Sub

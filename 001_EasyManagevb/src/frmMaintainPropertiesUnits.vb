@@ -101,9 +101,9 @@ Public Class frmMaintainPropertiesUnits
         btnEdit.Visible = bbb
     End Sub
 
-    Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProperty.TextChanged, txtAddress.TextChanged, txtCity.TextChanged, txtState.TextChanged, txtZip.TextChanged, txtUnit.TextChanged, txtUnit.TextChanged, txtMemo.TextChanged, ucSmokeDate.DateChange
+    Private Sub txt_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtProperty.TextChanged, txtAddress.TextChanged, txtCity.TextChanged, txtState.TextChanged, txtZip.TextChanged, txtUnit.TextChanged, txtMemo.TextChanged, ucSmokeDate.DateChange
         If btnSave.Enabled = False Then Return
-        btnSave.Visible = IIf(txtProperty.Text.Length > 0 And txtUnit.Text.Length > 0 And txtAddress.Text.Length > 0 And txtCity.Text.Length > 0 And txtState.Text.Length > 0 And txtZip.Text.Length > 0, True, False)
+        btnSave.Visible = txtProperty.Text.Length > 0 And txtUnit.Text.Length > 0 And txtAddress.Text.Length > 0 And txtCity.Text.Length > 0 And txtState.Text.Length > 0 And txtZip.Text.Length > 0
         btnSaveAgain.Visible = btnSave.Visible
     End Sub
 
@@ -193,7 +193,7 @@ Public Class frmMaintainPropertiesUnits
             Area2 = ""
         End If
 
-        Return IIf(MsgBox("Are you sure you want to delete the above Property" & Area1 & ControlChars.CrLf & ControlChars.CrLf & "Note ALL Tenants / Rents" & Area2 & " tied to the above WILL BE DELETED TOO!" & HintSaveBeforeDelete() & "Delete this Property" & Area1 & "?", MsgBoxStyle.YesNo, TitleBuf) = MsgBoxResult.No, True, False)
+        Return MsgBox("Are you sure you want to delete the above Property" & Area1 & ControlChars.CrLf & ControlChars.CrLf & "Note ALL Tenants / Rents" & Area2 & " tied to the above WILL BE DELETED TOO!" & HintSaveBeforeDelete() & "Delete this Property" & Area1 & "?", MsgBoxStyle.YesNo, TitleBuf) = MsgBoxResult.No
     End Function
 
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click

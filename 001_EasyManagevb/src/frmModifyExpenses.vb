@@ -30,8 +30,7 @@ Public Class frmModifyExpenses
         txtForWhat.Text = ForWhat
         txtPaidTo.Text = PaidTo
         ucExpenseDate.strDate = ExpenseDate
-        Dim ips As Short = CShort(cmboProperty.FindStringExact(Prop))
-        cmboProperty.SelectedIndex = ips
+        cmboProperty.SelectedIndex = cmboProperty.FindStringExact(Prop)
         Dim pos As Short = CShort(cmboCategory.FindString(Category, -1))
         cmboCategory.SelectedIndex = CInt(IIf(Category.Length > 0, pos, -1))
         Prop = ""

@@ -4,7 +4,7 @@ Option Explicit On
 Public Class frmMonthlyUpdate
 
     ''' <summary>
-    ''' MODULE-LEVEL VARIABLES
+    ''' "Rent" or "LateFee", set by the caller: which update this is.
     ''' </summary>
     Public UpdateType As String
     ''' <summary>
@@ -65,7 +65,7 @@ Public Class frmMonthlyUpdate
         ' 1/1/1900 means nothing has been posted yet, so the user picks the first month and
         ' txtLastUpdate stays empty.
         If ddd = #1/1/1900# Then
-            ddd = CType(Now, Date)
+            ddd = Now
             MonthYearForm.txtMonth.Text = ddd.Date.Month.ToString
             MonthYearForm.txtYear.Text = ddd.Date.Year.ToString
             MonthYearForm.Text = Me.Text
@@ -150,7 +150,7 @@ Public Class frmMonthlyUpdate
             Builder = Nothing
             conditions = Nothing
         Else
-            'LATE FEEE POSTING
+            'LATE FEE POSTING
             Builder = New clsTableBuilderUpdate
             conditions = New clsTableBuilderWhere
 

@@ -101,11 +101,9 @@ Public Class frmReportLeaseExpiration
       OrderBy.AddField("Unit")
       OrderBy.AddField("LeaseExpire")
 
-      Dim cmdtext As String = Select1.ToString("qryTenantInfo") & _
-                              Where1.ToString & _
-                              OrderBy.ToString
-
-      DbCmd.CommandText = cmdtext
+      DbCmd.CommandText = Select1.ToString("qryTenantInfo") & _
+                          Where1.ToString & _
+                          OrderBy.ToString
       dr = DbCmd.ExecuteReader
       ' Prime the first row before any page is drawn. The query runs again for every print job, so
       ' preview and print each read fresh data.

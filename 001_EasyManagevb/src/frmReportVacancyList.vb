@@ -67,9 +67,7 @@ Public Class frmReportVacancyList
     End Sub
 
     Private Sub PreviewDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
-        Dim dbred As String
-        dbred = "Select * from qryVacancyReport"
-        DbCmd.CommandText = dbred
+        DbCmd.CommandText = "Select * from qryVacancyReport"
         dr = DbCmd.ExecuteReader
 
         ' Loads the first row before the first PrintPage. With an empty result flgEOF is True at

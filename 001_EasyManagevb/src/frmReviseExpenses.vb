@@ -203,7 +203,7 @@ Public Class frmReviseExpenses
                 = CStr(.Item(SelectedIdx, 1))
 
             frmTheModify.PaidTo _
-                = CStr(.Item(SelectedIdx, 2).ToString)
+                = .Item(SelectedIdx, 2).ToString
             frmTheModify.ExpenseDate _
                 = FmtDate(CStr(.Item(SelectedIdx, 0)))
             frmTheModify.Category _
@@ -211,7 +211,7 @@ Public Class frmReviseExpenses
             frmTheModify.ForWhat _
                 = CStr(.Item(SelectedIdx, 3))
             frmTheModify.CheckNr _
-                = CStr(.Item(SelectedIdx, 6).ToString)
+                = .Item(SelectedIdx, 6).ToString
 
             ' Id has no grid column, so it is read from the table's view, whose rows are in the
             ' order the grid shows them, also after a click on a column header sorts it.

@@ -39,8 +39,8 @@ Partial Public Class frmSetInputSecurity
         Dim clsTBU As New clsTableBuilderUpdate
         OleDbClose()
         OleDbOpen()
-        DbCmd.CommandText = ("Alter table tbladmin ADD column RentInputSecurity text(10)")
-        ' next statement possibly in error line if the column already exists
+        DbCmd.CommandText = "Alter table tbladmin ADD column RentInputSecurity text(10)"
+        ' the next statement fails, and the error is ignored, if the column already exists
         On Error Resume Next
         DbCmd.ExecuteNonQuery()
         On Error GoTo 0

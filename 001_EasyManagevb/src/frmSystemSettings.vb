@@ -7,7 +7,7 @@ Imports System.Data.OleDb
 Public Class frmSystemSettings
 
     Private Sub frmSystemSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim x As String
+        Dim SaveFolder As String
 
         Text = ClickedFunctionText
 
@@ -17,15 +17,13 @@ Public Class frmSystemSettings
 
         If Mid$(dbPath, dbPath.Length) <> "\" Then
             dbPath = dbPath + "\"
-            boxCurrentDatabase.Text = dbPath & dbName
-        Else
-            boxCurrentDatabase.Text = dbPath & dbName
         End If
+        boxCurrentDatabase.Text = dbPath & dbName
 
-        x = SettingGet(conKeySave)
+        SaveFolder = SettingGet(conKeySave)
 
-        If x.Length > 0 Then
-            boxSavedDatabase.Text = x & "Database\" & dbName
+        If SaveFolder.Length > 0 Then
+            boxSavedDatabase.Text = SaveFolder & conFolderDatabase & dbName
         End If
 
         lblLocationSize.Text = GetSize(boxCurrentDatabase.Text)
@@ -59,9 +57,9 @@ Public Class frmSystemSettings
 
         p = PrinterSettings.InstalledPrinters
         For Printer = 0 To p.Count - 1
-            PrinterName = CStr(p.Item(Printer))
+            PrinterName = p.Item(Printer)
             If PrinterName = pd.PrinterName Then
-                PrinterName = "<Default Printer>"
+                PrinterName = conDefaultPrinter
                 DefaultPrinter = Printer
             End If
             cmboPrinters.Items.Add(PrinterName)

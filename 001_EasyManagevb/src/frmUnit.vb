@@ -88,7 +88,7 @@ Public Class frmUnit
     DTSelect.AddField("*")
     strSql = DTSelect.ToString("qryUnitTenants") _
            & WherePropertyUnit(strProperty, strUnit)
-    DbCmd.CommandText() = strSql
+    DbCmd.CommandText = strSql
 
     ' Execute the query and check the records coming back as data.
     Dim DbDReader As OleDbDataReader = DbCmd.ExecuteReader()
@@ -158,7 +158,7 @@ Public Class frmUnit
     DTWhere.NumberLiteral("ID", ID, "=")
     strSql = DTUpdate.ToString("tblPropertyUnits") _
            & DTWhere.ToString
-    DbCmd.CommandText() = strSql
+    DbCmd.CommandText = strSql
     DbCmd.ExecuteNonQuery()
     ' Editing stays locked until a unit is selected again.
     RevertStuff()

@@ -2,9 +2,7 @@ Module modReplaceApostrophe
 
     Public Function xReplaceApostrophe(ByRef sss As String) As String
 
-        Dim Temp As String = sss.Trim
-
-        Return Temp.Replace("'", "''")
+        Return sss.Trim.Replace("'", "''")
 
     End Function
 
