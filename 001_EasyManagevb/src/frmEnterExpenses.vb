@@ -66,9 +66,7 @@ Public Class frmEnterExpenses
         Dim strSQL As String
         Dim r As DataRow
         Dim id As Integer
-        Dim tb As New clsTableBuilderSelect
-        Dim tbm As New clsTableBuilderSelect
-        Dim tbw As New clsTableBuilderWhere
+        Dim SelectMaxID As New clsTableBuilderSelect
 
         If SpecialTryAgainDate(ucExpenseDate) Then Exit Sub
         If TryAgainAmount(False, txtAmount) Then Exit Sub
@@ -87,8 +85,8 @@ Public Class frmEnterExpenses
         DbCmd.ExecuteNonQuery()
 
         'get Key
-        tbm.AddField("max(ID)")
-        strSQL = tbm.ToString("tblLedger")
+        SelectMaxID.AddField("max(ID)")
+        strSQL = SelectMaxID.ToString("tblLedger")
         DbCmd.CommandText = strSQL
         id = CInt(DbCmd.ExecuteScalar)
 

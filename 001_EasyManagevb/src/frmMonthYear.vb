@@ -40,7 +40,7 @@ Public Class frmMonthYear
 
     Private Sub DoSave()
         'Call common data check module
-        Dim ManualOK As Date
+        Dim NextMonth As Date
         'Test Date range
         If TestMonthYearInRange(txtMonth, txtYear) = False Then
             ' CDate below relies on this check having passed.
@@ -51,10 +51,10 @@ Public Class frmMonthYear
         MonthYear = GetFirstDayOfMonthYear(CDate(txtMonth.Text() & "/1/" & txtYear.Text))
 
         'Check month/year not GREATER than now
-        ManualOK = DateAdd(DateInterval.Month, 1, Now)
+        NextMonth = DateAdd(DateInterval.Month, 1, Now)
         ' One month is added to now and its first day taken, so this month and earlier pass and
         ' next month onward fails.
-        If MonthYear >= GetFirstDayOfMonthYear(ManualOK) Then
+        If MonthYear >= GetFirstDayOfMonthYear(NextMonth) Then
             MsgBox("Error: entered Month/Year CANNOT be AFTER this month. " & _
                     "Only THIS month or prior months allowed. Try again.", _
                     MsgBoxStyle.Critical, Format(MonthYear, conMonthYear))

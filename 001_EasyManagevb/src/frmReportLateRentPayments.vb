@@ -295,10 +295,10 @@ Public Class frmReportLateRentPayments
 
     End Function
 
-    Private Sub PrintSubtotal(ByRef Id As String, ByVal Amount As Double)
+    Private Sub PrintSubtotal(ByRef TotalLabel As String, ByVal Amount As Double)
 
         Prt.PrintString(TotalsAmountFont, GetAmount(Amount), conAmountDueX)
-        Prt.PrintRow(TotalsDetailFont, Id, 400)
+        Prt.PrintRow(TotalsDetailFont, TotalLabel, 400)
 
     End Sub
 

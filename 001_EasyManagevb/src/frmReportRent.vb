@@ -184,8 +184,8 @@ Public Class frmReportRent
         e.HasMorePages = Not flgEOF
     End Sub
 
-    Private Sub PrintTotals(ByVal Id As String, ByVal Total As Double)
-        Prt.PrintString(Prt.GetBoldFont, Id, ColPos(4))
+    Private Sub PrintTotals(ByVal TotalLabel As String, ByVal Total As Double)
+        Prt.PrintString(Prt.GetBoldFont, TotalLabel, ColPos(4))
         Prt.PrintNumber(Prt.GetBoldFont, FmtDollar(Total), conAmountX, 2)
         Prt.NextYpos(Prt.GetBoldFont)
     End Sub

@@ -209,10 +209,10 @@ Public Class frmReportTenant
 
     End Sub
 
-    Private Sub PrintTotals(ByVal Id As String, ByVal Units As Integer, ByVal Rent As Double, ByVal PastDue As Double)
+    Private Sub PrintTotals(ByVal TotalLabel As String, ByVal TenantCount As Integer, ByVal Rent As Double, ByVal PastDue As Double)
 
-        Prt.PrintString(Prt.GetBoldFont, Units & " Tenants", ColHeadSpace(2))
-        Prt.PrintString(Prt.GetBoldFont, Id, ColHeadSpace(6))
+        Prt.PrintString(Prt.GetBoldFont, TenantCount & " Tenants", ColHeadSpace(2))
+        Prt.PrintString(Prt.GetBoldFont, TotalLabel, ColHeadSpace(6))
         Prt.PrintNumber(Prt.GetBoldFont, FmtDollar(Rent), AmountX(0), 2)
         Prt.PrintNumber(Prt.GetBoldFont, FmtDollar(PastDue), AmountX(1), 2)
         Prt.NextYpos(Prt.GetBoldFont)

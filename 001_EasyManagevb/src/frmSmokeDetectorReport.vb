@@ -113,17 +113,17 @@ Partial Public Class frmSmokeDetectorReport
         ByVal sender As Object, _
         ByVal e As System.Drawing.Printing.PrintPageEventArgs _
     ) Handles PreviewDoc.PrintPage
-        ' colwidth holds x offsets that match the PrintString positions below.
-        Dim colhead(3) As String, colwidth(3) As Short
+        ' colpos holds the x positions that match the PrintString positions below.
+        Dim colhead(3) As String, colpos(3) As Short
         Dim PropertyNow As String
         colhead(0) = "Unit"
         colhead(1) = "Last Check"
         colhead(2) = "Tenant"
         colhead(3) = "Phone"
-        colwidth(0) = 0
-        colwidth(1) = 200
-        colwidth(2) = 300
-        colwidth(3) = 500
+        colpos(0) = 0
+        colpos(1) = 200
+        colpos(2) = 300
+        colpos(3) = 500
         ' Counts pages within this job; the table of contents entries record this number.
         PageSoFar += 1
         With Prt
@@ -132,7 +132,7 @@ Partial Public Class frmSmokeDetectorReport
             .PrintString(lblHead_1.Text & txtDays.Text & lblHead_2.Text, 270)
 
             .PrintRunOn()
-            .PrintHeading(colhead, colwidth)
+            .PrintHeading(colhead, colpos)
             .PrintActualLine()
             Do While Not flgEOF
                 ' Columns are read by position from SELECT * on qryTenantInfo, so reordering that

@@ -81,11 +81,11 @@ Public Class frmSystemSettings
     End Sub
 
     Private Function GetSize(ByRef sss As String) As String
-        Dim x As FileInfo
+        Dim fi As FileInfo
 
-        x = New FileInfo(Path.GetFullPath(sss))
-        If Not x.Exists Then Return ""
-        GetSize = Format(x.Length / 1024, "#,##0.0 Kb")
+        fi = New FileInfo(Path.GetFullPath(sss))
+        If Not fi.Exists Then Return ""
+        GetSize = Format(fi.Length / 1024, "#,##0.0 Kb")
 
     End Function
 
