@@ -6,7 +6,6 @@ Public Class frmF1
     Public MenuItem As Short
 
     Private Sub frmF1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim tblQuery As String
         Dim firstReader As OleDb.OleDbDataReader
         Dim selectClause As New clsTableBuilderSelect
         Dim whereClause As New clsTableBuilderWhere
@@ -14,8 +13,7 @@ Public Class frmF1
         whereClause.StringLiteral("MenuName", MenuName, "=")
         whereClause.NumberLiteral("MenuItem", MenuItem, "=")
         selectClause.AddField("MenuText")
-        tblQuery = selectClause.ToString("tblMenuHelp") & whereClause.ToString
-        DbCmd.CommandText = tblQuery
+        DbCmd.CommandText = selectClause.ToString("tblMenuHelp") & whereClause.ToString
         firstReader = DbCmd.ExecuteReader
 
         ' Set first so it stays when no row matches; only the first row is shown.

@@ -109,8 +109,7 @@ Public Class frmMaintainCategories
         ListBox1.Items.Clear()
         Do While readr.Read
             ' The code is padded to conPad columns so the description always starts at column 4,
-            ' e.g. "AB" becomes "AB  Groceries". btnEdit_Click cuts the description out with
-            ' Substring(4), so that literal must follow conPad.
+            ' e.g. "AB" becomes "AB  Groceries"; btnEdit_Click cuts the description out there.
             ListBox1.Items.Add(readr.Item(0).padright(conPad) & _
                                 readr.Item(1))
         Loop
@@ -369,7 +368,7 @@ Public Class frmMaintainCategories
         strOneItem = CStr(ListBox1.Items(ListBox1.SelectedIndex))
 
         'Edit the selected item
-        PrepForAddEdit(GetCategoryFrom(strOneItem), strOneItem.Substring(4))
+        PrepForAddEdit(GetCategoryFrom(strOneItem), strOneItem.Substring(conPad))
         'Mark the flag to tell the savedata module that
         'we are modifying (rather than adding)
         flgAdd = False

@@ -6,11 +6,10 @@ Module modFinalExport
     ''' clause keywords, or be empty to export every row. The caller owns the returned reader.
     ''' </summary>
     Public Function ExportMdbPrep(ByVal ToWhere As String) As OleDb.OleDbDataReader
-        Dim b As New clsTableBuilderSelect
-        b.AddField("*")
-        Dim SelectStr As String = b.ToString("qryExport") & ToWhere
+        Dim Select1 As New clsTableBuilderSelect
+        Select1.AddField("*")
 
-        DbCmd.CommandText = SelectStr
+        DbCmd.CommandText = Select1.ToString("qryExport") & ToWhere
         Return DbCmd.ExecuteReader
     End Function
 

@@ -259,7 +259,7 @@ Module modTable
                                    Amount As String,
                                    ByRef PaidBy As String,
                                    ByRef PaidFor As String,
-                                   ByRef PaidForDate As String)
+                                   ByRef PaidForDate As String) As String
 
         Dim Sql As New clsTableBuilderInsert
 
@@ -294,9 +294,7 @@ Module modTable
 
         Dim strValue As String = Value.Trim
 
-        Dim Result As String = Name & "=" & IIf(strValue.Length = 0, "Null", MakeDbDateLiteral(strValue)) & ","
-
-        Return Result
+        Return Name & "=" & IIf(strValue.Length = 0, "Null", MakeDbDateLiteral(strValue)) & ","
 
     End Function
 
