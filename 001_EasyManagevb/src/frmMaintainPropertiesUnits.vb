@@ -314,10 +314,10 @@ Public Class frmMaintainPropertiesUnits
 
     Private Sub ExpandProperty()
         TreeView1.CollapseAll()
-        Dim WasViz As String = txtProperty.Text
-        If WasViz.Length = 0 Then WasViz = ParentNode
+        Dim PropertyName As String = txtProperty.Text
+        If PropertyName.Length = 0 Then PropertyName = ParentNode
         For Each mynode As TreeNode In TreeView1.Nodes()
-            If mynode.Text = WasViz Then
+            If mynode.Text = PropertyName Then
                 mynode.Expand()
                 SaveChildNodes(mynode)
                 Return
@@ -325,8 +325,8 @@ Public Class frmMaintainPropertiesUnits
         Next
     End Sub
 
-    Private Sub SaveChildNodes(ByVal ParentNode As TreeNode)
-        ChildNodes = ParentNode.LastNode.Index + 1
+    Private Sub SaveChildNodes(ByVal Node As TreeNode)
+        ChildNodes = Node.LastNode.Index + 1
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect

@@ -79,7 +79,7 @@ EndThisSub:
     ''' is switched so the shared database calls act on the new file, then restored.
     ''' </summary>
     Private Sub FixupNewMdb(ByVal NewName As String)
-        Dim ObjDelete As New clsTableBuilderUpdate
+        Dim objCompanyName As New clsTableBuilderUpdate
         Dim objUpdate As New clsTableBuilderUpdate
         Dim SaveCompany As String = DbName
         DbName = NewName
@@ -92,7 +92,7 @@ EndThisSub:
             DbCmd.CommandText = .ToString("tblUnlock")
             DbCmd.ExecuteNonQuery()
         End With
-        With ObjDelete
+        With objCompanyName
             ' Drops the four characters of ".mdb": AbleBros.mdb gives AbleBros.
             .StringLiteral("Name", NewName.Substring(0, NewName.Length - 4))
             DbCmd.CommandText = .ToString("tblCompanySettings")

@@ -99,7 +99,7 @@ Public Class frmReportIndividualRentRecord
         Dim Fnt10 As New Drawing.Font("Microsoft Sans Serif", 10)
         Dim Fnt7 As New Drawing.Font("Microsoft Sans Serif", 7)
         Dim FntBold As New Drawing.Font("Microsoft Sans Serif", 10, FontStyle.Bold)
-        Dim Font As Drawing.Font
+        Dim PaidByFont As Drawing.Font
         Dim flgNeedsNewPage As Boolean
         PageSoFar += 1
         Prt.e = e
@@ -133,14 +133,14 @@ Public Class frmReportIndividualRentRecord
             If NewAmount.Substring(0, 1) = "-" Then
                 x = 200
                 TotalCharge += pd.Amount
-                Font = Fnt7
+                PaidByFont = Fnt7
             Else
                 x = 350
                 TotalPayment += pd.Amount
-                Font = Fnt10
+                PaidByFont = Fnt10
             End If
             Prt.PrintNumber(Fnt10, NewAmount, x, 2)
-            Prt.PrintString(Font, pd.PaidBy, 550)
+            Prt.PrintString(PaidByFont, pd.PaidBy, 550)
             Prt.NextYpos(Fnt10)
             Count += 1
             FillPrintData()
@@ -174,7 +174,7 @@ Public Class frmReportIndividualRentRecord
 
     Private Sub PreviewDoc_BeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PreviewDoc.BeginPrint
         Dim strSQL As String
-        Dim sb1 As New clsTableBuilderOrderBy
+        Dim OrderBy As New clsTableBuilderOrderBy
         Dim s1 As New clsTableBuilderSelect
         Dim s2 As New clsTableBuilderSelect
         Dim w1 As New clsTableBuilderWhere
@@ -202,11 +202,11 @@ Public Class frmReportIndividualRentRecord
         'now get the data for the property
         s2.AddField("*")
         If NPU.IfAnyTenantName = False Then
-            sb1.AddField("Unit")
+            OrderBy.AddField("Unit")
         Else
             w2.StringLiteral("Unit", strUnit, "=")
         End If
-        sb1.AddField("PaidDate")
+        OrderBy.AddField("PaidDate")
         If rbCurrent.Checked Then
             strSQL = "qryIndividualRentIn"
         ElseIf rbMovedOut.Checked Then
@@ -214,7 +214,7 @@ Public Class frmReportIndividualRentRecord
         Else
             strSQL = "qryIndividualRentBoth"
         End If
-        DbCmd.CommandText = s2.ToString(strSQL) & w2.ToString & sb1.ToString
+        DbCmd.CommandText = s2.ToString(strSQL) & w2.ToString & OrderBy.ToString
         dr = DbCmd.ExecuteReader
         ' Reads the first row ahead so PrintPage can test pd.flgHasData before it prints anything.
         FillPrintData()

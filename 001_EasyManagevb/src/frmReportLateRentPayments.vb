@@ -182,15 +182,10 @@ Public Class frmReportLateRentPayments
             Dim FirstName3 As String = dt.Rows(dtIdx).Item(11).ToString
             Dim LastName4 As String = dt.Rows(dtIdx).Item(12).ToString
             Dim FirstName4 As String = dt.Rows(dtIdx).Item(13).ToString
-            Dim Field2 As String = dt.Rows(dtIdx).Item(2).ToString
-            Dim Field3 As String = dt.Rows(dtIdx).Item(3).ToString
-            Dim Field4 As String = dt.Rows(dtIdx).Item(4).ToString
-            Dim Field5 As String = dt.Rows(dtIdx).Item(5).ToString
             Dim HomePhone As String = dt.Rows(dtIdx).Item(14).ToString
-            Dim CellPhone As String = dt.Rows(dtIdx).Item(16).ToString
+            Dim HomePhone2 As String = dt.Rows(dtIdx).Item(16).ToString
             Dim WorkPhone As String = dt.Rows(dtIdx).Item(15).ToString
-            Dim SoCellPhone As String = dt.Rows(dtIdx).Item(17).ToString
-            Dim Field18 As String = dt.Rows(dtIdx).Item(18).ToString
+            Dim WorkPhone2 As String = dt.Rows(dtIdx).Item(17).ToString
             Dim AmountDue As String = FmtDollar(dt.Rows(dtIdx).Item(25).ToString)
             ' The amount is converted back from FmtDollar's text, so that text must stay
             ' convertible to a number.
@@ -224,10 +219,6 @@ Public Class frmReportLateRentPayments
             '*accumulate total
             sglSubTotal = sglSubTotal + Amount
 
-            Dim LastNameTrunc As String
-            LastNameTrunc = [Property]
-
-            If LastNameTrunc.Length > 35 Then LastNameTrunc = LastNameTrunc.Substring(0, 35)
             '*print detail (continued)
             Dim DetailLineBuf(3) As String
 
@@ -244,8 +235,8 @@ Public Class frmReportLateRentPayments
             If LastName2.Length > 0 Then
                 DetailLineBuf(0) = ""
                 DetailLineBuf(1) = FirstName2 & " " & LastName2
-                DetailLineBuf(2) = CellPhone
-                DetailLineBuf(3) = SoCellPhone
+                DetailLineBuf(2) = HomePhone2
+                DetailLineBuf(3) = WorkPhone2
                 Prt.PrintRowBuf(DetailLineBuf, DetailHeadingX)
             End If
             If LastName3.Length > 0 Then

@@ -143,10 +143,6 @@ Public Class frmReportTenantPhoneNumbers
 		Dim wPhone1 As String
 		Dim wPhone2 As String
 		Dim Address1 As String
-		Dim Extra3 As String
-		Dim Extra4 As String
-		Dim Extra5 As String
-		Dim Extra18 As String
 
 		Dim PropertyName As String
 		Dim FirstProperty As String
@@ -215,14 +211,10 @@ Public Class frmReportTenantPhoneNumbers
 			FirstName4 = dt.Rows(dtIdx).Item(13).ToString
 
 			Address1 = dt.Rows(dtIdx).Item(2).ToString
-			Extra3 = dt.Rows(dtIdx).Item(3).ToString
-			Extra4 = dt.Rows(dtIdx).Item(4).ToString
-			Extra5 = dt.Rows(dtIdx).Item(5).ToString
 			hPhone1 = dt.Rows(dtIdx).Item(14).ToString
 			hPhone2 = dt.Rows(dtIdx).Item(16).ToString
 			wPhone1 = dt.Rows(dtIdx).Item(15).ToString
 			wPhone2 = dt.Rows(dtIdx).Item(17).ToString
-			Extra18 = dt.Rows(dtIdx).Item(18).ToString
 
 			'           if property changed
 			If LastProperty <> FirstProperty Then

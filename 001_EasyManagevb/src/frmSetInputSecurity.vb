@@ -36,7 +36,7 @@ Partial Public Class frmSetInputSecurity
         DoSave()
     End Sub
     Private Sub DoSave()
-        Dim clsTBU As New clsTableBuilderUpdate
+        Dim Builder As New clsTableBuilderUpdate
         OleDbClose()
         OleDbOpen()
         DbCmd.CommandText = "Alter table tbladmin ADD column RentInputSecurity text(10)"
@@ -50,15 +50,15 @@ Partial Public Class frmSetInputSecurity
         ' All three options sit directly on the form, so at most one is checked and at most one
         ' value is written.
         If rbAdmin.Checked = True Then
-            clsTBU.StringLiteral("RentInputSecurity", "admin")
+            Builder.StringLiteral("RentInputSecurity", "admin")
         End If
         If rbPowerUser.Checked = True Then
-            clsTBU.StringLiteral("RentInputSecurity", "poweruser")
+            Builder.StringLiteral("RentInputSecurity", "poweruser")
         End If
         If rbEveryone.Checked = True Then
-            clsTBU.StringLiteral("RentInputSecurity", "everyone")
+            Builder.StringLiteral("RentInputSecurity", "everyone")
         End If
-        DbCmd.CommandText = clsTBU.ToString("tblAdmin")
+        DbCmd.CommandText = Builder.ToString("tblAdmin")
         DbCmd.ExecuteNonQuery()
         OleDbClose()
         MsgBox("Rent Input Security set")
