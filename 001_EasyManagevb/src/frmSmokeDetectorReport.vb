@@ -76,7 +76,6 @@ Partial Public Class frmSmokeDetectorReport
         ByVal sender As Object, _
         ByVal e As System.Drawing.Printing.PrintEventArgs _
     ) Handles PreviewDoc.BeginPrint
-        Dim sSQL As String
         Dim Select1 As New clsTableBuilderSelect()
         Dim OrderBy As New clsTableBuilderOrderBy()
         Dim Where1 As New clsTableBuilderWhere()
@@ -87,8 +86,7 @@ Partial Public Class frmSmokeDetectorReport
         Where1.DoIn("Property", ChklstInOp(chlstProperty), " In")
         OrderBy.AddField("Property")
         OrderBy.AddField("Unit")
-        sSQL = Select1.ToString("qryTenantInfo") + Where1.ToString + OrderBy.ToString
-        DbCmd.CommandText = sSQL
+        DbCmd.CommandText = Select1.ToString("qryTenantInfo") + Where1.ToString + OrderBy.ToString
         dr = DbCmd.ExecuteReader
         ' BeginPrint runs for every print job, so clearing this makes the first row print its
         ' property heading.
