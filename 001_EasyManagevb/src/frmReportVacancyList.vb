@@ -115,7 +115,7 @@ Public Class frmReportVacancyList
             Xpos = 690
             Prt.PrintNumber(LayString, Xpos, 2)
             Prt.NextYpos()
-            Totals += Val(LayString)
+            Totals += Val(dr.Item(5).ToString)
             GetRecord()
             ' Leaving before the page-fit check keeps flgEOF True after the last row, so the
             ' totals go on this page.

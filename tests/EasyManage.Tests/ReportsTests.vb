@@ -201,11 +201,14 @@ Public Class ReportsTests
     <Fact>
     Public Sub VacancyListShowsTheEmptyUnitWithItsLastRent()
         Start("Vacancy List Report")
+        ' A second empty unit whose last rent is shown as "1,200.00": the total adds the rent itself.
+        TestDb.Exec("C:/EasyManage/database/EasyManage6.mdb", "INSERT INTO tblPropertyUnits (Property, Unit) VALUES ('Oak Ave', 'B');" &
+                    "INSERT INTO tblMovedOut (Property, Unit, TenantLast_1, Rent, MovedOut) VALUES ('Oak Ave', 'B', 'Gray', 1200, '2020-06-30 00:00:00');")
         Dim Report As Form = Nothing
         Dim Seen As String = Preview(AddressOf EasyManage.vb.modSubsReports.rpVacancyList, Sub(f)
                                                                                           End Sub, Report)
         Assert.Equal("Page 1 of 1|", Seen)
-        Assert.Equal(500.0, CDbl(Field(Report, "Totals")))
+        Assert.Equal(1700.0, CDbl(Field(Report, "Totals")))
     End Sub
 
     <Fact>
